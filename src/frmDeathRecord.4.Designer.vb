@@ -1,0 +1,4 @@
+Partial Class frmDeathRecord
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmHistory
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,51 @@
+Imports System.Data.OleDb
+Public Class frmPassword
+
+    Private Sub frmPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If lblUniversityName.Text = "_ستاد وزارت بهداشت" And intmduUserType = 1 Then
+            Call subLoadPassProvince()
+        ElseIf lblUniversityName.Text <> "" Then
+            Call subLoadPassCity()
+        End If
+    End Sub
+    Private Sub subLoadPassProvince()
+        Dim strSQL As String
+        Dim cmmCommand As OleDbCommand
+        Dim redReader As OleDbDataReader
+        Dim intRowNumber As Integer
+        strSQL = "SELECT DISTINCT UniversityCode, University FROM tblHealthNetwork ORDER BY University"
+        cmmCommand = New OleDbCommand(strSQL, cnConnection)
+        intRowNumber = 0
+        cnConnection.Open()
+        redReader = cmmCommand.ExecuteReader
+        While redReader.Read
+            grdPassList.Rows.Add()
+            grdPassList.Item(0, intRowNumber).Value = redReader("University")
+            grdPassList.Item(1, intRowNumber).Value = udfSetPass(redReader("UniversityCode"), redReader("University"))
+            intRowNumber = intRowNumber + 1
+        End While
+        redReader.Close()
+        cnConnection.Close()
+    End Sub
+    Private Sub subLoadPassCity()
+        Dim strSQL As String
+        Dim cmmCommand As OleDbCommand
+        Dim redReader As OleDbDataReader
+        Dim intRowNumber As Integer
+        strSQL = "SELECT * FROM tblAreaCity WHERE Province = ? ORDER BY City"
+        cmmCommand = New OleDbCommand(strSQL, cnConnection)
+        cmmCommand.Parameters.AddWithValue("@Province", lblUniversityName.Text)
+        intRowNumber = 0
+        cnConnection.Open()
+        redReader = cmmCommand.ExecuteReader
+        While redReader.Read
+            grdPassList.Rows.Add()
+            grdPassList.Item(0, intRowNumber).Value = redReader("City")
+            grdPassList.Item(1, intRowNumber).Value = (((intmduPasswordScore + redReader("Code") + 1) * 110) - intmduPasswordScore) - Len(grdPassList.Item(0, intRowNumber).Value)
+            grdPassList.Item(1, intRowNumber).Value = udfSetPass(redReader("Code"), redReader("City"))
+            intRowNumber = intRowNumber + 1
+        End While
+        redReader.Close()
+        cnConnection.Close()
+    End Sub
+End Class
