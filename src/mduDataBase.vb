@@ -1,5 +1,10 @@
 Module mduDataBase
 
+    Public Enum MangementLevel
+        User = 0
+        Super = 1
+    End Enum
+
     Public intmduUserType As Integer = 1
     Public intmduPasswordScore As Integer = 14
 

@@ -290,3 +290,413 @@ Namespace EHR_DC
         End Property
     End Class
 End Namespace
+
+Namespace EHR_DC
+
+    ''' <summary>
+    ''' The deceased person: names, parents, identity papers, birth and living place.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thrita.behdasht.gov.ir/ClinicalClass/")>  _
+    Public Class personDemographicVO
+        
+        Private firstNameField As String
+        
+        Private lastNameField As String
+        
+        Private father_FirstNameField As String
+        
+        Private father_LastNameField As String
+        
+        Private mother_FirstNameField As String
+        
+        Private mother_LastNameField As String
+        
+        Private genderField As DO_CODED_TEXT
+        
+        Private nationalityField As DO_CODED_TEXT
+        
+        Private iDCardNumberField As String
+        
+        Private nationalCodeField As String
+        
+        Private iDIssueAreaField As HighLevelAreaVO
+        
+        Private birthDateField As DO_DATE
+        
+        Private birthdateAccuracyField As DO_CODED_TEXT
+        
+        Private livingPlaceAreaField As HighLevelAreaVO
+        
+        Private postalCodeField As String
+        
+        Public Property firstName() As String
+            Get
+                Return Me.firstNameField
+            End Get
+            Set
+                Me.firstNameField = value
+            End Set
+        End Property
+        
+        Public Property lastName() As String
+            Get
+                Return Me.lastNameField
+            End Get
+            Set
+                Me.lastNameField = value
+            End Set
+        End Property
+        
+        Public Property Father_FirstName() As String
+            Get
+                Return Me.father_FirstNameField
+            End Get
+            Set
+                Me.father_FirstNameField = value
+            End Set
+        End Property
+        
+        Public Property Father_LastName() As String
+            Get
+                Return Me.father_LastNameField
+            End Get
+            Set
+                Me.father_LastNameField = value
+            End Set
+        End Property
+        
+        Public Property Mother_FirstName() As String
+            Get
+                Return Me.mother_FirstNameField
+            End Get
+            Set
+                Me.mother_FirstNameField = value
+            End Set
+        End Property
+        
+        Public Property Mother_LastName() As String
+            Get
+                Return Me.mother_LastNameField
+            End Get
+            Set
+                Me.mother_LastNameField = value
+            End Set
+        End Property
+        
+        Public Property gender() As DO_CODED_TEXT
+            Get
+                Return Me.genderField
+            End Get
+            Set
+                Me.genderField = value
+            End Set
+        End Property
+        
+        Public Property nationality() As DO_CODED_TEXT
+            Get
+                Return Me.nationalityField
+            End Get
+            Set
+                Me.nationalityField = value
+            End Set
+        End Property
+        
+        Public Property IDCardNumber() As String
+            Get
+                Return Me.iDCardNumberField
+            End Get
+            Set
+                Me.iDCardNumberField = value
+            End Set
+        End Property
+        
+        Public Property nationalCode() As String
+            Get
+                Return Me.nationalCodeField
+            End Get
+            Set
+                Me.nationalCodeField = value
+            End Set
+        End Property
+        
+        Public Property IDIssueArea() As HighLevelAreaVO
+            Get
+                Return Me.iDIssueAreaField
+            End Get
+            Set
+                Me.iDIssueAreaField = value
+            End Set
+        End Property
+        
+        Public Property birthDate() As DO_DATE
+            Get
+                Return Me.birthDateField
+            End Get
+            Set
+                Me.birthDateField = value
+            End Set
+        End Property
+        
+        Public Property birthdateAccuracy() As DO_CODED_TEXT
+            Get
+                Return Me.birthdateAccuracyField
+            End Get
+            Set
+                Me.birthdateAccuracyField = value
+            End Set
+        End Property
+        
+        Public Property livingPlaceArea() As HighLevelAreaVO
+            Get
+                Return Me.livingPlaceAreaField
+            End Get
+            Set
+                Me.livingPlaceAreaField = value
+            End Set
+        End Property
+        
+        Public Property postalCode() As String
+            Get
+                Return Me.postalCodeField
+            End Get
+            Set
+                Me.postalCodeField = value
+            End Set
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' An identifier with the body that assigned it, the one that issued it and its type.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thrita.behdasht.gov.ir/ClinicalClass/")>  _
+    Public Class DO_IDENTIFIER
+        
+        Private assignerField As String
+        
+        Private issuerField As String
+        
+        Private idField As String
+        
+        Private typeField As String
+        
+        Public Property assigner() As String
+            Get
+                Return Me.assignerField
+            End Get
+            Set
+                Me.assignerField = value
+            End Set
+        End Property
+        
+        Public Property issuer() As String
+            Get
+                Return Me.issuerField
+            End Get
+            Set
+                Me.issuerField = value
+            End Set
+        End Property
+        
+        Public Property id() As String
+            Get
+                Return Me.idField
+            End Get
+            Set
+                Me.idField = value
+            End Set
+        End Property
+        
+        Public Property type() As String
+            Get
+                Return Me.typeField
+            End Get
+            Set
+                Me.typeField = value
+            End Set
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' The organization that registers the death.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thrita.behdasht.gov.ir/ClinicalClass/")>  _
+    Public Class OrganizationVO
+        
+        Private iDField As DO_IDENTIFIER
+        
+        Private nameField As String
+        
+        Public Property ID() As DO_IDENTIFIER
+            Get
+                Return Me.iDField
+            End Get
+            Set
+                Me.iDField = value
+            End Set
+        End Property
+        
+        Public Property Name() As String
+            Get
+                Return Me.nameField
+            End Get
+            Set
+                Me.nameField = value
+            End Set
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' A date sent as its ISO text, for example 20130512.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thrita.behdasht.gov.ir/ClinicalClass/")>  _
+    Public Class DO_DATE
+        
+        Private iSOStringField As String
+        
+        Public Property ISOString() As String
+            Get
+                Return Me.iSOStringField
+            End Get
+            Set
+                Me.iSOStringField = value
+            End Set
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' A place from province down to village, each level a coded text.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thrita.behdasht.gov.ir/ClinicalClass/")>  _
+    Public Class HighLevelAreaVO
+        
+        Private provinceField As DO_CODED_TEXT
+        
+        Private cityField As DO_CODED_TEXT
+        
+        Private districtField As DO_CODED_TEXT
+        
+        Private townField As DO_CODED_TEXT
+        
+        Private ruralAreaField As DO_CODED_TEXT
+        
+        Private villageField As DO_CODED_TEXT
+        
+        Public Property Province() As DO_CODED_TEXT
+            Get
+                Return Me.provinceField
+            End Get
+            Set
+                Me.provinceField = value
+            End Set
+        End Property
+        
+        Public Property City() As DO_CODED_TEXT
+            Get
+                Return Me.cityField
+            End Get
+            Set
+                Me.cityField = value
+            End Set
+        End Property
+        
+        Public Property District() As DO_CODED_TEXT
+            Get
+                Return Me.districtField
+            End Get
+            Set
+                Me.districtField = value
+            End Set
+        End Property
+        
+        Public Property Town() As DO_CODED_TEXT
+            Get
+                Return Me.townField
+            End Get
+            Set
+                Me.townField = value
+            End Set
+        End Property
+        
+        Public Property RuralArea() As DO_CODED_TEXT
+            Get
+                Return Me.ruralAreaField
+            End Get
+            Set
+                Me.ruralAreaField = value
+            End Set
+        End Property
+        
+        Public Property Village() As DO_CODED_TEXT
+            Get
+                Return Me.villageField
+            End Get
+            Set
+                Me.villageField = value
+            End Set
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' When and where the death happened and its causes.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thrita.behdasht.gov.ir/ClinicalClass/")>  _
+    Public Class BasicDeathDetailsVO
+        
+        Private deathDateField As DO_DATE
+        
+        Private deathLocationField As DO_CODED_TEXT
+        
+        Private causeField As CauseVO()
+        
+        Public Property DeathDate() As DO_DATE
+            Get
+                Return Me.deathDateField
+            End Get
+            Set
+                Me.deathDateField = value
+            End Set
+        End Property
+        
+        Public Property DeathLocation() As DO_CODED_TEXT
+            Get
+                Return Me.deathLocationField
+            End Get
+            Set
+                Me.deathLocationField = value
+            End Set
+        End Property
+        
+        Public Property Cause() As CauseVO()
+            Get
+                Return Me.causeField
+            End Get
+            Set
+                Me.causeField = value
+            End Set
+        End Property
+    End Class
+End Namespace

@@ -1,0 +1,73 @@
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' A fresh copy of the seed database for each test, in a folder of its own that becomes the working
+''' folder, with the program's shared connection pointed at it; and plain reads and writes of it.
+''' </summary>
+Public Class TestDb
+
+    Public ReadOnly Folder As String
+    Public ReadOnly File As String
+
+    Public Sub New()
+        Folder = IO.Path.Combine(IO.Path.GetTempPath, "DeathRecordTests", Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(Folder)
+        File = Create(IO.Path.Combine(Folder, "dbDeathRecord.mdb"))
+        Environment.CurrentDirectory = Folder
+        mduDataBase.cnConnection.Close()
+        mduDataBase.cnConnection.ConnectionString = "Provider = Microsoft.Jet.OLEDB.4.0; Data Source = " & File
+    End Sub
+
+    ''' <summary>Makes a database file from the program's schema and seed rows.</summary>
+    Public Shared Function Create(ByVal fileName As String) As String
+        Dim sql As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dbDeathRecord.sql"))
+        Run(fileName, Sub(cn) Call New SqliteCommand(sql, cn).ExecuteNonQuery())
+        Return fileName
+    End Function
+
+    Private Shared Sub Run(ByVal fileName As String, ByVal work As Action(Of SqliteConnection))
+        Using cn As New SqliteConnection("Data Source=" & fileName & ";Version=3")
+            cn.Open()
+            work(cn)
+        End Using
+    End Sub
+
+    Private Shared Function Command(ByVal cn As SqliteConnection, ByVal sql As String, ByVal values() As Object) As SqliteCommand
+        Dim cmd As New SqliteCommand(sql, cn)
+        For Each value As Object In values
+            cmd.Parameters.Add(New SqliteParameter With {.Value = value})
+        Next
+        Return cmd
+    End Function
+
+    Public Sub Execute(ByVal sql As String, ParamArray values() As Object)
+        Run(File, Sub(cn) Command(cn, sql, values).ExecuteNonQuery())
+    End Sub
+
+    ''' <summary>The rows of a query in the given file (this database when none is named), each as name → value.</summary>
+    Public Function Rows(ByVal sql As String, ParamArray values() As Object) As List(Of Dictionary(Of String, Object))
+        Return RowsIn(File, sql, values)
+    End Function
+
+    Public Shared Function RowsIn(ByVal fileName As String, ByVal sql As String, ParamArray values() As Object) As List(Of Dictionary(Of String, Object))
+        Dim result As New List(Of Dictionary(Of String, Object))
+        Run(fileName, Sub(cn)
+                          Using rd As SqliteDataReader = Command(cn, sql, values).ExecuteReader
+                              Do While rd.Read
+                                  Dim row As New Dictionary(Of String, Object)
+                                  For i As Integer = 0 To rd.FieldCount - 1
+                                      row(rd.GetName(i)) = rd.GetValue(i)
+                                  Next
+                                  result.Add(row)
+                              Loop
+                          End Using
+                      End Sub)
+        Return result
+    End Function
+
+    Public Function Scalar(ByVal sql As String, ParamArray values() As Object) As Object
+        Dim rows As List(Of Dictionary(Of String, Object)) = RowsIn(File, sql, values)
+        Return If(rows.Count = 0, Nothing, rows(0).Values.First)
+    End Function
+
+End Class
