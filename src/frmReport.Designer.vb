@@ -39,7 +39,7 @@ Partial Class frmReport
         'cmbReportType
         '
         Me.cmbReportType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbReportType.Items.AddRange(New Object() {"WebService"})
+        Me.cmbReportType.Items.AddRange(New Object() {"WebService", "InfoPath", "XML"})
         Me.cmbReportType.Location = New System.Drawing.Point(34, 23)
         Me.cmbReportType.Name = "cmbReportType"
         Me.cmbReportType.Size = New System.Drawing.Size(100, 21)
@@ -93,7 +93,7 @@ Partial Class frmReport
         'cmbReportYear
         '
         Me.cmbReportYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbReportYear.Items.AddRange(New Object() {"1386", "1387", "1388", "1389", "1390", "1391", "1392", "1393", "1394", "1395"})
+        Me.cmbReportYear.Items.AddRange(New Object() {"1386", "1387", "1388", "1389", "1390", "1391", "1392", "1393", "1394", "1395", "1396", "1397", "1398", "1399", "1400", "1401", "1402", "1403", "1404", "1405", "1406", "1407", "1408", "1409", "1410"})
         Me.cmbReportYear.Location = New System.Drawing.Point(34, 60)
         Me.cmbReportYear.Name = "cmbReportYear"
         Me.cmbReportYear.Size = New System.Drawing.Size(100, 21)

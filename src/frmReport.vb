@@ -72,26 +72,26 @@ Public Class frmReport
                 "tblDeath.DeathCauseCode1, tblDeathGroup_1.ItemCaption AS DeathCause_1, tblDeathGroup_1.ICD_Code AS DeathCauseICD_1, " & _
                 "tblDeath.DeathCauseCode2, tblDeathGroup_2.ItemCaption AS DeathCause_2, tblDeathGroup_2.ICD_Code AS DeathCauseICD_2, " & _
                 "tblDeath.DeathCauseCode3, tblDeathGroup_3.ItemCaption AS DeathCause_3, tblDeathGroup_3.ICD_Code AS DeathCauseICD_3, " & _
-                "tblDeath.DeathCauseCode_M1, tblDeathGroup_M1.ItemCaption AS DeathCause_M1, tblDeathGroup_M1.ICD_Code AS DeathCauseICD_M1, " & _
-                "tblDeath.DeathCauseCode_M2, tblDeathGroup_M2.ItemCaption AS DeathCause_M2, tblDeathGroup_M2.ICD_Code AS DeathCauseICD_M2, " & _
+                "tblDeath.DeathCauseCodeM1, tblDeathGroup_M1.ItemCaption AS DeathCause_M1, tblDeathGroup_M1.ICD_Code AS DeathCauseICD_M1, " & _
+                "tblDeath.DeathCauseCodeM2, tblDeathGroup_M2.ItemCaption AS DeathCause_M2, tblDeathGroup_M2.ICD_Code AS DeathCauseICD_M2, " & _
                 "tblDeath.DeathCauseDesc, " & _
                 "tblDeath.RegistererName, tblDeath.RegistererFamily, tblDeath.RegistererCode, tblDeath.InstituteName, " & _
                 "tblComboItems_7.ComboItem AS DiagnoseSource, tblComboItems_8.ComboItem AS RegistererType, " & _
                 "tblDeath.RegisterDate, tblDeath.BurialAttesterName, tblDeath.BurialAttesterFamily, tblDeath.BurialAttesterCode " & _
-                "FROM ((((((((((((tblDeath " & _
+                "FROM (((((((((((((tblDeath " & _
                     "INNER JOIN tblDeathGroup AS tblDeathGroup_1 ON tblDeathGroup_1.ItemCode = tblDeath.DeathCauseCode1) " & _
                     "INNER JOIN tblDeathGroup AS tblDeathGroup_2 ON tblDeathGroup_2.ItemCode = tblDeath.DeathCauseCode2) " & _
                     "INNER JOIN tblDeathGroup AS tblDeathGroup_3 ON tblDeathGroup_3.ItemCode = tblDeath.DeathCauseCode3) " & _
                     "INNER JOIN tblDeathGroup AS tblDeathGroup_M1 ON tblDeathGroup_M1.ItemCode = tblDeath.DeathCauseCodeM1) " & _
                     "INNER JOIN tblDeathGroup AS tblDeathGroup_M2 ON tblDeathGroup_M2.ItemCode = tblDeath.DeathCauseCodeM2) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_1 ON tblComboItems_1.ComboItemCode = tblDeath.Gender) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_3 ON tblComboItems_3.ComboItemCode = tblDeath.Nationality) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_4 ON tblComboItems_4.ComboItemCode = tblDeath.LivingType) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_5 ON tblComboItems_5.ComboItemCode = tblDeath.DeathType) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_6 ON tblComboItems_6.ComboItemCode = tblDeath.DeathPlaceType) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_7 ON tblComboItems_7.ComboItemCode = tblDeath.DiagnoseSource) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_8 ON tblComboItems_8.ComboItemCode = tblDeath.RegistererType) " & _
-                    "INNER JOIN tblComboItems AS tblComboItems_9 ON tblComboItems_9.ComboItemCode = tblDeath.HaveIdentity) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_1 ON tblComboItems_1.ComboItemCode = tblDeath.GenderCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_3 ON tblComboItems_3.ComboItemCode = tblDeath.NationalityCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_4 ON tblComboItems_4.ComboItemCode = tblDeath.LivingTypeCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_5 ON tblComboItems_5.ComboItemCode = tblDeath.DeathTypeCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_6 ON tblComboItems_6.ComboItemCode = tblDeath.DeathPlaceTypeCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_7 ON tblComboItems_7.ComboItemCode = tblDeath.DiagnoseSourceCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_8 ON tblComboItems_8.ComboItemCode = tblDeath.RegistererTypeCode) " & _
+                    "INNER JOIN tblComboItems AS tblComboItems_9 ON tblComboItems_9.ComboItemCode = tblDeath.HaveIdentityCode) " & _
                 "WHERE tblDeath.DeathDate LIKE ? " & _
                 "AND tblComboItems_1.ComboNameCode = 1 " & _
                 "AND tblComboItems_3.ComboNameCode = 3 " & _
@@ -240,7 +240,10 @@ Public Class frmReport
         If lblHealthNetworkName.Text <> "" Then
             intHealthNetworkCode = udfSQLScalar("SELECT HealthNetworkCode FROM tblHealthNetwork WHERE HealthNetwork = '" & Replace(lblHealthNetworkName.Text, "'", "''") & "'", mduDataBase.cnConnection)
             Try
-
+                If CDbl(InputBox("لطفا رمز ورود شهرستان را وارد نماييد")) <> udfSetPass(intHealthNetworkCode, lblHealthNetworkName.Text) Then
+                    MsgBox("رمز وارد شده صحيح نمي باشد")
+                    Exit Function
+                End If
             Catch ex As Exception
                 MsgBox("رمز وارد شده صحيح نمي باشد")
                 Exit Function

@@ -70,4 +70,34 @@ Public Class TestDb
         Return If(rows.Count = 0, Nothing, rows(0).Values.First)
     End Function
 
+    ''' <summary>
+    ''' Stores a death record with the columns frmDeathRecord's save writes: a man of Rey who died this
+    ''' year of cause 201, changed by the given column and value pairs. Returns its DeathCode.
+    ''' </summary>
+    Public Function AddDeath(ParamArray changes() As Object) As String
+        Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
+        Dim record As New Dictionary(Of String, Object) From {
+            {"DeathCode", Guid.NewGuid.ToString}, {"SerialCode", "123456789"}, {"University", "تهران"}, {"UniversityCode", "23"},
+            {"HealthNetwork", "ري"}, {"HealthNetworkCode", "2302"}, {"RecordDate", Calender.udfDateFarsi(Today)},
+            {"HaveIdentity", "داراي شناسنامه"}, {"HaveIdentityCode", "1"}, {"DeathType", "بالاي يك هفته"}, {"DeathTypeCode", "0"},
+            {"FirstName", "علي"}, {"LastName", "احمدي"}, {"FatherName", "حسن"}, {"FatherFamily", "احمدي"},
+            {"MotherName", "مريم"}, {"MotherFamily", "رضايي"}, {"Gender", "مرد"}, {"GenderCode", "1"},
+            {"Nationality", "ايراني"}, {"NationalityCode", "1"}, {"IdentityCode", "1234"}, {"NationalCode", "0012345679"},
+            {"ProvinceIdentity", "تهران"}, {"ProvinceIdentityCode", "23"}, {"CityIdentity", "ري"}, {"CityIdentityCode", "2302"},
+            {"BirthDate", "1340/01/01"}, {"BirthDateAcuracy", "0"}, {"DeathDate", year & "/01/10"}, {"AgeInDate", "064/00/09"}, {"AgeInDay", 23385},
+            {"ProvinceLive", "تهران"}, {"ProvinceLiveCode", "23"}, {"CityLive", "ري"}, {"CityLiveCode", "2302"},
+            {"LivingType", "شهري"}, {"LivingTypeCode", "1"}, {"PostalCode", "0"}, {"HomeTel", "0"},
+            {"ProvinceDeath", "تهران"}, {"ProvinceDeathCode", "23"}, {"CityDeath", "ري"}, {"CityDeathCode", "2302"},
+            {"DeathPlaceType", "بيمارستان"}, {"DeathPlaceTypeCode", "1"}, {"DeathCauseCode1", 201},
+            {"RegistererName", "رضا"}, {"RegistererFamily", "كريمي"}, {"InstituteName", "بيمارستان هفت تير"},
+            {"DiagnoseSource", "پزشك معالج"}, {"DiagnoseSourceCode", "1"}, {"RegistererType", "پزشك"}, {"RegistererTypeCode", "1"},
+            {"RegistererCode", 12345}, {"RegisterDate", year & "/01/11"}, {"BurialAttesterName", "رضا"}, {"BurialAttesterFamily", "كريمي"},
+            {"BurialAttesterCode", 12345}}
+        For i As Integer = 0 To changes.Length - 1 Step 2
+            record(CStr(changes(i))) = changes(i + 1)
+        Next
+        Execute("INSERT INTO tblDeath (" & String.Join(", ", record.Keys) & ") VALUES (" & String.Join(", ", record.Keys.Select(Function(k) "?")) & ")", record.Values.ToArray)
+        Return CStr(record("DeathCode"))
+    End Function
+
 End Class
