@@ -360,12 +360,14 @@ Partial Public Class frmDeathRecord
 
         Select Case cmbCityList.Tag
             Case "Identity"
-                cmbCityIdentity.Tag = cmbCityList.SelectedItem
+                cmbCityIdentity.Tag = udfDeathCodeScalar("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
+                cmbProvinceIdentity.SelectedIndex = -1
                 cmbProvinceIdentity.SelectedItem = cmbProvinceIdentity.Tag
                 cmbCityIdentity.DroppedDown = False
                 txtFromDate.Select()
             Case "Live"
-                cmbCityLive.Tag = cmbCityList.SelectedItem
+                cmbCityLive.Tag = udfDeathCodeScalar("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
+                cmbProvinceLive.SelectedIndex = -1
                 cmbProvinceLive.SelectedItem = cmbProvinceLive.Tag
                 cmbCityLive.DroppedDown = False
                 cmbLivingType.Select()
@@ -373,7 +375,8 @@ Partial Public Class frmDeathRecord
                 ' The city Tag must be set before the province is selected, because selecting the
                 ' province runs its SelectedIndexChanged handler, which reads this Tag to pick the
                 ' city in the reloaded list.
-                cmbCityDeath.Tag = cmbCityList.SelectedItem
+                cmbCityDeath.Tag = udfDeathCodeScalar("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
+                cmbProvinceDeath.SelectedIndex = -1
                 cmbProvinceDeath.SelectedItem = cmbProvinceDeath.Tag
                 cmbCityDeath.DroppedDown = False
                 cmbDeathPlaceType.Select()

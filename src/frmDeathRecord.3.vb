@@ -126,9 +126,7 @@ Partial Public Class frmDeathRecord
         End If
         If udfCheckItem() = False Then Exit Sub
         'Get Geo Name
-        If cmbProvinceLive.Tag = "" Then
-            Call subFillGeoName()
-        End If
+        Call subFillGeoName()
         ' Saving replaces the record: any row with this DeathCode is removed first, so saving the
         ' same record twice leaves one row.
         mduDataBase.udfSQLCommand("DELETE FROM tblDeath WHERE DeathCode = '" & lblGUIDCode.Text & "'", cnConnection)

@@ -266,6 +266,12 @@ Partial Public Class frmDeathRecord
         ' text, so this re-enables every group.
         lblGUIDCode.Text = ""
         btnSave.Text = "ذخيره"
+        ' The place Tags hold the last record's codes and pending names; a new record starts
+        ' without them.
+        For Each cmbPlace As ComboBox In {cmbProvinceIdentity, cmbCityIdentity, cmbProvinceLive, cmbCityLive, cmbDistrictLive, cmbTownLive, cmbRuralAreaLive, cmbVillageLive, cmbProvinceDeath, cmbCityDeath}
+            cmbPlace.Tag = ""
+        Next
+        txtNationalCode.BackColor = Color.Empty
 
         subEnableItems()
         subLoadRegion()
@@ -361,6 +367,7 @@ Partial Public Class frmDeathRecord
             Exit Sub
         End If
         Dim sqlText As String = "UPDATE tblDeath SET Control = '1' WHERE DeathCode = '" & lblGUIDCode.Text & "'"
+        udfSQLCommand(sqlText, cnConnection)
         subNewDeath()
     End Sub
 

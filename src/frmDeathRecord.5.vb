@@ -11,12 +11,12 @@ Partial Public Class frmDeathRecord
     'Load DeathHistory
     Private Sub subDeathHistory()
 
-        Dim RstDeath As OleDbDataReader
+        Dim dsDeath As New DataSet
 
         ' All five joins are INNER, so a record loads only if every cause code has a row in
         ' tblDeathGroup, including the 0 written for cleared causes. With no match the loop never
         ' runs and the form keeps its current values.
-        Dim comHistoryDeath As New OleDbCommand("SELECT tblDeath.*, tblDeathGroup_1.ItemCaption, tblDeathGroup_2.ItemCaption, tblDeathGroup_3.ItemCaption, tblDeathGroup_M1.ItemCaption, tblDeathGroup_M2.ItemCaption FROM (((((tblDeath " & _
+        Dim comHistoryDeath As New OleDbDataAdapter("SELECT tblDeath.*, tblDeathGroup_1.ItemCaption, tblDeathGroup_2.ItemCaption, tblDeathGroup_3.ItemCaption, tblDeathGroup_M1.ItemCaption, tblDeathGroup_M2.ItemCaption FROM (((((tblDeath " & _
                                                 " INNER JOIN tblDeathGroup AS tblDeathGroup_1 ON tblDeathGroup_1.ItemCode = tblDeath.DeathCauseCode1) " & _
                                                 " INNER JOIN tblDeathGroup AS tblDeathGroup_2 ON tblDeathGroup_2.ItemCode = tblDeath.DeathCauseCode2) " & _
                                                 " INNER JOIN tblDeathGroup AS tblDeathGroup_3 ON tblDeathGroup_3.ItemCode = tblDeath.DeathCauseCode3) " & _
@@ -25,14 +25,14 @@ Partial Public Class frmDeathRecord
                                                 " WHERE DeathCode = ?", cnConnection)
         ' The serial lookup puts the found code in lblGUIDCode.Text before this method is called,
         ' and that code is the only filter.
-        comHistoryDeath.Parameters.AddWithValue("@DeathCode", lblGUIDCode.Text)
+        comHistoryDeath.SelectCommand.Parameters.AddWithValue("@DeathCode", lblGUIDCode.Text)
 
 
-        cnConnection.Open()
-        RstDeath = comHistoryDeath.ExecuteReader
-        ' Each column is assigned directly, so every field read here must be non-null. If more
-        ' than one row matches, the last row read stays on the form.
-        While RstDeath.Read
+        ' The row is read into memory first: setting the controls raises handlers that open the
+        ' shared connection themselves. Each column is assigned directly, so every field read here
+        ' must be non-null. If more than one row matches, the last row read stays on the form.
+        comHistoryDeath.Fill(dsDeath, "tblDeath")
+        For Each RstDeath As DataRow In dsDeath.Tables("tblDeath").Rows
 
             ' Identity and death type are set before the names, because their change handlers can
             ' clear or overwrite txtFirstName and txtLastName.
@@ -65,14 +65,14 @@ Partial Public Class frmDeathRecord
             cmbNationality.Tag = RstDeath("NationalityCode")
 
             txtIdentityCode.Text = RstDeath("IdentityCode")
-            txtNationalCode.Text = RstDeath("NationalCode")
+            txtNationalCode.Text = udfUnmaskString(RstDeath("NationalCode"))
 
             cmbCityIdentity.Tag = RstDeath("CityIdentityCode")
             cmbProvinceIdentity.Tag = RstDeath("ProvinceIdentityCode")
 
-            txtFromDate.Text = RstDeath("BirthDate")
-
             cmbAge.SelectedIndex = RstDeath("BirthDateAcuracy")
+
+            txtFromDate.Text = RstDeath("BirthDate")
 
             txtToDate.Text = RstDeath("DeathDate")
 
@@ -81,11 +81,16 @@ Partial Public Class frmDeathRecord
 
             cmbCityLive.Tag = RstDeath("CityLiveCode")
             cmbProvinceLive.Tag = RstDeath("ProvinceLiveCode")
+            ' The area loaders reselect these names from the Tags once their lists are loaded.
+            cmbDistrictLive.Tag = RstDeath("DistrictLive")
+            cmbTownLive.Tag = RstDeath("TownLive")
+            cmbRuralAreaLive.Tag = RstDeath("RuralAreaLive")
+            cmbVillageLive.Tag = RstDeath("VillageLive")
             Me.cmbLivingType.Text = RstDeath("LivingType")
             Me.cmbLivingType.Tag = RstDeath("LivingTypeCode")
 
-            txtPostalCode.Text = RstDeath("PostalCode")
-            txtHomeTel.Text = RstDeath("HomeTel")
+            txtPostalCode.Text = udfUnmaskString(RstDeath("PostalCode"))
+            txtHomeTel.Text = udfUnmaskString(RstDeath("HomeTel"))
 
             cmbCityDeath.Tag = RstDeath("CityDeathCode")
             cmbProvinceDeath.Tag = RstDeath("ProvinceDeathCode")
@@ -127,14 +132,9 @@ Partial Public Class frmDeathRecord
             txtBurialAttesterCode.Text = RstDeath("BurialAttesterCode")
 
             lblChangeFlag.Tag = RstDeath("ChangeFlag")
-            Me.txtDeathSerialCode.Text = RstDeath("SerialCode")
+            Me.txtDeathSerialCode.Text = udfUnmaskString(RstDeath("SerialCode"))
 
-        End While
-
-        ' The reader and connection are closed before the area lookups below, which are given the
-        ' same cnConnection.
-        RstDeath.Close()
-        cnConnection.Close()
+        Next
 
         ' Each city or province is selected by its caption, looked up from the code just stored in
         ' Tag.
@@ -246,6 +246,7 @@ Partial Public Class frmDeathRecord
             Me.txtMotherFamily.Text = ""
             Me.txtIdentityCode.Text = ""
             Me.txtNationalCode.Text = ""
+            Me.txtNationalCode.BackColor = Color.Empty
 
             Me.txtFirstName.Enabled = False
             Me.txtLastName.Enabled = False
@@ -293,6 +294,7 @@ Partial Public Class frmDeathRecord
 
             Me.txtIdentityCode.Text = ""
             Me.txtNationalCode.Text = ""
+            Me.txtNationalCode.BackColor = Color.Empty
 
             Me.txtFirstName.Enabled = True
             Me.txtLastName.Enabled = True

@@ -337,7 +337,7 @@ Partial Public Class frmDeathRecord
         Call subLoadRegion()
         Call subLoadProvinceName()
         ' Single quotes are doubled so the university name stays inside the SQL string literal.
-        lblUniversity.Tag = mduDataBase.udfSQLScalar("SELECT Province FROM tblHealthNetwork WHERE University = '" & Replace(lblUniversity.Text, "'", "''") & "'", mduDataBase.cnConnection)
+        lblDefaultProvince.Tag = mduDataBase.udfSQLScalar("SELECT Province FROM tblHealthNetwork WHERE University = '" & Replace(lblUniversity.Text, "'", "''") & "'", mduDataBase.cnConnection)
         Call subSelectDefualtProvince()
         Call subLoadCityName()
         ' Each form load gets a new GUID.

@@ -95,6 +95,20 @@ Module mduDataBase
 
 
     ''' <summary>
+    ''' The other way: a stored "0" is shown as an empty box.
+    ''' </summary>
+    Public Function udfUnmaskString(ByVal strValue As String) As String
+
+        If strValue = "0" Then
+            Return ""
+        Else
+            Return strValue
+        End If
+
+    End Function
+
+
+    ''' <summary>
     ''' With score 14, code 5 and name "Ali": (14+5+1)*110-14-3 = 2183.
     ''' </summary>
     Public Function udfSetPass(ByVal intCode As Integer, ByVal strName As String) As Integer
