@@ -33,7 +33,7 @@ CREATE TABLE tblDeath (
   BirthDateAcuracy TEXT DEFAULT '',
   DeathDate TEXT DEFAULT '',
   AgeInDate TEXT DEFAULT '',
-  AgeInDay REAL DEFAULT 0,
+  AgeInDay DOUBLE DEFAULT 0,
   ProvinceLive TEXT DEFAULT '',
   ProvinceLiveCode TEXT DEFAULT '',
   CityLive TEXT DEFAULT '',
@@ -69,11 +69,11 @@ CREATE TABLE tblDeath (
   DiagnoseSourceCode TEXT DEFAULT '',
   RegistererType TEXT DEFAULT '',
   RegistererTypeCode TEXT DEFAULT '',
-  RegistererCode REAL DEFAULT 0,
+  RegistererCode DOUBLE DEFAULT 0,
   RegisterDate TEXT DEFAULT '',
   BurialAttesterName TEXT DEFAULT '',
   BurialAttesterFamily TEXT DEFAULT '',
-  BurialAttesterCode REAL DEFAULT 0,
+  BurialAttesterCode DOUBLE DEFAULT 0,
   ChangeFlag TEXT DEFAULT '0',
   Control INTEGER DEFAULT 0,
   CompositionUID TEXT DEFAULT '0',
@@ -90,7 +90,7 @@ CREATE TABLE tblDeathGroup (ItemCode INTEGER PRIMARY KEY, ParentCode INTEGER DEF
   UnitLevel INTEGER DEFAULT 0, ItemCaption TEXT DEFAULT '', IsGarbage INTEGER DEFAULT 0, ICD_Code TEXT DEFAULT '',
   DieReasonEngDesc TEXT DEFAULT '');
 CREATE TABLE tblDeathCondition (DieReasonSpecialId INTEGER, DeathCode INTEGER, GenderId INTEGER DEFAULT 0,
-  MinAge REAL DEFAULT 0, MinUnit TEXT DEFAULT '', MaxAge REAL DEFAULT 0, MaxUnit TEXT DEFAULT '', PerhapsType INTEGER DEFAULT 0);
+  MinAge DOUBLE DEFAULT 0, MinUnit TEXT DEFAULT '', MaxAge DOUBLE DEFAULT 0, MaxUnit TEXT DEFAULT '', PerhapsType INTEGER DEFAULT 0);
 CREATE TABLE tblHealthNetwork (University TEXT, UniversityCode INTEGER, HealthNetwork TEXT, HealthNetworkCode INTEGER, Province TEXT);
 CREATE TABLE tblHospital (HealthNetwork TEXT, Hospital TEXT, HospitalCode INTEGER);
 CREATE TABLE tblRegion (University TEXT DEFAULT '', HealthNetwork TEXT DEFAULT '', Hospital TEXT DEFAULT '');

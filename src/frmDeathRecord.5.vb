@@ -70,7 +70,10 @@ Partial Public Class frmDeathRecord
             cmbCityIdentity.Tag = RstDeath("CityIdentityCode")
             cmbProvinceIdentity.Tag = RstDeath("ProvinceIdentityCode")
 
-            cmbAge.SelectedIndex = RstDeath("BirthDateAcuracy")
+            ' The age is worked out in exact mode below, before the birth date is set; the record's
+            ' own mode waits in the Tag.
+            cmbAge.SelectedIndex = 0
+            cmbAge.Tag = RstDeath("BirthDateAcuracy")
 
             txtFromDate.Text = RstDeath("BirthDate")
 
@@ -161,8 +164,15 @@ Partial Public Class frmDeathRecord
         txtRegisterDate.Tag = nudRegisterDateUpDown.Tag
         nudRegisterDateUpDown.Value = 0
 
-        ' Runs only after all three dates are converted into their Tags.
+        ' Runs only after all three dates are converted into their Tags. An approximate age then
+        ' gets back its mode and the age stored with it.
+        Dim objAge() As Object = {pnlAge.Text, pnlAge.Tag}
         subCalcAge()
+        If cmbAge.Tag = "1" Then
+            cmbAge.SelectedIndex = 1
+            pnlAge.Text = objAge(0)
+            pnlAge.Tag = objAge(1)
+        End If
 
     End Sub
 

@@ -99,4 +99,127 @@ Public Class DeathRecordTests
         Assert.Equal("2302", db.Scalar("SELECT CityDeathCode FROM tblDeath WHERE SerialCode = '123456789'"))
     End Sub
 
+    ''' <summary>Picks the record through "سوابق" (frmHistory) for editing.</summary>
+    Friend Shared Sub PickFromHistory(ByVal frm As frmDeathRecord, ByVal dlg As Dialogs, ByVal deathCode As String)
+        dlg.Use(Of frmHistory)(Sub(h)
+                                   Dim row As DataGridViewRow = h.grdDeath.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("DeathCode").Value) = deathCode)
+                                   h.grdDeath.CurrentCell = row.Cells("FirstName")
+                                   h.btnEdit.PerformClick()
+                               End Sub)
+        frm.btnHistory.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub EditedRecordComesBackWholeAndIsSavedUnchangedButForTheEdit()
+        Dim code As String
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            Fill(frm, dlg, "")
+            ' No birth certificate, an approximate age, a rural residence and no postal code.
+            frm.cmbIdentity.SelectedIndex = 1
+            frm.txtFirstName.Text = "علي"
+            frm.txtLastName.Text = "احمدي"
+            frm.txtPostalCode.Text = ""
+            frm.cmbAge.SelectedIndex = 1
+            frm.nudAgeYear.Value = 70
+            LeaveField(frm.nudAgeYear)
+            frm.cmbLivingType.SelectedIndex = 1
+            frm.cmbDistrictLive.SelectedItem = "كهريزك"
+            frm.cmbRuralAreaLive.SelectedItem = "غني آباد"
+            frm.cmbVillageLive.SelectedItem = "قلعه نو"
+            dlg.Use(Ui.PickCause(2, 201))
+            frm.btnDeathCause_1.PerformClick()
+            code = frm.lblGUIDCode.Text
+            Assert.Equal("دخيره اطلاعات انجام شد", Save(frm, dlg))
+        End Using
+        Dim before As Dictionary(Of String, Object) = db.Rows("SELECT * FROM tblDeath").Single
+        Assert.Equal("1", before("BirthDateAcuracy"))
+
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            PickFromHistory(frm, dlg, code)
+            Assert.Equal(code, frm.lblGUIDCode.Text)
+            Assert.Equal("فاقد شناسنامه", frm.cmbIdentity.Text)
+            Assert.Equal("علي", frm.txtFirstName.Text)
+            Assert.Equal(1, frm.cmbAge.SelectedIndex)
+            Assert.Equal(before("BirthDate"), frm.txtFromDate.Text)
+            Assert.Equal(70D, frm.nudAgeYear.Value)
+            Assert.Equal({"ري", "كهريزك", "غني آباد", "قلعه نو"}, {frm.cmbCityLive.Text, frm.cmbDistrictLive.Text, frm.cmbRuralAreaLive.Text, frm.cmbVillageLive.Text})
+            Assert.Equal("سكته قلبي حاد", frm.lblDeathCause_1.Text)
+            Assert.Equal("", udfMaskString(frm.txtDeathSerialCode.Text).Replace("0", ""))
+            Assert.Equal("", udfMaskString(frm.txtPostalCode.Text).Replace("0", ""))
+            LeaveField(frm.txtDeathSerialCode)
+            Assert.DoesNotContain("شماره سريال گواهي فوت بايد 9 رقم باشد", dlg.Messages)
+
+            frm.btnSave.PerformClick()
+            frm.txtFirstName.Text = "محمد"
+            dlg.Reply("Yes")
+            Assert.Equal("دخيره اطلاعات انجام شد", Save(frm, dlg))
+        End Using
+        Dim after As Dictionary(Of String, Object) = db.Rows("SELECT * FROM tblDeath").Single
+        Assert.Equal("محمد", after("FirstName"))
+        For Each column As String In before.Keys.Where(Function(k) k <> "FirstName")
+            Assert.True(Equals(before(column), after(column)), column & ": " & CStr(before(column)) & " <> " & CStr(after(column)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DeleteMarksTheRecordDeleted()
+        Dim code As String = db.AddDeath()
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            PickFromHistory(frm, dlg, code)
+            dlg.Reply("Yes")
+            frm.btnDelete.PerformClick()
+            Assert.Equal("", frm.txtFirstName.Text)
+        End Using
+        Assert.Equal(1L, db.Scalar("SELECT Control FROM tblDeath WHERE DeathCode = ?", code))
+    End Sub
+
+    <Fact>
+    Public Sub MissingFieldShowsItsMessageAndSavesNothing()
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            Fill(frm, dlg)
+            frm.cmbDeathPlaceType.SelectedIndex = -1
+            Assert.Equal("محل فوت انتخاب نشده است", Save(frm, dlg))
+        End Using
+        Assert.Equal(0L, db.Scalar("SELECT Count(*) FROM tblDeath"))
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateSerialIsCaught()
+        db.AddDeath("SerialCode", "123456789")
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            Fill(frm, dlg)
+            Assert.Equal("شماره سريال گواهي فوت وارد شده تكراري است.", Save(frm, dlg))
+        End Using
+        Assert.Equal(1L, db.Scalar("SELECT Count(*) FROM tblDeath"))
+    End Sub
+
+    <Fact>
+    Public Sub CityQuickPickSelectsTheCity()
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            frm.btnCityDeath.PerformClick()
+            frm.cmbCityList.SelectedItem = "كاشان"
+            PressKey(frm.cmbCityList, ChrW(Keys.Enter))
+            Assert.Equal("اصفهان", frm.cmbProvinceDeath.SelectedItem)
+            Assert.Equal("كاشان", frm.cmbCityDeath.Text)
+            frm.btnCityLive.PerformClick()
+            frm.cmbCityList.SelectedItem = "شميرانات"
+            PressKey(frm.cmbCityList, ChrW(Keys.Enter))
+            Assert.Equal("شميرانات", frm.cmbCityLive.SelectedItem)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewRecordClearsAWrongNationalCode()
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            Fill(frm, dlg)
+            frm.txtNationalCode.Text = "1111111111"
+            dlg.Reply("OK")
+            LeaveField(frm.txtNationalCode)
+            Assert.Equal(Color.HotPink, frm.txtNationalCode.BackColor)
+            frm.btnNew.PerformClick()
+            Fill(frm, dlg)
+            Assert.Equal("دخيره اطلاعات انجام شد", Save(frm, dlg))
+        End Using
+    End Sub
+
 End Class

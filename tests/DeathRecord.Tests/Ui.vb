@@ -8,6 +8,11 @@ Public Module Ui
         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(field, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Raises the control's KeyPress for the key, as typing it does.</summary>
+    Public Sub PressKey(ByVal field As Control, ByVal key As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(field, {New KeyPressEventArgs(key)})
+    End Sub
+
     ''' <summary>Opens the tree's root, then the group with this code (none for the root), and selects the cause.</summary>
     Public Sub SelectCause(ByVal frm As frmDeathCause, ByVal group As Integer, ByVal cause As Integer)
         frm.trvGroups.SelectedNode = frm.trvGroups.Nodes(0)
