@@ -127,7 +127,7 @@ INSERT INTO tblDeathGroup VALUES
   (301, 3, 0, 0, 'سرطان پروستات', 0, 'C61', 'Malignant neoplasm of prostate'),
   (302, 3, 0, 0, 'سرطان پستان', 0, 'C50', 'Malignant neoplasm of breast'),
   (401, 4, 0, 0, 'ايست قلبي', 1, 'I46', 'Cardiac arrest'),
-  (402, 4, 0, 0, 'كهولت سن', 1, 'R54', 'Senility'),
+  (402, 4, 0, 0, 'كهولت سن', 0, 'R54', 'Senility'),
   (801, 8, 0, 0, 'پره اكلامپسي', 0, 'O14', 'Pre-eclampsia'),
   (802, 8, 0, 0, 'خونريزي پس از زايمان', 0, 'O72', 'Postpartum haemorrhage');
 

@@ -24,9 +24,9 @@ Public Class frmDeathCondition
                 Case 0
                     grdComboItem.Item(1, i).Value = "<نامشخص>"
                 Case 1
-                    grdComboItem.Item(1, i).Value = "زن"
-                Case 2
                     grdComboItem.Item(1, i).Value = "مرد"
+                Case 2
+                    grdComboItem.Item(1, i).Value = "زن"
                 Case 3
                     grdComboItem.Item(1, i).Value = "زن - مرد"
             End Select
@@ -156,7 +156,7 @@ Public Class frmDeathCondition
                         MsgBox("واحد هاي زمان وارد شده با يكديگر تناسب ندارند")
                         Exit Function
                     ElseIf grdComboItem.Item(3, i).Tag = grdComboItem.Item(5, i).Tag Then
-                        If grdComboItem.Item(2, i).Value >= grdComboItem.Item(4, i).Value Then
+                        If Val(grdComboItem.Item(2, i).Value) >= Val(grdComboItem.Item(4, i).Value) Then
                             MsgBox("سن هاي وارد شده با يكديگر تناسب ندارند")
                             Exit Function
                         End If

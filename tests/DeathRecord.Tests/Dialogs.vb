@@ -57,7 +57,9 @@ Public Class Dialogs
     End Function
 
     Private Shared Sub Click(ByVal f As Form, ByVal button As String)
-        Controls(f).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+        ' A dialog without that button is closed, so that a wrong answer fails the test instead of hanging it.
+        Dim target As Button = Controls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = button)
+        If target Is Nothing Then f.Close() Else target.PerformClick()
     End Sub
 
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
