@@ -37,9 +37,9 @@ Partial Public Class frmHistory
 					blnFindRepeat = 1
 				ElseIf chbLastName.CheckState = CheckState.Checked AndAlso grdDeath.Item("LastName", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("LastName") Then
 					blnFindRepeat = 1
-				ElseIf chbFatherFamily.CheckState = CheckState.Checked AndAlso grdDeath.Item("FatherFamily", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("FatherFamily") Then
+				ElseIf chbFatherFamily.CheckState = CheckState.Checked AndAlso Split(grdDeath.Item("FatherFamily", lngCountRepeat - 1).Value, " _ ")(0) <> dtrDataReaderRepeat.Item("FatherFamily") Then
 					blnFindRepeat = 1
-				ElseIf chbMotherFamily.CheckState = CheckState.Checked AndAlso grdDeath.Item("MotherFamily", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("MotherFamily") Then
+				ElseIf chbMotherFamily.CheckState = CheckState.Checked AndAlso Split(grdDeath.Item("MotherFamily", lngCountRepeat - 1).Value, " _ ")(0) <> dtrDataReaderRepeat.Item("MotherFamily") Then
 					blnFindRepeat = 1
 				ElseIf chbGender.CheckState = CheckState.Checked AndAlso grdDeath.Item("Gender", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("Gender") Then
 					blnFindRepeat = 1
@@ -48,6 +48,10 @@ Partial Public Class frmHistory
 				ElseIf chbIdentityCode.CheckState = CheckState.Checked AndAlso grdDeath.Item("IdentityCode", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("IdentityCode") Then
 					blnFindRepeat = 1
 				ElseIf chbNationalCode.CheckState = CheckState.Checked AndAlso grdDeath.Item("NationalCode", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("NationalCode") Then
+					blnFindRepeat = 1
+				ElseIf chbProvince.CheckState = CheckState.Checked AndAlso grdDeath.Item("University", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("University") Then
+					blnFindRepeat = 1
+				ElseIf chbCity.CheckState = CheckState.Checked AndAlso grdDeath.Item("HealthNetwork", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("HealthNetwork") Then
 					blnFindRepeat = 1
 				ElseIf chbProvinceIdentity.CheckState = CheckState.Checked AndAlso grdDeath.Item("ProvinceIdentity", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("ProvinceIdentity") Then
 					blnFindRepeat = 1
@@ -71,11 +75,11 @@ Partial Public Class frmHistory
 					blnFindRepeat = 1
 				ElseIf chbDeathPlace.CheckState = CheckState.Checked AndAlso grdDeath.Item("DeathPlaceType", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("DeathPlaceType") Then
 					blnFindRepeat = 1
-				ElseIf chbDeathCauseCode1.CheckState = CheckState.Checked AndAlso grdDeath.Item("DeathCauseCode1", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("DeathCauseCode1") Then
+				ElseIf chbDeathCauseCode1.CheckState = CheckState.Checked AndAlso grdDeath.Item("DeathCauseCode_1", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("DeathCauseCode1") Then
 					blnFindRepeat = 1
-				ElseIf chbDeathCauseICD1.CheckState = CheckState.Checked AndAlso grdDeath.Item("DeathCauseICD1", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("DeathCauseICD_1") Then
+				ElseIf chbDeathCauseICD1.CheckState = CheckState.Checked AndAlso grdDeath.Item("DeathCauseICD_1", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("DeathCauseICD_1") Then
 					blnFindRepeat = 1
-				ElseIf chbRegistererFamily.CheckState = CheckState.Checked AndAlso grdDeath.Item("RegistererFamily", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("RegistererFamily") Then
+				ElseIf chbRegistererFamily.CheckState = CheckState.Checked AndAlso Split(grdDeath.Item("RegistererName", lngCountRepeat - 1).Value, " _ ")(0) <> dtrDataReaderRepeat.Item("RegistererFamily") Then
 					blnFindRepeat = 1
 				ElseIf chbInstituteName.CheckState = CheckState.Checked AndAlso grdDeath.Item("InstituteName", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("InstituteName") Then
 					blnFindRepeat = 1
@@ -89,7 +93,7 @@ Partial Public Class frmHistory
 					blnFindRepeat = 1
 				ElseIf chbBurialAttesterCode.CheckState = CheckState.Checked AndAlso grdDeath.Item("BurialAttesterCode", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("BurialAttesterCode") Then
 					blnFindRepeat = 1
-				ElseIf chbBurialAttesterFamily.CheckState = CheckState.Checked AndAlso grdDeath.Item("BurialAttesterFamily", lngCountRepeat - 1).Value <> dtrDataReaderRepeat.Item("BurialAttesterFamily") Then
+				ElseIf chbBurialAttesterFamily.CheckState = CheckState.Checked AndAlso Split(grdDeath.Item("BurialAttesterName", lngCountRepeat - 1).Value, " _ ")(0) <> dtrDataReaderRepeat.Item("BurialAttesterFamily") Then
 					blnFindRepeat = 1
 				Else
 					blnFindRepeat = 2
@@ -102,8 +106,11 @@ Partial Public Class frmHistory
 						grdDeath.Rows.Add()
 						grdDeath.Rows(lngCountRepeat).Tag = 0
 					Else
+						' The row is reused for this record, so the last one's marks go.
 						lngCountRepeat = lngCountRepeat - 1
 						grdDeath.Rows(lngCountRepeat).Tag = 0
+						grdDeath.Rows(lngCountRepeat).DefaultCellStyle.BackColor = Color.Empty
+						grdDeath.Item("IsGarbage", lngCountRepeat).Value = Nothing
 					End If
 				End If
 			End If
@@ -153,7 +160,7 @@ Partial Public Class frmHistory
 			grdDeath.Item("DeathCause_M1", lngCountRepeat).Value = dtrDataReaderRepeat.Item("DeathCause_M1")
 			grdDeath.Item("DeathCause_M2", lngCountRepeat).Value = dtrDataReaderRepeat.Item("DeathCause_M2")
 			If dtrDataReaderRepeat.Item("IsGarbage_1") = 1 Then
-				grdDeath.Item("IsGarbage_1", lngCountRepeat).Value = "كد پوچ"
+				grdDeath.Item("IsGarbage", lngCountRepeat).Value = "كد پوچ"
 				grdDeath.Rows(lngCountRepeat).DefaultCellStyle.BackColor = Color.YellowGreen
 			End If
 			grdDeath.Item("DeathCauseDesc", lngCountRepeat).Value = dtrDataReaderRepeat.Item("DeathCauseDesc")

@@ -126,11 +126,12 @@ Partial Public Class frmHistory
         End If
         If lblHaveIdentity.Text <> "" Then
             ' For these list-backed criteria, Text only signals that a value was chosen. The value
-            ' written is the label's Tag, inserted as-is without quotes or escaping.
-            strResult &= "HaveIdentity = " & lblHaveIdentity.Tag & " AND "
+            ' written is the label's Tag, the item code, inserted as-is without quotes or escaping
+            ' and compared with the column that holds the code.
+            strResult &= "HaveIdentityCode = " & lblHaveIdentity.Tag & " AND "
         End If
         If lblDeathType.Text <> "" Then
-            strResult &= "DeathType = " & lblDeathType.Tag & " AND "
+            strResult &= "DeathTypeCode = " & lblDeathType.Tag & " AND "
         End If
         If lblFirstName.Text <> "" Then
             ' Name fields go through udfKBDFa before quote doubling and match as substrings (LIKE
@@ -148,10 +149,10 @@ Partial Public Class frmHistory
             strResult += "MotherFamily LIKE '%" + mduDataBase.udfKBDFa(lblMotherFamily.Text).Replace("'", "''") + "%' AND "
         End If
         If lblGender.Text <> "" Then
-            strResult &= "Gender = " & lblGender.Tag & " AND "
+            strResult &= "GenderCode = " & lblGender.Tag & " AND "
         End If
         If lblNationality.Text <> "" Then
-            strResult &= "Nationality = " & lblNationality.Tag & " AND "
+            strResult &= "NationalityCode = " & lblNationality.Tag & " AND "
         End If
         If lblRecordFrom.Text <> "" Then
             ' Date and age bounds are compared as quoted text. Each bound is optional on its own,
@@ -212,35 +213,35 @@ Partial Public Class frmHistory
             strResult += "CityDeath = '" + lblCityDeath.Text.Replace("'", "''") + "' AND "
         End If
         If lblLivePlace.Text <> "" Then
-            strResult &= "LivingType = " & lblLivePlace.Tag & " AND "
+            strResult &= "LivingTypeCode = " & lblLivePlace.Tag & " AND "
         End If
         If lblDeathPlace.Text <> "" Then
-            strResult &= "DeathPlaceType = " & lblDeathPlace.Tag & " AND "
+            strResult &= "DeathPlaceTypeCode = " & lblDeathPlace.Tag & " AND "
         End If
         If lblDeathCauseCode1.Text <> "" Then
             strResult += "DeathCauseCode1 = " + udfNumericLiteral(lblDeathCauseCode1.Text) + " AND "
         End If
         If lblDeathCauseICD1.Text <> "" Then
-            strResult += "DeathCauseICD1 = '" + lblDeathCauseICD1.Text.Replace("'", "''") + "' AND "
+            strResult += "tblDeathGroup_1.ICD_Code = '" + lblDeathCauseICD1.Text.Replace("'", "''") + "' AND "
         End If
         ' These checkboxes are three-state: Checked adds "= 1", Unchecked adds "= 0", and
         ' Indeterminate adds no condition.
         If chbGarbageCode1.CheckState = Windows.Forms.CheckState.Checked Then
-            strResult += "IsGarbage_1 = 1 AND "
+            strResult += "tblDeathGroup_1.IsGarbage = 1 AND "
         ElseIf chbGarbageCode1.CheckState = Windows.Forms.CheckState.Unchecked Then
-            strResult += "IsGarbage_1 = 0 AND "
+            strResult += "tblDeathGroup_1.IsGarbage = 0 AND "
         End If
         If lblRegistererType.Text <> "" Then
-            strResult &= "RegistererType = " & lblRegistererType.Tag & " AND "
+            strResult &= "RegistererTypeCode = " & lblRegistererType.Tag & " AND "
         End If
         If lblDiagnoseSource.Text <> "" Then
-            strResult &= "DiagnoseSource = " & lblDiagnoseSource.Tag & " AND "
+            strResult &= "DiagnoseSourceCode = " & lblDiagnoseSource.Tag & " AND "
         End If
         If lblRegistererFamily.Text <> "" Then
             strResult += "RegistererFamily = '" + mduDataBase.udfKBDFa(lblRegistererFamily.Text).Replace("'", "''") + "' AND "
         End If
         If lblRegistererCode.Text <> "" Then
-            strResult &= "RegistererCode = " & lblRegistererCode.Tag & " AND "
+            strResult &= "RegistererCode = " & lblRegistererCode.Text & " AND "
         End If
         If lblInstituteName.Text <> "" Then
             strResult += "InstituteName = '" + mduDataBase.udfKBDFa(lblInstituteName.Text).Replace("'", "''") + "' AND "
@@ -249,7 +250,7 @@ Partial Public Class frmHistory
             strResult += "BurialAttesterFamily = '" + mduDataBase.udfKBDFa(lblBurialAttesterFamily.Text).Replace("'", "''") + "' AND "
         End If
         If lblBurialAttesterCode.Text <> "" Then
-            strResult &= "BurialAttesterCode = " & lblBurialAttesterCode.Tag & " AND "
+            strResult &= "BurialAttesterCode = " & lblBurialAttesterCode.Text & " AND "
         End If
         ' The Control clause is always last when present and carries no trailing AND.
         If chbControl.CheckState = Windows.Forms.CheckState.Checked Then
@@ -377,7 +378,7 @@ Partial Public Class frmHistory
             strResult += "DeathCauseCode1, "
         End If
         If chbDeathCauseICD1.CheckState = Windows.Forms.CheckState.Checked Then
-            strResult += "DeathCauseICD1, "
+            strResult += "tblDeathGroup_1.ICD_Code, "
         End If
         If chbRegistererType.CheckState = Windows.Forms.CheckState.Checked Then
             strResult += "RegistererType, "

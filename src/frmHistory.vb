@@ -30,9 +30,10 @@ Partial Public Class frmHistory
         Call subLoadProvinceName()
         Call subLoadCityName()
 
-        ' This load runs after the one above. In search mode subSetDeathSQL clears the grid first,
-        ' so these rows are the ones the form ends up showing.
-        If chbControl.Visible = True Then
+        ' This load runs after the one above, except for the deleted records. In search mode
+        ' subSetDeathSQL clears the grid first, so these rows are the ones the form ends up showing.
+        If chbControl.CheckState = CheckState.Checked Then
+        ElseIf chbControl.Visible = True Then
             Call subLoadDeath("", "University, HealthNetwork, DeathCode DESC")
         Else
             Call subLoadDeath("Control = 0 ", "University, HealthNetwork, DeathCode DESC")
@@ -190,7 +191,7 @@ Partial Public Class frmHistory
                 ' Only the first cause's group is checked for the unclear-code flag. The other
                 ' four causes never colour the row.
                 If rdrReader!IsGarbage_1 = 1 Then
-                    .Item("IsGarbage_1", Count).Value = "كد پوچ"
+                    .Item("IsGarbage", Count).Value = "كد پوچ"
                     grdDeath.Rows.Item(Count).DefaultCellStyle.BackColor = Color.YellowGreen
                 End If
                 .Item("DeathCauseDesc", Count).Value = rdrReader!DeathCauseDesc

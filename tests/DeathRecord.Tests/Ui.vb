@@ -8,6 +8,11 @@ Public Module Ui
         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(field, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Clicks a control that has no PerformClick, such as a label.</summary>
+    Public Sub ClickOn(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Raises the control's KeyPress for the key, as typing it does.</summary>
     Public Sub PressKey(ByVal field As Control, ByVal key As Char)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(field, {New KeyPressEventArgs(key)})
