@@ -139,6 +139,7 @@ INSERT INTO tblDeathCondition VALUES
 
 -- A university is named as its province, a health network as its city (with the city's code).
 INSERT INTO tblHealthNetwork VALUES
+  ('<نامشخص>', 0, '<نامشخص>', 0, ''),
   ('اصفهان', 10, 'اصفهان', 1001, 'اصفهان'),
   ('اصفهان', 10, 'كاشان', 1002, 'اصفهان'),
   ('تهران', 23, 'تهران', 2301, 'تهران'),

@@ -61,8 +61,22 @@ Public Class frmMain
 
 #Region "My Subs:Menu Clicks"
 
+    ''' <summary>
+    ''' Saves a copy of the program's database file under the name the user picks.
+    ''' </summary>
     Private Sub mnuBackupMake_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBackupMake.Click
+        Dim FileDialogTMP As New SaveFileDialog
 
+        FileDialogTMP.Filter = "Access files (*.accdb)|*.accdb;*.mdb"
+        FileDialogTMP.RestoreDirectory = True
+
+        If FileDialogTMP.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Try
+                My.Computer.FileSystem.CopyFile(cnConnection.DataSource, FileDialogTMP.FileName, True)
+            Catch ex As Exception
+                MsgBox("تهيه فايل پشتيبان با مشكل مواجه شد")
+            End Try
+        End If
     End Sub
 
     Private Sub mnuReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuReport.Click
@@ -82,11 +96,14 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuIntroduction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuIntroduction.Click
-
+        MsgBox(Label3.Text & " " & Label1.Text & vbCr & Label4.Text & vbCr & Label2.Text & vbCr & Label6.Text)
     End Sub
 
     Private Sub mnuHelpStrip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpStrip.Click
-
+        MsgBox("1- محل نصب نرم افزار (دانشگاه، شهرستان و بيمارستان) را يك بار انتخاب و ثبت نماييد" & vbCr & _
+               "2- موارد مرگ و علل آن را در بخش 'ثبت موارد مرگ و علل آن' ثبت نماييد" & vbCr & _
+               "3- سوابق ثبت شده را در بخش 'مشاهده سوابق' جستجو نماييد" & vbCr & _
+               "4- فايل هاي گزارش را از منوي 'پشتيباني' تهيه نماييد")
     End Sub
 
     Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
@@ -610,7 +627,7 @@ Public Class frmMain
             Dim dbTMP As New OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; " & "Data Source = " & strFileName)
 
             ' Quotes in the path are doubled for the IN clause literal.
-            Dim strCopy As String = "INSERT INTO tblDeath IN '" & Replace(strFileName, "'", "''") & "' " & "SELECT * FROM tblDeath"
+            Dim strCopy As String = "INSERT INTO tblDeath SELECT * FROM tblDeath IN '" & Replace(strFileName, "'", "''") & "'"
             Dim cmdCommand As New OleDbCommand(strCopy, cnConnection)
 
             Try
@@ -658,7 +675,20 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuPassHospital_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPassHospital.Click
-
+        ' A district has to be chosen before its password can be asked for.
+        If cmbHealthNetwork.SelectedIndex > 0 Then
+            If udfPassHospital() = True Then
+                Dim fmrTmp As New frmPassword
+                fmrTmp.lblUniversityName.Text = CStr(cmbHealthNetwork.SelectedItem)
+                fmrTmp.lblUniversityName.Tag = "tblHospital"
+                fmrTmp.Activate()
+                fmrTmp.ShowDialog()
+            Else
+                Exit Sub
+            End If
+        Else
+            MsgBox("براي ورود به اين بخش بايد ابتدا نام شهرستان انتخاب شود")
+        End If
     End Sub
 #End Region
 End Class

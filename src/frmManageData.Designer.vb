@@ -65,7 +65,7 @@ Partial Class frmManageData
         '
         Me.nudYear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.nudYear.Location = New System.Drawing.Point(362, 92)
-        Me.nudYear.Maximum = New Decimal(New Integer() {1399, 0, 0, 0})
+        Me.nudYear.Maximum = New Decimal(New Integer() {1500, 0, 0, 0})
         Me.nudYear.Minimum = New Decimal(New Integer() {1380, 0, 0, 0})
         Me.nudYear.Name = "nudYear"
         Me.nudYear.Size = New System.Drawing.Size(67, 21)

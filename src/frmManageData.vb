@@ -178,7 +178,9 @@ Public Class frmManageData
         ' File Copy 
         ' ----------------------------------------------------------
         Try
-            My.Computer.FileSystem.CopyFile(lblPath.Text, "dbDeathRecord_Temp.mdb", FileIO.UIOption.OnlyErrorDialogs)
+            ' Mono's Visual Basic runtime takes the UIOption overload for a folder copy, so the plain
+            ' overload is used; a temp file left by an earlier run is overwritten.
+            My.Computer.FileSystem.CopyFile(lblPath.Text, "dbDeathRecord_Temp.mdb", True)
         Catch ex As Exception
             MessageBox.Show("باز كردن فايل با مشكل مواجه شد." & Chr(13) & "Original error: " & ex.Message)
             Exit Sub
@@ -305,30 +307,46 @@ Public Class frmManageData
         mduDataBase.cnConnection.Open()
         dsOriginal = New DataSet
         daAdapter.Fill(dsOriginal, "tblDeath")
-        dsOriginal.Merge(dsTemp, True, MissingSchemaAction.AddWithKey)
-        dsOriginal.AcceptChanges()
         mduDataBase.cnConnection.Close()
 
-        cmCommand = New OleDbCommand()
+        ' ------------------------------
+        ' The file's columns that tblDeath has, each value a parameter
+        ' ------------------------------
+        Dim lstColumns As New List(Of String)
+        For Each dcColumn As DataColumn In dsTemp.Tables("tblDeath").Columns
+            If dsOriginal.Tables("tblDeath").Columns.Contains(dcColumn.ColumnName) Then lstColumns.Add(dcColumn.ColumnName)
+        Next
+        stSQL = "INSERT INTO tblDeath (" & String.Join(", ", lstColumns) & ") VALUES (" & String.Join(", ", lstColumns.ConvertAll(Function(c) "?")) & ")"
 
+        Dim blnDone As Boolean = True
         stCityName = lsbCity.SelectedItem
         mduDataBase.cnConnection.Open()
         For Each drTemp In dsTemp.Tables("tblDeath").Rows
-            If drTemp.Item("Control") = 0 AndAlso stCityName = drTemp.Item("City") Then
-                If drTemp.Item("FatherName").ToString = Nothing Then
-                    stSQL = drTemp.Item("FatherName")
-                End If
-                ' ------------------------------
-                ' Create an ADO.NET Connection and Command
-                ' ------------------------------
+            If drTemp.Item("Control") = 0 AndAlso stCityName = drTemp.Item("City") AndAlso drTemp.Item("RecordDate") Like nudYear.Value & "/*" Then
                 cmCommand = New OleDbCommand(stSQL, mduDataBase.cnConnection)
+                For Each stColumn As String In lstColumns
+                    cmCommand.Parameters.AddWithValue("?", drTemp.Item(stColumn))
+                Next
                 Try
                     cmCommand.ExecuteNonQuery()
                 Catch ex As Exception
+                    blnDone = False
+                    Exit For
                 End Try
             End If
         Next drTemp
         mduDataBase.cnConnection.Close()
+
+        If blnDone Then
+            mduDataBase.udfSQLCommand("DELETE FROM tblDeath WHERE Control = 9 ", mduDataBase.cnConnection)
+            MsgBox("انتقال داده با موفقيت انجام شد")
+        Else
+            MsgBox("انتقال داده با مشكل مواجه شد")
+            mduDataBase.udfSQLScalar("UPDATE tblDeath SET Control = '0' " & _
+                    "WHERE Control = 9 AND " & _
+                    "City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                    "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
+        End If
 
         ' ----------------------------------------------------------
         ' File Delete

@@ -2,7 +2,9 @@ Imports System.Data.OleDb
 Public Class frmPassword
 
     Private Sub frmPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If lblUniversityName.Text = "_ستاد وزارت بهداشت" And intmduUserType = 1 Then
+        If lblUniversityName.Tag = "tblHospital" Then
+            Call subLoadPassHospital()
+        ElseIf lblUniversityName.Text = "_ستاد وزارت بهداشت" And intmduUserType = 1 Then
             Call subLoadPassProvince()
         ElseIf lblUniversityName.Text <> "" Then
             Call subLoadPassCity()
@@ -44,6 +46,19 @@ Public Class frmPassword
             grdPassList.Item(1, intRowNumber).Value = (((intmduPasswordScore + redReader("Code") + 1) * 110) - intmduPasswordScore) - Len(grdPassList.Item(0, intRowNumber).Value)
             grdPassList.Item(1, intRowNumber).Value = udfSetPass(redReader("Code"), redReader("City"))
             intRowNumber = intRowNumber + 1
+        End While
+        redReader.Close()
+        cnConnection.Close()
+    End Sub
+    ' The hospitals of the district named in lblUniversityName.
+    Private Sub subLoadPassHospital()
+        Dim cmmCommand As New OleDbCommand("SELECT Hospital, HospitalCode FROM tblHospital WHERE HealthNetwork = ? ORDER BY Hospital", cnConnection)
+        Dim redReader As OleDbDataReader
+        cmmCommand.Parameters.AddWithValue("@HealthNetwork", lblUniversityName.Text)
+        cnConnection.Open()
+        redReader = cmmCommand.ExecuteReader
+        While redReader.Read
+            grdPassList.Rows.Add(redReader("Hospital"), udfSetPass(redReader("HospitalCode"), redReader("Hospital")))
         End While
         redReader.Close()
         cnConnection.Close()

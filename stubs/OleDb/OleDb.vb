@@ -26,6 +26,13 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
+        ''' <summary>The database file that "Data Source = X" names.</summary>
+        Public ReadOnly Property DataSource() As String
+            Get
+                Return Regex.Match(strConnectionString, "Data Source\s*=\s*([^;]+)", RegexOptions.IgnoreCase).Groups(1).Value.Trim
+            End Get
+        End Property
+
         Friend ReadOnly Property IsOpen() As Boolean
             Get
                 Return cnSqlite IsNot Nothing
@@ -34,7 +41,7 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Open()
             If IsOpen Then Throw New InvalidOperationException("The connection is already open.")
-            Dim strFile As String = Regex.Match(strConnectionString, "Data Source\s*=\s*([^;]+)", RegexOptions.IgnoreCase).Groups(1).Value.Trim
+            Dim strFile As String = DataSource
             If Not IO.File.Exists(strFile) Then Throw New IO.FileNotFoundException("Could not find file '" & strFile & "'.")
             cnSqlite = New SqliteConnection("Data Source=" & strFile & ";Version=3")
             cnSqlite.Open()

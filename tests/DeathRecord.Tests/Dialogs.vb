@@ -38,16 +38,17 @@ Public Class Dialogs
         Return Me
     End Function
 
-    ''' <summary>Answers the next file or folder dialog with this path.</summary>
+    ''' <summary>Answers the next file dialog by typing the path as its file name, or a folder dialog by choosing the folder.</summary>
     Public Function Path(ByVal fileName As String) As Dialogs
         answers.Enqueue(Sub(f)
-                            Dim owner As Object = f.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
+                            Dim owner As Object = f.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
                             If TypeOf owner Is FolderBrowserDialog Then
                                 DirectCast(owner, FolderBrowserDialog).SelectedPath = fileName
-                            ElseIf TypeOf owner Is FileDialog Then
-                                DirectCast(owner, FileDialog).FileName = fileName
+                                f.DialogResult = DialogResult.OK
+                            Else
+                                Controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                Controls(f).OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
                             End If
-                            f.DialogResult = DialogResult.OK
                         End Sub)
         Return Me
     End Function

@@ -25,8 +25,183 @@ Public Class MainFormTests
                 Assert.StartsWith("14", frm.lblDate.Text)
                 Assert.Equal({"دانشگاه", "مركز شهرستان", "بيمارستان"}, frm.cmbLevel.Items.Cast(Of String).ToArray)
                 Assert.True(frm.cmbLevel.Visible)
-                Assert.Equal({"اصفهان", "تهران", "_ستاد وزارت بهداشت"}, frm.cmbUniversity.Items.Cast(Of String).ToArray)
+                Assert.Equal({"<نامشخص>", "اصفهان", "تهران", "_ستاد وزارت بهداشت"}, frm.cmbUniversity.Items.Cast(Of String).ToArray)
             End Using
+        End Using
+    End Sub
+
+    Private Function Region() As Object()
+        Return db.Rows("SELECT * FROM tblRegion").Single.Values.ToArray
+    End Function
+
+    <Fact>
+    Public Sub RegionIsStoredAndReloadedFixed()
+        Using dlg As New Dialogs
+            Using frm As frmMain = StartMain(dlg)
+                frm.cmbLevel.SelectedItem = "مركز شهرستان"
+                dlg.Reply("OK")
+                frm.cmbUniversity.SelectedItem = "<نامشخص>"
+                Assert.Equal("مقدار انتخاب شده صحيح نمي باشد", dlg.Messages.Last)
+                Assert.Equal(-1, frm.cmbUniversity.SelectedIndex)
+                frm.cmbUniversity.SelectedItem = "تهران"
+                dlg.Reply("Yes")
+                frm.cmbHealthNetwork.SelectedItem = "ري"
+            End Using
+            Assert.Equal(New Object() {"تهران", "ري", ""}, Region())
+            Using frm As frmMain = StartMain(dlg)
+                Assert.False(frm.cmbUniversity.Enabled)
+                Assert.Equal({"تهران", "ري"}, {frm.cmbUniversity.SelectedItem, frm.cmbHealthNetwork.SelectedItem})
+                Assert.False(frm.cmbLevel.Visible)
+                dlg.Use(Of frmDeathRecord)(Sub(f) f.Close())
+                frm.btnDeathRecord.PerformClick()
+                Assert.Equal(0, dlg.Unanswered)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HospitalRegionIsStored()
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            frm.cmbLevel.SelectedItem = "بيمارستان"
+            frm.cmbUniversity.SelectedItem = "تهران"
+            frm.cmbHealthNetwork.SelectedItem = "ري"
+            dlg.Reply("Yes")
+            frm.cmbHospital.SelectedItem = "بيمارستان هفت تير"
+            Assert.False(frm.cmbHospital.Enabled)
+        End Using
+        Assert.Equal(New Object() {"تهران", "ري", "بيمارستان هفت تير"}, Region())
+    End Sub
+
+    ''' <summary>Opens a password list from the menu item, answering its question; returns each name with its password.</summary>
+    Private Shared Function PasswordList(ByVal dlg As Dialogs, ByVal item As ToolStripMenuItem, ByVal answer As String) As Dictionary(Of String, String)
+        Dim list As New Dictionary(Of String, String)
+        dlg.Type(answer).Use(Of frmPassword)(Sub(f)
+                                                 For Each row As DataGridViewRow In f.grdPassList.Rows
+                                                     list(CStr(row.Cells(0).Value)) = CStr(row.Cells(1).Value)
+                                                 Next
+                                                 f.Close()
+                                             End Sub)
+        item.PerformClick()
+        Return list
+    End Function
+
+    <Fact>
+    Public Sub PasswordListsShowThePasswordsTheChecksAccept()
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            frm.cmbUniversity.SelectedItem = "_ستاد وزارت بهداشت"
+            Dim universities As Dictionary(Of String, String) = PasswordList(dlg, frm.mnuPassUniversity, "123123")
+            Assert.Equal({"<نامشخص>", "اصفهان", "تهران"}, universities.Keys.ToArray)
+            Assert.Equal(CStr(udfSetPass(23, "تهران")), universities("تهران"))
+
+            frm.cmbUniversity.SelectedItem = "تهران"
+            Dim districts As Dictionary(Of String, String) = PasswordList(dlg, frm.mnuPassHealthNetwork, universities("تهران"))
+            Assert.Equal({"تهران", "ري", "شميرانات"}, districts.Keys.ToArray)
+
+            frm.cmbHealthNetwork.SelectedItem = "ري"
+            Dim hospitals As Dictionary(Of String, String) = PasswordList(dlg, frm.mnuPassHospital, districts("ري"))
+            Assert.Equal({"بيمارستان هفت تير"}, hospitals.Keys.ToArray)
+            Assert.Equal(CStr(udfSetPass(230201, "بيمارستان هفت تير")), hospitals("بيمارستان هفت تير"))
+            Assert.Equal(0, dlg.Unanswered)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordAndWrongAccessCodeAreRefused()
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            frm.cmbUniversity.SelectedItem = "_ستاد وزارت بهداشت"
+            dlg.Type("123").Reply("OK")
+            frm.mnuPassUniversity.PerformClick()
+            Assert.Equal("كد وارد شده صحيح نمي باشد", dlg.Messages.Last)
+            frm.cmbUniversity.SelectedItem = "تهران"
+            dlg.Type("1").Reply("OK")
+            frm.mnuPassHealthNetwork.PerformClick()
+            frm.cmbHealthNetwork.SelectedItem = "ري"
+            dlg.Type("1").Reply("OK")
+            frm.mnuPassHospital.PerformClick()
+            Assert.Equal(2, dlg.Messages.Where(Function(m) m = "رمز وارد شده صحيح نمي باشد").Count)
+            Assert.DoesNotContain(dlg.Messages, Function(m) m = "فرم مشاهده رمز ورود")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BackupIsACopyThatOpensAsADatabase()
+        db.AddDeath()
+        Dim backup As String = IO.Path.Combine(db.Folder, "backup.mdb")
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            dlg.Path(backup)
+            frm.mnuBackupMake.PerformClick()
+        End Using
+        Assert.Equal(1L, TestDb.RowsIn(backup, "SELECT Count(*) AS n FROM tblDeath").Single()("n"))
+    End Sub
+
+    <Fact>
+    Public Sub ReceivingADistrictsFileAddsItsRecords()
+        Dim district As String = TestDb.Create(IO.Path.Combine(db.Folder, "district.mdb"))
+        TestDb.ExecuteIn(district, "INSERT INTO tblDeath (DeathCode, FirstName) VALUES ('d1', 'زهرا'), ('d2', 'مريم')")
+        db.AddDeath()
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            dlg.Path(district)
+            frm.mnuRestoreHealthNetwork.PerformClick()
+        End Using
+        Assert.Equal(3L, db.Scalar("SELECT Count(*) FROM tblDeath"))
+        Assert.Equal("مريم", db.Scalar("SELECT FirstName FROM tblDeath WHERE DeathCode = 'd2'"))
+        Assert.Equal(2L, TestDb.RowsIn(district, "SELECT Count(*) AS n FROM tblDeath").Single()("n"))
+    End Sub
+
+    ''' <summary>
+    ''' Runs the data transfer of frmManageData (the "تهيه فايل گزارش" button) from the file for Rey,
+    ''' this year. Here Rey has one record of this year and one of an earlier year, Kashan one.
+    ''' </summary>
+    Private Sub Transfer(ByVal file As String)
+        Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
+        db.AddDeath("DeathCode", "old", "City", "ري", "RecordDate", year & "/01/01")
+        db.AddDeath("DeathCode", "earlier", "City", "ري", "RecordDate", "1400/01/01")
+        db.AddDeath("DeathCode", "kashan", "City", "كاشان", "RecordDate", year & "/01/01")
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            dlg.Use(Of frmManageData)(Sub(f)
+                                          dlg.Path(file)
+                                          f.btnPath.PerformClick()
+                                          Assert.Contains("ري", f.lsbCity.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                          f.lsbCity.SelectedItem = "ري"
+                                          dlg.Reply("Yes").Reply("OK")
+                                          f.btnDataTransfer.PerformClick()
+                                          f.Close()
+                                      End Sub)
+            frm.btnReport.PerformClick()
+            Assert.Equal("انتقال داده با موفقيت انجام شد", dlg.Messages.Last)
+        End Using
+        Assert.Equal({"earlier", "kashan", "new1", "new2"}, db.Rows("SELECT DeathCode FROM tblDeath ORDER BY DeathCode").Select(Function(r) CStr(r("DeathCode"))).ToArray)
+        Assert.Equal("زهرا", db.Scalar("SELECT FirstName FROM tblDeath WHERE DeathCode = 'new1'"))
+    End Sub
+
+    <Fact>
+    Public Sub AccessTransferReplacesTheDistrictsRecordsOfTheYear()
+        Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
+        Dim file As String = TestDb.Create(IO.Path.Combine(db.Folder, "transfer.mdb"))
+        TestDb.ExecuteIn(file, "INSERT INTO tblDeath (DeathCode, FirstName, City, RecordDate, Control) VALUES " &
+                         "('new1', 'زهرا', 'ري', ?, 0), ('new2', 'مريم', 'ري', ?, 0), ('other', 'سارا', 'ري', '1399/01/01', 0)", year & "/02/02", year & "/03/03")
+        Transfer(file)
+    End Sub
+
+    <Fact>
+    Public Sub XmlTransferReplacesTheDistrictsRecordsOfTheYear()
+        Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
+        Dim file As String = IO.Path.Combine(db.Folder, "transfer.xml")
+        Dim row As String = "<tblDeath><DeathCode>{0}</DeathCode><FirstName>{1}</FirstName><FatherName/><City>ري</City><RecordDate>{2}</RecordDate><Control>0</Control></tblDeath>"
+        IO.File.WriteAllText(file, "<DeathRecord>" & String.Format(row, "new1", "زهرا", year & "/02/02") & String.Format(row, "new2", "مريم", year & "/03/03") &
+                             String.Format(row, "other", "سارا", "1399/01/01") & "</DeathRecord>")
+        Transfer(file)
+    End Sub
+
+    <Fact>
+    Public Sub HelpShowsTheIntroductionAndTheUse()
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            dlg.Reply("OK").Reply("OK")
+            frm.mnuIntroduction.PerformClick()
+            Assert.Contains("سيستم ثبت علل مرگ", dlg.Messages.Last)
+            Assert.Contains("نسخه 900106", dlg.Messages.Last)
+            frm.mnuHelpStrip.PerformClick()
+            Assert.Contains("مشاهده سوابق", dlg.Messages.Last)
         End Using
     End Sub
 

@@ -41,7 +41,11 @@ Public Class TestDb
     End Function
 
     Public Sub Execute(ByVal sql As String, ParamArray values() As Object)
-        Run(File, Sub(cn) Command(cn, sql, values).ExecuteNonQuery())
+        ExecuteIn(File, sql, values)
+    End Sub
+
+    Public Shared Sub ExecuteIn(ByVal fileName As String, ByVal sql As String, ParamArray values() As Object)
+        Run(fileName, Sub(cn) Command(cn, sql, values).ExecuteNonQuery())
     End Sub
 
     ''' <summary>The rows of a query in the given file (this database when none is named), each as name → value.</summary>
