@@ -9,7 +9,7 @@ Public Class DataBaseTests
     Public Sub HelpersReportAConnectionLeftOpenAndAStatementWithoutRows()
         ' An UPDATE has no row to give back: frmManageData runs its marks through udfSQLScalar.
         db.AddDeath("City", "ري")
-        Assert.Equal("", udfSQLScalar("UPDATE tblDeath SET Control = '9' WHERE City = 'ري'", cnConnection))
+        Assert.Null(udfSQLScalar("UPDATE tblDeath SET Control = '9' WHERE City = 'ري'", cnConnection))
         Assert.Equal(9L, db.Scalar("SELECT Control FROM tblDeath"))
         ' A connection left open makes the next Open fail, which udfSQLCommand reports and mends.
         cnConnection.Open()
