@@ -205,4 +205,17 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BaseDataShowsTheHealthNetworks()
+        Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
+            Dim networks As String() = Nothing
+            dlg.Use(Of frmBaseDataInfo)(Sub(f)
+                                            networks = f.grdHealthNetwork.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("HealthNetwork").Value)).ToArray
+                                            f.Close()
+                                        End Sub)
+            frm.mnuBaseInfo.PerformClick()
+            Assert.Equal({"<نامشخص>", "اصفهان", "كاشان", "تهران", "ري", "شميرانات"}, networks)
+        End Using
+    End Sub
+
 End Class
