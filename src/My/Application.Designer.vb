@@ -1,14 +1,7 @@
-Option Strict On
-Option Explicit On
-
-
 Namespace My
 
-    'NOTE: This file is auto-generated; do not modify it directly.  To make changes,
-    ' or if you encounter build errors in this file, go to the Project Designer
-    ' (go to Project Properties or double-click the My Project node in
-    ' Solution Explorer), and make changes on the Application tab.
-    '
+    ' The program's start: the compiler's My template supplies Main, which runs this application
+    ' with frmMain as its main form.
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
