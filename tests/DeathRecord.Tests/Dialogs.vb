@@ -64,14 +64,12 @@ Public Class Dialogs
     End Sub
 
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
-        ' The program leaves the dialogs it showed to the finalizer, where Mono lays out their
-        ' owner, which may be gone by then; they are disposed here once closed.
-        For Each closed As Form In seen.Where(Function(f) Not f.Visible AndAlso Not f.IsDisposed).ToList
-            closed.Dispose()
-        Next
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If top Is Nothing OrElse seen.Contains(top) Then Exit Sub
         seen.Add(top)
+        ' The program leaves the dialogs it showed to the finalizer, where Mono lays out their
+        ' owner, which may be gone by then; so the owner lets go of each dialog as it closes.
+        AddHandler top.FormClosed, Sub(closed, args) DirectCast(closed, Form).Owner = Nothing
         Dim text As FieldInfo = top.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Messages.Add(If(text IsNot Nothing, CStr(text.GetValue(top)), top.Text))
         Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue, Sub(f) f.Close())
