@@ -79,6 +79,8 @@ Public Class ReportTests
         Assert.Equal(CStr(held.Attribute("PatientUID")), "ehr1.behdasht.gov.ir::" & CStr(row("DeathCode")))
         Assert.Equal(CStr(held.Attribute("CompositionUID")), "ehr1.behdasht.gov.ir::" & CStr(row("CompositionUID")))
         Assert.Equal("123456789", CStr(held.Attribute("Serial")))
+        Assert.Contains("Acute myocardial infarction", held.ToString)
+        Assert.Contains("I21", held.ToString)
         Assert.NotEqual(code, row("DeathCode"))
     End Sub
 
