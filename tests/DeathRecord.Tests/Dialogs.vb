@@ -68,8 +68,12 @@ Public Class Dialogs
         If top Is Nothing OrElse seen.Contains(top) Then Exit Sub
         seen.Add(top)
         ' The program leaves the dialogs it showed to the finalizer, where Mono lays out their
-        ' owner, which may be gone by then; so the owner lets go of each dialog as it closes.
-        AddHandler top.FormClosed, Sub(closed, args) DirectCast(closed, Form).Owner = Nothing
+        ' owner, which may be gone by then; so the owner lets go of each dialog as it closes. A
+        ' dialog shown again is answered again.
+        AddHandler top.FormClosed, Sub(closed, args)
+                                       seen.Remove(DirectCast(closed, Form))
+                                       DirectCast(closed, Form).Owner = Nothing
+                                   End Sub
         Dim text As FieldInfo = top.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Messages.Add(If(text IsNot Nothing, CStr(text.GetValue(top)), top.Text))
         Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue, Sub(f) f.Close())
