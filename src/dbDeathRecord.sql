@@ -1,8 +1,10 @@
 -- Schema and seed rows of dbDeathRecord.mdb, in their plainest working form. The build makes the
 -- database beside the exe from this file with sqlite3 when none is there.
 
+-- DeathCode is not unique here: a data transfer adds a district's records before it deletes the
+-- ones they replace; the program keeps the codes unique itself.
 CREATE TABLE tblDeath (
-  DeathCode TEXT PRIMARY KEY,
+  DeathCode TEXT,
   SerialCode TEXT DEFAULT '',
   University TEXT DEFAULT '',
   UniversityCode TEXT DEFAULT '',

@@ -136,6 +136,8 @@ Partial Public Class frmDeathRecord
     Private Sub subAgeToBirthDate()
         ' Uses 365.24219 days a year and 30.42 days a month, not the constants in subCalcAge.
         pnlAge.Tag = nudAgeYear.Value * 365.24219 + nudAgeMounth.Value * 30.42 + nudAgeDay.Value
+        ' The typed age is the age text too, in the yyy/mm/dd form of subCalcAge.
+        pnlAge.Text = Format(nudAgeYear.Value, "000") & "/" & Format(nudAgeMounth.Value, "00") & "/" & Format(nudAgeDay.Value, "00")
         nudFromDateUpDown.Tag = udfDateEng(txtFromDate.Text)
         txtFromDate.Tag = nudFromDateUpDown.Tag
         nudFromDateUpDown.Value = 0

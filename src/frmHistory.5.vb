@@ -173,6 +173,10 @@ Partial Public Class frmHistory
         lblInstituteName.Text = ""
         lblBurialAttesterFamily.Text = ""
         lblBurialAttesterCode.Text = ""
+        ' The shared editors are emptied too: the next criterion's click moves them, and their
+        ' Move handlers would write the last text back into the cleared label.
+        txtInputText.Text = ""
+        cmbComboItem.SelectedIndex = -1
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click

@@ -117,9 +117,9 @@ Public Class frmManageData
         ' ------------------------------
         ' Select City Name 
         ' ------------------------------
-        stSQL = "SELECT DISTINCT City " & _
+        stSQL = "SELECT DISTINCT HealthNetwork " & _
            "FROM tblDeath " & _
-           "ORDER BY City"
+           "ORDER BY HealthNetwork"
         ' ------------------------------
         ' Create an ADO.NET Connection and Command
         ' ------------------------------
@@ -136,7 +136,7 @@ Public Class frmManageData
         ' Read Data
         '----------------------
         While drReader.Read()
-            lsbCity.Items.Add(drReader.Item("City"))
+            lsbCity.Items.Add(drReader.Item("HealthNetwork"))
         End While
         '----------------------
         ' Close 
@@ -156,7 +156,7 @@ Public Class frmManageData
         '-----------------------------------------------------------------------------------------
         intCount = mduDataBase.udfSQLScalar( _
             "SELECT Count(DeathCode) From tblDeath " & _
-                     "WHERE City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                     "WHERE HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
                      "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
         ' ----------------------------------------------------------
         ' Clear old Records
@@ -187,20 +187,24 @@ Public Class frmManageData
         End Try
 
         mduDataBase.udfSQLScalar("UPDATE tblDeath SET Control = '9' " & _
-                    "WHERE City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                    "WHERE HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
                     "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
 
         ' ----------------------------------------------------------
         ' APPEND Query 
         ' ----------------------------------------------------------
-        stScript = "DeathCode, SerialCode, DeathYear, Province, City, RecordDate, HaveIdentity, " & _
-                    "DeathType, FirstName, LastName, Gender, Nationality, IdentityCode, " & _
-                    "NationalCode, ProvinceIdentity, CityIdentity, BirthDate, DeathDate, " & _
-                    "AgeInDate, AgeInDay, ProvinceLive, CityLive, LivingType, " & _
-                    "PostalCode, HomeTel, ProvinceDeath, CityDeath, DeathPlaceType, " & _
-                    "DeathCauseCode, DeathCauseICD, DeathCauseDesc, " & _
-                    "RegistererName, InstituteName, DiagnoseSource, RegistererType, " & _
-                    "RegistererCode, RegisterDate, BurialAttesterName, BurialAttesterCode"
+        ' The columns the record form writes (frmDeathRecord.3.vb)
+        stScript = "DeathCode, SerialCode, University, UniversityCode, HealthNetwork, HealthNetworkCode, RecordDate, " & _
+                    "HaveIdentity, HaveIdentityCode, DeathType, DeathTypeCode, FirstName, LastName, " & _
+                    "FatherName, FatherFamily, MotherName, MotherFamily, Gender, GenderCode, " & _
+                    "Nationality, NationalityCode, IdentityCode, NationalCode, ProvinceIdentity, ProvinceIdentityCode, " & _
+                    "CityIdentity, CityIdentityCode, BirthDate, BirthDateAcuracy, DeathDate, AgeInDate, AgeInDay, " & _
+                    "ProvinceLive, ProvinceLiveCode, CityLive, CityLiveCode, DistrictLive, DistrictLiveCode, " & _
+                    "TownLive, TownLiveCode, RuralAreaLive, RuralAreaLiveCode, VillageLive, VillageLiveCode, LivingType, LivingTypeCode, " & _
+                    "PostalCode, HomeTel, ProvinceDeath, ProvinceDeathCode, CityDeath, CityDeathCode, " & _
+                    "DeathPlaceType, DeathPlaceTypeCode, DeathCauseCode1, DeathCauseCode2, DeathCauseCode3, DeathCauseCodeM1, DeathCauseCodeM2, DeathCauseDesc, " & _
+                    "RegistererName, RegistererFamily, InstituteName, DiagnoseSource, DiagnoseSourceCode, " & _
+                    "RegistererType, RegistererTypeCode, RegistererCode, RegisterDate, BurialAttesterName, BurialAttesterFamily, BurialAttesterCode, ChangeFlag, Control, CompositionUID"
 
         If mduDataBase.udfSQLCommand("INSERT INTO tblDeath (" & _
                                     stScript & " ) " & _
@@ -208,13 +212,13 @@ Public Class frmManageData
                         stScript & " " & _
                         "FROM tblDeath IN dbDeathRecord_Temp.mdb " & _
                         "WHERE Control = 0 AND " & _
-                        "City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                        "HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
                         "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection) = False _
                         Then
             MsgBox("انتقال داده با مشكل مواجه شد")
             mduDataBase.udfSQLScalar("UPDATE tblDeath SET Control = '0' " & _
                     "WHERE Control = 9 AND " & _
-                    "City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                    "HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
                     "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
         Else
             mduDataBase.udfSQLCommand("DELETE FROM tblDeath WHERE Control = 9 ", mduDataBase.cnConnection)
@@ -247,9 +251,9 @@ Public Class frmManageData
 
         stCityName = ""
         For Each drTemp In dsTemp.Tables("tblDeath").Rows
-            If drTemp.Item("Control") = 0 AndAlso stCityName <> drTemp.Item("City") Then
-                lsbCity.Items.Add(drTemp.Item("City"))
-                stCityName = drTemp.Item("City")
+            If drTemp.Item("Control") = 0 AndAlso stCityName <> drTemp.Item("HealthNetwork") Then
+                lsbCity.Items.Add(drTemp.Item("HealthNetwork"))
+                stCityName = drTemp.Item("HealthNetwork")
             End If
         Next drTemp
 
@@ -270,7 +274,7 @@ Public Class frmManageData
 
         intCount = mduDataBase.udfSQLScalar( _
             "SELECT Count(DeathCode) From tblDeath " & _
-            "WHERE City = '" & udfSQLText(lsbCity.Items(lsbCity.SelectedIndex)) & "' AND RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
+            "WHERE HealthNetwork = '" & udfSQLText(lsbCity.Items(lsbCity.SelectedIndex)) & "' AND RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
 
         If intCount <> 0 Then
             If MsgBox("شما در حال جايگزيني اطلاعات سال " & nudYear.Value & " شهرستان ' " & _
@@ -296,11 +300,11 @@ Public Class frmManageData
         End Try
 
         mduDataBase.udfSQLScalar("UPDATE tblDeath SET Control = '9' " & _
-                                "WHERE City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                                "WHERE HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
                                 "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
 
         stSQL = "SELECT * From tblDeath " & _
-                     "WHERE City = '" & udfSQLText(lsbCity.Items(lsbCity.SelectedIndex)) & "' AND " & _
+                     "WHERE HealthNetwork = '" & udfSQLText(lsbCity.Items(lsbCity.SelectedIndex)) & "' AND " & _
                      "RecordDate LIKE '" & nudYear.Value & "/%'"
 
         daAdapter = New OleDbDataAdapter(stSQL, mduDataBase.cnConnection)
@@ -322,7 +326,7 @@ Public Class frmManageData
         stCityName = lsbCity.SelectedItem
         mduDataBase.cnConnection.Open()
         For Each drTemp In dsTemp.Tables("tblDeath").Rows
-            If drTemp.Item("Control") = 0 AndAlso stCityName = drTemp.Item("City") AndAlso drTemp.Item("RecordDate") Like nudYear.Value & "/*" Then
+            If drTemp.Item("Control") = 0 AndAlso stCityName = drTemp.Item("HealthNetwork") AndAlso drTemp.Item("RecordDate") Like nudYear.Value & "/*" Then
                 cmCommand = New OleDbCommand(stSQL, mduDataBase.cnConnection)
                 For Each stColumn As String In lstColumns
                     cmCommand.Parameters.AddWithValue("?", drTemp.Item(stColumn))
@@ -344,7 +348,7 @@ Public Class frmManageData
             MsgBox("انتقال داده با مشكل مواجه شد")
             mduDataBase.udfSQLScalar("UPDATE tblDeath SET Control = '0' " & _
                     "WHERE Control = 9 AND " & _
-                    "City = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
+                    "HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _
                     "RecordDate LIKE '" & nudYear.Value & "/%'", mduDataBase.cnConnection)
         End If
 

@@ -53,8 +53,8 @@ Public Class frmReport
         ' rows and columns to whatever the previous report left.
         dsDeathRecord.Tables.Clear() : Dim da As System.Data.OleDb.OleDbDataAdapter
 
-        Dim myFileAddress As String = "DeathReportInfoPath_" & cmbReportYear.SelectedItem & " _ " & lblUniversityName.Tag & " _ " & lblHealthNetworkName.Tag & ".xml"
-        ' A "/" from the year or tag text would be read as a folder separator, so it is replaced
+        Dim myFileAddress As String = "DeathReportInfoPath_" & cmbReportYear.SelectedItem & " _ " & lblUniversityName.Text & " _ " & lblHealthNetworkName.Text & ".xml"
+        ' A "/" from the year or the region names would be read as a folder separator, so it is replaced
         ' with "-".
         myFileAddress = Replace(myFileAddress, "/", "-")
 
@@ -165,7 +165,7 @@ Public Class frmReport
         Dim strSQLReport As String = ""
         dsDeathRecord.Tables.Clear() : Dim da As System.Data.OleDb.OleDbDataAdapter
 
-        Dim myFileAddress As String = "DeathReportXML_" & cmbReportYear.SelectedItem & " _ " & lblUniversityName.Tag & " _ " & lblHealthNetworkName.Tag & ".xml"
+        Dim myFileAddress As String = "DeathReportXML_" & cmbReportYear.SelectedItem & " _ " & lblUniversityName.Text & " _ " & lblHealthNetworkName.Text & ".xml"
         myFileAddress = Replace(myFileAddress, "/", "-")
 
         ' Exports every tblDeath column as stored, without lookup joins, so records that have no

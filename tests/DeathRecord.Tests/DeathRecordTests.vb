@@ -9,7 +9,7 @@ Public Class DeathRecordTests
         db.Execute("INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES ('تهران', 'ري', '')")
     End Sub
 
-    Private Shared Function Open() As frmDeathRecord
+    Friend Shared Function Open() As frmDeathRecord
         Dim frm As New frmDeathRecord
         frm.Show()
         Return frm
@@ -46,7 +46,7 @@ Public Class DeathRecordTests
         End With
     End Sub
 
-    Private Function Save(ByVal frm As frmDeathRecord, ByVal dlg As Dialogs) As String
+    Friend Shared Function Save(ByVal frm As frmDeathRecord, ByVal dlg As Dialogs) As String
         dlg.Reply("OK")
         frm.btnSave.PerformClick()
         Return dlg.Messages.Last
@@ -121,6 +121,8 @@ Public Class DeathRecordTests
             frm.txtPostalCode.Text = ""
             frm.cmbAge.SelectedIndex = 1
             frm.nudAgeYear.Value = 70
+            frm.nudAgeMounth.Value = 0
+            frm.nudAgeDay.Value = 0
             LeaveField(frm.nudAgeYear)
             frm.cmbLivingType.SelectedIndex = 1
             frm.cmbDistrictLive.SelectedItem = "كهريزك"
@@ -133,6 +135,7 @@ Public Class DeathRecordTests
         End Using
         Dim before As Dictionary(Of String, Object) = db.Rows("SELECT * FROM tblDeath").Single
         Assert.Equal("1", before("BirthDateAcuracy"))
+        Assert.Equal("070/00/00", before("AgeInDate"))
 
         Using dlg As New Dialogs, frm As frmDeathRecord = Open()
             PickFromHistory(frm, dlg, code)

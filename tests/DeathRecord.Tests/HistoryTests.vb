@@ -81,6 +81,25 @@ Public Class HistoryTests
         Assert.Equal({aliReza}, Search(Sub(f) f.chbGarbageCode1.CheckState = CheckState.Checked))
     End Sub
 
+    <Fact>
+    Public Sub NewSearchStartsWithoutTheLastCriteria()
+        db.AddDeath("LastName", "رضایی", "Gender", "زن", "GenderCode", "2")
+        Dim other As String = db.AddDeath("RegistererCode", 654321)
+        Using frm As frmHistory = Open()
+            Criterion(frm, frm.lblLastName, "رضایی")
+            ClickOn(frm.lblGender)
+            frm.cmbComboItem.SelectedIndex = 1
+            LeaveField(frm.cmbComboItem)
+            frm.btnSearch.PerformClick()
+            frm.btnNew.PerformClick()
+            ClickOn(frm.lblDeathType)
+            LeaveField(frm.cmbComboItem)
+            Criterion(frm, frm.lblRegistererCode, "654321")
+            frm.btnSearch.PerformClick()
+            Assert.Equal({other}, Shown(frm))
+        End Using
+    End Sub
+
     Private Shared Function Duplicates(ByVal box As Func(Of frmHistory, CheckBox)) As String()
         Using frm As frmHistory = Open()
             frm.btnRepeat.PerformClick()

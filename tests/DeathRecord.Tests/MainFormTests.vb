@@ -149,48 +149,89 @@ Public Class MainFormTests
     End Sub
 
     ''' <summary>
-    ''' Runs the data transfer of frmManageData (the "تهيه فايل گزارش" button) from the file for Rey,
-    ''' this year. Here Rey has one record of this year and one of an earlier year, Kashan one.
+    ''' Rey's own install: its region registered and two records of this year entered through the
+    ''' record form. Returns its database file; the program is left pointed at it.
     ''' </summary>
-    Private Sub Transfer(ByVal file As String)
+    Private Function ReysDatabase() As String
+        Dim rey As String = TestDb.Create(IO.Path.Combine(db.Folder, "rey.mdb"))
+        TestDb.ExecuteIn(rey, "INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES ('تهران', 'ري', '')")
+        TestDb.Connect(rey)
+        Using dlg As New Dialogs, frm As frmDeathRecord = DeathRecordTests.Open()
+            DeathRecordTests.Fill(frm, dlg, "111111111")
+            DeathRecordTests.Save(frm, dlg)
+            DeathRecordTests.Fill(frm, dlg, "222222222")
+            frm.txtFirstName.Text = "زهرا"
+            DeathRecordTests.Save(frm, dlg)
+        End Using
+        Return rey
+    End Function
+
+    ''' <summary>
+    ''' At Kashan's install, with two records of its own and one of Rey from an earlier year, runs the
+    ''' data transfer of frmManageData (the "تهيه فايل گزارش" button) for Rey from the file; then
+    ''' finds Kashan's records unchanged and Rey's records of the year as they are in Rey's database.
+    ''' </summary>
+    Private Sub Transfer(ByVal file As String, ByVal rey As String)
         Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
-        db.AddDeath("DeathCode", "old", "City", "ري", "RecordDate", year & "/01/01")
-        db.AddDeath("DeathCode", "earlier", "City", "ري", "RecordDate", "1400/01/01")
-        db.AddDeath("DeathCode", "kashan", "City", "كاشان", "RecordDate", year & "/01/01")
+        TestDb.Connect(db.File)
+        If CLng(db.Scalar("SELECT Count(*) FROM tblRegion")) = 0 Then
+            db.Execute("INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES ('اصفهان', 'كاشان', '')")
+            db.AddDeath("University", "اصفهان", "UniversityCode", "10", "HealthNetwork", "كاشان", "HealthNetworkCode", "1002")
+            db.AddDeath("University", "اصفهان", "UniversityCode", "10", "HealthNetwork", "كاشان", "HealthNetworkCode", "1002", "FirstName", "سارا")
+            db.AddDeath("DeathCode", "earlier", "RecordDate", "1400/01/01")
+        End If
+        Const others As String = "SELECT * FROM tblDeath WHERE NOT (HealthNetwork = 'ري' AND RecordDate LIKE ?) ORDER BY DeathCode"
+        Dim kashans As List(Of Dictionary(Of String, Object)) = db.Rows(others, year & "/%")
+        Dim districts As String() = Nothing
         Using dlg As New Dialogs, frm As frmMain = StartMain(dlg)
             dlg.Use(Of frmManageData)(Sub(f)
-                                          dlg.Path(file)
-                                          f.btnPath.PerformClick()
-                                          Assert.Contains("ري", f.lsbCity.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                          ' Without a file the transfer is refused and the file is asked for.
+                                          dlg.Reply("OK").Path(file)
+                                          f.btnDataTransfer.PerformClick()
+                                          districts = f.lsbCity.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToArray
+                                          dlg.Reply("OK")
+                                          f.btnDataTransfer.PerformClick()
                                           f.lsbCity.SelectedItem = "ري"
                                           dlg.Reply("Yes").Reply("OK")
                                           f.btnDataTransfer.PerformClick()
                                           f.Close()
                                       End Sub)
             frm.btnReport.PerformClick()
+            Assert.Equal({"ري"}, districts)
+            Assert.Equal({"فايل داده انتخاب نشده است", "نام شهرستان انتخاب نشده است"}, dlg.Messages.Where(Function(m) m.EndsWith("انتخاب نشده است")).ToArray)
             Assert.Equal("انتقال داده با موفقيت انجام شد", dlg.Messages.Last)
         End Using
-        Assert.Equal({"earlier", "kashan", "new1", "new2"}, db.Rows("SELECT DeathCode FROM tblDeath ORDER BY DeathCode").Select(Function(r) CStr(r("DeathCode"))).ToArray)
-        Assert.Equal("زهرا", db.Scalar("SELECT FirstName FROM tblDeath WHERE DeathCode = 'new1'"))
+        Assert.Equal(kashans, db.Rows(others, year & "/%"))
+        Assert.Equal(TestDb.RowsIn(rey, "SELECT * FROM tblDeath ORDER BY DeathCode"),
+                     db.Rows("SELECT * FROM tblDeath WHERE HealthNetwork = 'ري' AND RecordDate LIKE ? ORDER BY DeathCode", year & "/%"))
     End Sub
 
     <Fact>
-    Public Sub AccessTransferReplacesTheDistrictsRecordsOfTheYear()
-        Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
-        Dim file As String = TestDb.Create(IO.Path.Combine(db.Folder, "transfer.mdb"))
-        TestDb.ExecuteIn(file, "INSERT INTO tblDeath (DeathCode, FirstName, City, RecordDate, Control) VALUES " &
-                         "('new1', 'زهرا', 'ري', ?, 0), ('new2', 'مريم', 'ري', ?, 0), ('other', 'سارا', 'ري', '1399/01/01', 0)", year & "/02/02", year & "/03/03")
-        Transfer(file)
+    Public Sub AccessTransferBringsAndReplacesTheDistrictsRecordsOfTheYear()
+        Dim rey As String = ReysDatabase()
+        Transfer(rey, rey)
+        ' Rey changes a record and its file is transferred again.
+        TestDb.Connect(rey)
+        Using dlg As New Dialogs, frm As frmDeathRecord = DeathRecordTests.Open()
+            DeathRecordTests.PickFromHistory(frm, dlg, CStr(TestDb.RowsIn(rey, "SELECT DeathCode FROM tblDeath WHERE FirstName = 'زهرا'").Single()("DeathCode")))
+            frm.btnSave.PerformClick()
+            frm.txtFirstName.Text = "مريم"
+            dlg.Reply("Yes")
+            DeathRecordTests.Save(frm, dlg)
+        End Using
+        Transfer(rey, rey)
+        Assert.Equal(1L, db.Scalar("SELECT Count(*) FROM tblDeath WHERE FirstName = 'مريم' AND HealthNetwork = 'ري'"))
     End Sub
 
     <Fact>
-    Public Sub XmlTransferReplacesTheDistrictsRecordsOfTheYear()
-        Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
-        Dim file As String = IO.Path.Combine(db.Folder, "transfer.xml")
-        Dim row As String = "<tblDeath><DeathCode>{0}</DeathCode><FirstName>{1}</FirstName><FatherName/><City>ري</City><RecordDate>{2}</RecordDate><Control>0</Control></tblDeath>"
-        IO.File.WriteAllText(file, "<DeathRecord>" & String.Format(row, "new1", "زهرا", year & "/02/02") & String.Format(row, "new2", "مريم", year & "/03/03") &
-                             String.Format(row, "other", "سارا", "1399/01/01") & "</DeathRecord>")
-        Transfer(file)
+    Public Sub XmlReportTransferBringsTheDistrictsRecordsOfTheYear()
+        Dim rey As String = ReysDatabase()
+        Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(db.Folder, "out")).FullName
+        Using dlg As New Dialogs
+            dlg.Path(folder).Reply("OK")
+            ReportTests.RunReport("XML", dlg).Dispose()
+        End Using
+        Transfer(IO.Directory.GetFiles(folder).Single, rey)
     End Sub
 
     <Fact>

@@ -21,7 +21,7 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>Runs one report type from the OK button with the dialogs answered.</summary>
-    Private Function RunReport(ByVal type As String, ByVal dlg As Dialogs) As frmReport
+    Friend Shared Function RunReport(ByVal type As String, ByVal dlg As Dialogs) As frmReport
         Dim frm As New frmReport
         frm.Show()
         frm.cmbReportType.SelectedItem = type
@@ -42,7 +42,7 @@ Public Class ReportTests
             End Using
         End Using
         Dim file As String = IO.Directory.GetFiles(folder).Single
-        Assert.StartsWith("DeathReport" & type & "_" & Left(Calender.udfDateFarsi(Today), 4), IO.Path.GetFileName(file))
+        Assert.Equal("DeathReport" & type & "_" & Left(Calender.udfDateFarsi(Today), 4) & " _ تهران _ ري.xml", IO.Path.GetFileName(file))
         Return XDocument.Load(file)
     End Function
 

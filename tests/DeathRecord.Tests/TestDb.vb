@@ -14,8 +14,13 @@ Public Class TestDb
         IO.Directory.CreateDirectory(Folder)
         File = Create(IO.Path.Combine(Folder, "dbDeathRecord.mdb"))
         Environment.CurrentDirectory = Folder
+        Connect(File)
+    End Sub
+
+    ''' <summary>Points the program's shared connection at the database file, as if it were its install's.</summary>
+    Public Shared Sub Connect(ByVal fileName As String)
         mduDataBase.cnConnection.Close()
-        mduDataBase.cnConnection.ConnectionString = "Provider = Microsoft.Jet.OLEDB.4.0; Data Source = " & File
+        mduDataBase.cnConnection.ConnectionString = "Provider = Microsoft.Jet.OLEDB.4.0; Data Source = " & fileName
     End Sub
 
     ''' <summary>Makes a database file from the program's schema and seed rows.</summary>
