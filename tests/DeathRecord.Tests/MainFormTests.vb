@@ -166,20 +166,22 @@ Public Class MainFormTests
         Return rey
     End Function
 
+    ''' <summary>Kashan's install: its region, two records of its own and one of Rey from an earlier year.</summary>
+    Private Sub KashansInstall()
+        db.Execute("INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES ('اصفهان', 'كاشان', '')")
+        db.AddDeath("University", "اصفهان", "UniversityCode", "10", "HealthNetwork", "كاشان", "HealthNetworkCode", "1002")
+        db.AddDeath("University", "اصفهان", "UniversityCode", "10", "HealthNetwork", "كاشان", "HealthNetworkCode", "1002", "FirstName", "سارا")
+        db.AddDeath("DeathCode", "earlier", "RecordDate", "1400/01/01")
+    End Sub
+
     ''' <summary>
-    ''' At Kashan's install, with two records of its own and one of Rey from an earlier year, runs the
-    ''' data transfer of frmManageData (the "تهيه فايل گزارش" button) for Rey from the file; then
-    ''' finds Kashan's records unchanged and Rey's records of the year as they are in Rey's database.
+    ''' At Kashan's install, runs the data transfer of frmManageData (the "تهيه فايل گزارش" button)
+    ''' for Rey from the file; then finds Kashan's records unchanged and Rey's records of the year as
+    ''' they are in Rey's database.
     ''' </summary>
     Private Sub Transfer(ByVal file As String, ByVal rey As String)
         Dim year As String = Left(Calender.udfDateFarsi(Today), 4)
         TestDb.Connect(db.File)
-        If CLng(db.Scalar("SELECT Count(*) FROM tblRegion")) = 0 Then
-            db.Execute("INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES ('اصفهان', 'كاشان', '')")
-            db.AddDeath("University", "اصفهان", "UniversityCode", "10", "HealthNetwork", "كاشان", "HealthNetworkCode", "1002")
-            db.AddDeath("University", "اصفهان", "UniversityCode", "10", "HealthNetwork", "كاشان", "HealthNetworkCode", "1002", "FirstName", "سارا")
-            db.AddDeath("DeathCode", "earlier", "RecordDate", "1400/01/01")
-        End If
         Const others As String = "SELECT * FROM tblDeath WHERE NOT (HealthNetwork = 'ري' AND RecordDate LIKE ?) ORDER BY DeathCode"
         Dim kashans As List(Of Dictionary(Of String, Object)) = db.Rows(others, year & "/%")
         Dim districts As String() = Nothing
@@ -209,6 +211,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub AccessTransferBringsAndReplacesTheDistrictsRecordsOfTheYear()
         Dim rey As String = ReysDatabase()
+        KashansInstall()
         Transfer(rey, rey)
         ' Rey changes a record and its file is transferred again.
         TestDb.Connect(rey)
@@ -231,6 +234,7 @@ Public Class MainFormTests
             dlg.Path(folder).Reply("OK")
             ReportTests.RunReport("XML", dlg).Dispose()
         End Using
+        KashansInstall()
         Transfer(IO.Directory.GetFiles(folder).Single, rey)
     End Sub
 
