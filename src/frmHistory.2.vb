@@ -5,20 +5,21 @@ Partial Public Class frmHistory
 	
 	Private Sub subSetRepeatDeathSQL(ByVal strSQL As String)
 		
-		Dim cmdCommandRepeat As OleDbCommand
-		Dim dtrDataReaderRepeat As OleDbDataReader
+		Dim daDeathRepeat As OleDbDataAdapter
+		Dim dsDeathRepeat As New DataSet
 		Dim lngCountRepeat As Integer
 		Dim blnFindRepeat As Integer
 		
-		cmdCommandRepeat = New OleDbCommand(strSQL, cnConnection)
+		daDeathRepeat = New OleDbDataAdapter(strSQL, cnConnection)
 		lngCountRepeat = 0
 		blnFindRepeat = 0
 		
 		grdDeath.Rows.Clear()
-		cnConnection.Open()
-		dtrDataReaderRepeat = cmdCommandRepeat.ExecuteReader
+		' The records are read into memory first, so the shared connection is closed again even
+		' when a field below can't be compared or shown.
+		daDeathRepeat.Fill(dsDeathRepeat, "tblDeath")
 		
-		Do While dtrDataReaderRepeat.Read
+		For Each dtrDataReaderRepeat As DataRow In dsDeathRepeat.Tables("tblDeath").Rows
 			If lngCountRepeat = 0 Then
 				grdDeath.Rows.Add()
 				grdDeath.Rows(lngCountRepeat).Tag = 0
@@ -177,9 +178,7 @@ Partial Public Class frmHistory
 				grdDeath.Rows(lngCountRepeat).DefaultCellStyle.BackColor = Color.Yellow
 			End If
 			lngCountRepeat = lngCountRepeat + 1
-		Loop 
-		dtrDataReaderRepeat.Close()
-		cnConnection.Close()
+		Next
 		
 		If grdDeath.RowCount > 0 AndAlso grdDeath.Rows(grdDeath.RowCount - 1).Tag = 0 Then
 			Me.grdDeath.Rows.RemoveAt(Me.grdDeath.RowCount - 1)

@@ -37,14 +37,7 @@ Partial Public Class frmHistory
     Private Sub lblDeathCauseCode1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDeathCauseCode1.Click
         txtInputText.Location = New System.Drawing.Point(pnlCouse.Location.X + lblDeathCauseCode1.Location.X, pnlCouse.Location.Y + lblDeathCauseCode1.Location.Y)
         txtInputText.Tag = "lblDeathCauseCode1"
-        ' At this point the editor still holds the text it last wrote back. If that text differs
-        ' from this code, the ICD and cause labels are cleared before the code is loaded.
-        ' Reopening the code field straight after editing it leaves them as they are.
-        If txtInputText.Text <> lblDeathCauseCode1.Text Then
-            lblDeathCauseICD1.Text = ""
-            lblDeathCause1.Text = ""
-            txtInputText.Text = lblDeathCauseCode1.Text
-        End If
+        txtInputText.Text = lblDeathCauseCode1.Text
         txtInputText.Visible = True
         txtInputText.Select()
     End Sub
@@ -133,6 +126,11 @@ Partial Public Class frmHistory
             Case "lblAgeTo"
                 lblAgeTo.Text = txtInputText.Text
             Case "lblDeathCauseCode1"
+                ' A changed code no longer has the ICD and cause picked with the old one.
+                If txtInputText.Text <> lblDeathCauseCode1.Text Then
+                    lblDeathCauseICD1.Text = ""
+                    lblDeathCause1.Text = ""
+                End If
                 lblDeathCauseCode1.Text = txtInputText.Text
             ' Both Tag spellings write to the same label.
             Case "lblDeathCauseICD1", "lblDeathCauseICD"

@@ -78,6 +78,7 @@ Partial Public Class frmHistory
             lblDeathCause1.Text = frmDeathCause.lblItem.Text
             lblDeathCauseICD1.Text = frmDeathCause.lsvcICD_Code.Tag
         End If
+        frmDeathCause.Dispose()
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click

@@ -129,16 +129,17 @@ Partial Public Class frmHistory
     'آماده سازی مرجع داده ها
     Private Sub subSetDeathSQL(ByVal strSQL As String)
 
-        Dim cmdCommand As New OleDbCommand(strSQL, cnConnection)
-        Dim rdrReader As OleDbDataReader
+        Dim daDeath As New OleDbDataAdapter(strSQL, cnConnection)
+        Dim dsDeath As New DataSet
         Dim Count As Integer
         ' Count starts at 0 and names the row just added. That holds because the grid is emptied
         ' here and exactly one row is added per record read.
         grdDeath.Rows.Clear()
 
-        cnConnection.Open()
-        rdrReader = cmdCommand.ExecuteReader
-        While rdrReader.Read
+        ' The records are read into memory first, which leaves the shared connection closed even
+        ' when a field below can't be shown.
+        daDeath.Fill(dsDeath, "tblDeath")
+        For Each rdrReader As DataRow In dsDeath.Tables("tblDeath").Rows
             With grdDeath
                 .Rows.Add()
                 .Item("University", Count).Value = rdrReader!University
@@ -212,9 +213,7 @@ Partial Public Class frmHistory
                 End If
                 Count = Count + 1
             End With
-        End While
-        rdrReader.Close()
-        cnConnection.Close()
+        Next
 
         ' Shows how many rows the fill above placed in the grid.
         lblFindingCount.Text = grdDeath.RowCount

@@ -113,14 +113,34 @@ Public Class HistoryTests
     <Fact>
     Public Sub DuplicateModeFindsExactlyTheDuplicates()
         ' A deleted record that sorts first and is no duplicate: its grid row is reused.
-        db.AddDeath("NationalCode", "0011111111", "FatherFamily", "آقايي", "University", "آذربايجان", "Control", 1)
+        db.AddDeath("NationalCode", "0011111111", "FatherFamily", "آقايي", "University", "آذربايجان", "Control", 1,
+                    "DeathCauseCode1", 102, "RegistererFamily", "آقايي", "BurialAttesterFamily", "آقايي")
         Dim first As String = db.AddDeath("NationalCode", "0012345679", "FatherFamily", "احمدي", "FatherName", "حسن")
         Dim second As String = db.AddDeath("NationalCode", "0012345679", "FatherFamily", "كريمي", "FatherName", "حسن")
-        Dim third As String = db.AddDeath("NationalCode", "0098765432", "FatherFamily", "احمدي", "FatherName", "محمود", "University", "اصفهان")
+        Dim third As String = db.AddDeath("NationalCode", "0098765432", "FatherFamily", "احمدي", "FatherName", "محمود", "University", "اصفهان",
+                                          "DeathCauseCode1", 101, "RegistererFamily", "رضايي", "BurialAttesterFamily", "رضايي")
 
         Assert.Equal(Sorted(first, second), Duplicates(Function(f) f.chbNationalCode))
         Assert.Equal(Sorted(first, third), Duplicates(Function(f) f.chbFatherFamily))
         Assert.Equal(Sorted(first, second), Duplicates(Function(f) f.chbProvince))
+        For Each box As Func(Of frmHistory, CheckBox) In {Function(f As frmHistory) f.chbDeathCauseCode1, Function(f As frmHistory) f.chbDeathCauseICD1,
+                                                         Function(f As frmHistory) f.chbRegistererFamily, Function(f As frmHistory) f.chbBurialAttesterFamily}
+            Assert.Equal(Sorted(first, second), Duplicates(box))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub OpeningTheCauseCodeKeepsThePickedCause()
+        Using dlg As New Dialogs, frm As frmHistory = Open()
+            dlg.Use(Ui.PickCause(2, 201))
+            ClickOn(frm.lblDeathCause1)
+            Criterion(frm, frm.lblFirstName, "علي")
+            Criterion(frm, frm.lblDeathCauseCode1, "201")
+            Assert.Equal({"201", "I21", "سكته قلبي حاد"}, {frm.lblDeathCauseCode1.Text, frm.lblDeathCauseICD1.Text, frm.lblDeathCause1.Text})
+            ' A code typed in its place goes without them.
+            Criterion(frm, frm.lblDeathCauseCode1, "101")
+            Assert.Equal({"101", "", ""}, {frm.lblDeathCauseCode1.Text, frm.lblDeathCauseICD1.Text, frm.lblDeathCause1.Text})
+        End Using
     End Sub
 
     <Fact>
