@@ -10,10 +10,10 @@ Module Calender
         Dim intMonth As Integer
         Dim intDay As Integer
         Dim intCurrentYear As Integer = datDateEng.Year - 621
-        Dim intLastYear As Integer
+        Dim intLastYear As Integer = datDateEng.Year
 
         ' Dates before that day belong to the previous Persian year, counted back from a 365-day
-        ' end.
+        ' end, a day longer when the Gregorian year before was a leap year.
         If intYearDay <= 0 Then
             intCurrentYear -= 1
             If ((intLastYear - 1) Mod 4) = 0 Then intYearDay += 1
@@ -89,6 +89,8 @@ Module Calender
                 intYear = CInt(Mid$(strDateFarsi, 1, intT1 - 1))
                 intMonth = CInt(Mid$(strDateFarsi, intT1 + 1, intT2 - intT1 - 1))
                 intDay = CInt(Mid$(strDateFarsi, intT2 + 1, Len(strDateFarsi) - intT2))
+                ' A month or day past the calendar's is no date.
+                If intMonth < 1 OrElse intMonth > 12 OrElse intDay < 1 OrElse intDay > IIf(intMonth > 6, 30, 31) Then Return datEngDate
 
                 ' Months 1 to 6 have 31 days and 7 to 12 have 30; adding 78 makes Persian day 1
                 ' Gregorian day 79.

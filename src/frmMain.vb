@@ -319,6 +319,7 @@ Public Class frmMain
                     btnDeathRecord.Select()
                 Catch
                     cnConnection.Close()
+                    MsgBox("ذخيره اطلاعات با مشكل مواجه شد")
                 End Try
             End If
         Else
@@ -384,6 +385,7 @@ Public Class frmMain
                 btnDeathRecord.Select()
             Catch
                 cnConnection.Close()
+                MsgBox("ذخيره اطلاعات با مشكل مواجه شد")
             End Try
 
         ElseIf cmbUniversity.Enabled = True Then
@@ -637,10 +639,12 @@ Public Class frmMain
                 cmdCommand.ExecuteNonQuery()
 
                 cnConnection.Close()
+                dbTMP.Close()
 
             Catch
                 dbTMP.Close()
                 cnConnection.Close()
+                MsgBox("انتقال داده با مشكل مواجه شد")
             End Try
         End If
     End Sub

@@ -45,13 +45,13 @@ Public Class frmManageData
             ' ----------------------------------------------------------
             ' InfoPath *.xml
             ' ----------------------------------------------------------
-            If Mid(lblPath.Text, Len(lblPath.Text) - 3, 4) = ".xml" Then
+            If LCase(Mid(lblPath.Text, Len(lblPath.Text) - 3, 4)) = ".xml" Then
                 lblDataType.Text = "InfoPath (*.xml)"
                 subXmlCityName()
                 ' ----------------------------------------------------------
                 ' Access *.mdb
                 ' ----------------------------------------------------------
-            ElseIf Mid(lblPath.Text, Len(lblPath.Text) - 3, 4) = ".mdb" Then
+            ElseIf LCase(Mid(lblPath.Text, Len(lblPath.Text) - 3, 4)) = ".mdb" Then
                 lblDataType.Text = "Access (*.mdb)"
                 subAccessCityName()
             End If
@@ -251,7 +251,7 @@ Public Class frmManageData
 
         stCityName = ""
         For Each drTemp In dsTemp.Tables("tblDeath").Rows
-            If drTemp.Item("Control") = 0 AndAlso stCityName <> drTemp.Item("HealthNetwork") Then
+            If drTemp.Item("Control") = 0 AndAlso Not lsbCity.Items.Contains(drTemp.Item("HealthNetwork")) Then
                 lsbCity.Items.Add(drTemp.Item("HealthNetwork"))
                 stCityName = drTemp.Item("HealthNetwork")
             End If

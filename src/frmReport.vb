@@ -328,6 +328,7 @@ Public Class frmReport
                     deathCertificateVo.DeathRegistration.BasicDeathDetails = New EHR_DC.BasicDeathDetailsVO
                     deathCertificateVo.DeathRegistration.BasicDeathDetails.DeathDate = New EHR_DC.DO_DATE
                     deathCertificateVo.DeathRegistration.RegistrationArea = New EHR_DC.HighLevelAreaVO
+                    deathCertificateVo.DeathRegistration.DeathArea = New EHR_DC.HighLevelAreaVO
                     deathCertificateVo.DeathRegistration.BurialAttesterDetails = New EHR_DC.healthcareProviderVO
                     deathCertificateVo.DeathRegistration.OrganizationRegistrer = New EHR_DC.OrganizationVO
                     deathCertificateVo.DeathRegistration.CertificateIssueDate = New EHR_DC.DO_DATE
@@ -397,9 +398,9 @@ Public Class frmReport
                         deathCertificateVo.person.postalCode = dsDeathRecord.Tables(0).Rows(intIdeu).Item("PostalCode")
                         Me.Tag = dsDeathRecord.Tables(0).Rows(intIdeu).Item("HomeTel")
 
-                        deathCertificateVo.DeathRegistration.RegistrationArea.Province = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceDeath"), _
+                        deathCertificateVo.DeathRegistration.DeathArea.Province = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceDeath"), _
                                                                             dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceDeathCode"), "Death_Local")
-                        deathCertificateVo.DeathRegistration.RegistrationArea.City = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityDeath"), _
+                        deathCertificateVo.DeathRegistration.DeathArea.City = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityDeath"), _
                                                                             dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityDeathCode"), "Death_Local")
 
                         deathCertificateVo.DeathRegistration.BasicDeathDetails.DeathLocation = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathPlaceType"), _
@@ -491,6 +492,8 @@ Public Class frmReport
                     Catch ex As Exception
                         Debug.Print(ex.Message)
                         intResult = 1
+                        ' A certificate that couldn't be made whole isn't sent; the record stays unsent.
+                        Continue For
                     End Try
 
                     resultPacket = serviceEHRProvider.SaveCertificate(deathCertificateVo)

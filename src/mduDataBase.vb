@@ -32,15 +32,19 @@ Module mduDataBase
 
 
     ''' <summary>
-    ''' Has no handler, so errors from opening or executing reach the caller.
+    ''' Has no handler, so errors from opening or executing reach the caller, with the connection
+    ''' closed again.
     ''' </summary>
     Public Function udfSQLScalar(ByVal strSQL As String, ByVal cnConnection As OleDb.OleDbConnection) As String
 
         Dim cmdCommand As New OleDb.OleDbCommand(strSQL, cnConnection)
 
         cnConnection.Open()
-        udfSQLScalar = CStr(cmdCommand.ExecuteScalar())
-        cnConnection.Close()
+        Try
+            udfSQLScalar = CStr(cmdCommand.ExecuteScalar())
+        Finally
+            cnConnection.Close()
+        End Try
 
     End Function
 

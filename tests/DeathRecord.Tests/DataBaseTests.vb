@@ -16,6 +16,9 @@ Public Class DataBaseTests
         Assert.False(udfSQLCommand("DELETE FROM tblDeath", cnConnection))
         Assert.True(udfSQLCommand("DELETE FROM tblDeath", cnConnection))
         Assert.Equal(0L, db.Scalar("SELECT Count(*) FROM tblDeath"))
+        ' A NULL result can't be given as text: the error reaches the caller, the connection closed.
+        Assert.Throws(Of InvalidCastException)(Sub() udfSQLScalar("SELECT Max(SerialCode) FROM tblDeath", cnConnection))
+        Assert.True(udfSQLCommand("DELETE FROM tblDeath", cnConnection))
     End Sub
 
 End Class

@@ -236,6 +236,8 @@ Public Class MainFormTests
         End Using
         KashansInstall()
         Transfer(IO.Directory.GetFiles(folder).Single, rey)
+        ' Again: the records brought the first time are replaced.
+        Transfer(IO.Directory.GetFiles(folder).Single, rey)
     End Sub
 
     <Fact>

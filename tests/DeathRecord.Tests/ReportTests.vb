@@ -67,7 +67,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub WebServiceSendsUnsentRecordsAfterTheDistrictPassword()
-        Dim code As String = db.AddDeath()
+        Dim code As String = db.AddDeath("ProvinceDeath", "اصفهان", "ProvinceDeathCode", "10", "CityDeath", "كاشان", "CityDeathCode", "1002")
         Using dlg As New Dialogs
             dlg.Type(CStr(mduDataBase.udfSetPass(2302, "ري"))).Reply("OK")
             RunReport("WebService", dlg).Dispose()
@@ -81,6 +81,10 @@ Public Class ReportTests
         Assert.Equal("123456789", CStr(held.Attribute("Serial")))
         Assert.Contains("Acute myocardial infarction", held.ToString)
         Assert.Contains("I21", held.ToString)
+        ' Registered in Rey, of Tehran; died in Kashan, of Isfahan.
+        Dim cc As XNamespace = "http://thrita.behdasht.gov.ir/ClinicalClass/"
+        Dim area As Func(Of String, String) = Function(name) CStr(held.Descendants(cc + name).Single.Element(cc + "Province").Element(cc + "value"))
+        Assert.Equal({"تهران", "اصفهان"}, {area("RegistrationArea"), area("DeathArea")})
         Assert.NotEqual(code, row("DeathCode"))
     End Sub
 
