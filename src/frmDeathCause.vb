@@ -453,8 +453,10 @@ Public Class frmDeathCause
         frmDC.ShowDialog()
 
         ' The list is reloaded from the selected group so that edits show. Any search results are
-        ' replaced.
+        ' replaced, and no item is chosen until one is clicked again.
         Call subItemLoad()
+        btnSelect.Enabled = False
+        btnEditCondition.Enabled = False
 
     End Sub
 End Class

@@ -97,6 +97,14 @@ Public Class frmDeathCondition
             Exit Function
         Else
             For i = 0 To grdComboItem.Rows.Count - 2
+                ' Every row needs its gender and likelihood, not only the first.
+                If grdComboItem.Item(1, i).Value = "" Then
+                    MsgBox("جنس انتخاب نشده است")
+                    Exit Function
+                ElseIf grdComboItem.Item(6, i).Value = "" Then
+                    MsgBox("احتمال بروز انتخاب نشده است")
+                    Exit Function
+                End If
                 ' set minimum unit
                 Select Case grdComboItem.Item(3, i).Value
                     Case "روز"
@@ -170,10 +178,19 @@ Public Class frmDeathCondition
 
     Private Function udfSaveCondition() As Boolean
         Dim SQL As String = "DELETE FROM tblDeathCondition WHERE DeathCode = " & lblItem.Text
+        ' The old conditions are deleted and the new ones inserted in one transaction; closing the
+        ' connection before the commit rolls it back, so a failure keeps the old conditions.
+        cnConnection.Open()
+        Dim trnSave As OleDb.OleDbTransaction = cnConnection.BeginTransaction
+        Dim dbcmdCommand As New OleDb.OleDbCommand(SQL, cnConnection, trnSave)
+        Dim blnDeleted As Boolean
+        Try
+            dbcmdCommand.ExecuteNonQuery()
+            blnDeleted = True
+        Catch
+        End Try
 
-        If udfSQLCommand(SQL, cnConnection) Then
-
-            Dim dbcmdCommand As New OleDb.OleDbCommand(SQL, cnConnection)
+        If blnDeleted Then
 
             ' set Gender Id
             Dim intGenderId As Integer = 0
@@ -240,21 +257,24 @@ Public Class frmDeathCondition
                         lblItem.Text & "', '" & lblItem.Text & "', '" & intGenderId & "', '" & 0 & "', '" & "" & _
                         "', '" & grdComboItem.Item(4, i).Value & "', '" & strMaxUnit & "', '" & shrPerhapsType & "')"
                 Else
+                    cnConnection.Close()
                     MsgBox("ذخيره اطلاعات با مشكل مواجه شد")
                     Exit Function
                 End If
-                dbcmdCommand = New OleDb.OleDbCommand(SQL, cnConnection)
+                dbcmdCommand = New OleDb.OleDbCommand(SQL, cnConnection, trnSave)
                 Try
-                    cnConnection.Open()
                     dbcmdCommand.ExecuteNonQuery()
-                    cnConnection.Close()
                 Catch
                     cnConnection.Close()
                     Exit Function
                 End Try
             Next i
+            trnSave.Commit()
+            cnConnection.Close()
         Else
+            cnConnection.Close()
             MsgBox("ذخيره اطلاعات با مشكل مواجه شد")
+            Exit Function
         End If
         Return True
     End Function

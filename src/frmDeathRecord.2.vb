@@ -501,6 +501,7 @@ Partial Public Class frmDeathRecord
                 lblDeathCause_1.Text = .lblItem.Text
                 lblDeathCause_1.Tag = .lsvcICD_Code.Tag
             End If
+            .Dispose()
 
         End With
 
@@ -553,6 +554,7 @@ Partial Public Class frmDeathRecord
                 lblDeathCause_2.Text = .lblItem.Text
                 lblDeathCause_2.Tag = .lsvcICD_Code.Tag
             End If
+            .Dispose()
         End With
 
     End Sub

@@ -49,6 +49,7 @@ Partial Public Class frmDeathRecord
                 lblDeathCause_3.Text = .lblItem.Text
                 lblDeathCause_3.Tag = .lsvcICD_Code.Tag
             End If
+            .Dispose()
         End With
     End Sub
     Private Sub btnDeathCause_M1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeathCause_M1.Click
@@ -80,6 +81,7 @@ Partial Public Class frmDeathRecord
                 lblDeathCause_M1.Text = .lblItem.Text
                 lblDeathCause_M1.Tag = .lsvcICD_Code.Tag
             End If
+            .Dispose()
         End With
     End Sub
     Private Sub btnDeathCause_M2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeathCause_M2.Click
@@ -107,6 +109,7 @@ Partial Public Class frmDeathRecord
                 lblDeathCause_M2.Text = .lblItem.Text
                 lblDeathCause_M2.Tag = .lsvcICD_Code.Tag
             End If
+            .Dispose()
         End With
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
@@ -127,12 +130,14 @@ Partial Public Class frmDeathRecord
         If udfCheckItem() = False Then Exit Sub
         'Get Geo Name
         Call subFillGeoName()
-        ' Saving replaces the record: any row with this DeathCode is removed first, so saving the
-        ' same record twice leaves one row.
-        mduDataBase.udfSQLCommand("DELETE FROM tblDeath WHERE DeathCode = '" & lblGUIDCode.Text & "'", cnConnection)
         Dim cmd As New OleDb.OleDbCommand
         Dim strSQLVar As String
         cnConnection.Open()
+        ' Saving replaces the record: any row with this DeathCode is removed first, so saving the
+        ' same record twice leaves one row. The delete and the insert are one transaction, and
+        ' closing the connection before the commit rolls it back, so a failed insert keeps the row.
+        Dim trnSave As OleDb.OleDbTransaction = cnConnection.BeginTransaction
+        Dim cmdDelete As New OleDb.OleDbCommand("DELETE FROM tblDeath WHERE DeathCode = '" & lblGUIDCode.Text & "'", cnConnection, trnSave)
         ' There are 72 placeholders, matched by position to the 72 entries of arrValues.
         ' ChangeFlag, Control and CompositionUID are always written as '0'. A column added or
         ' moved here needs the same change at the same position in arrValues.
@@ -154,7 +159,7 @@ Partial Public Class frmDeathRecord
                                 "?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & _
                                 "?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & _
                                 "'0', '0', '0')"
-        cmd = New OleDb.OleDbCommand(strSQLVar, cnConnection)
+        cmd = New OleDb.OleDbCommand(strSQLVar, cnConnection, trnSave)
         ' The order must follow the column list exactly. BirthDate is txtFromDate,
         ' BirthDateAcuracy is cmbAge.SelectedIndex, DeathDate is txtToDate, and AgeInDate/AgeInDay
         ' are pnlAge.Text/Tag.
@@ -186,7 +191,9 @@ Partial Public Class frmDeathRecord
         ' The connection is closed on both success and failure, so the next save can open it
         ' again.
         Try
+            cmdDelete.ExecuteNonQuery()
             cmd.ExecuteNonQuery()
+            trnSave.Commit()
             cnConnection.Close()
             MsgBox("دخيره اطلاعات انجام شد")
             ' The form is reset for a new entry only after the insert succeeds. On failure the

@@ -187,6 +187,7 @@ Partial Public Class frmDeathRecord
                                                     lblDeathCause_1.Text = .lblItem.Text
                                                     lblDeathCause_1.Tag = .lsvcICD_Code.Tag
                                                 End If
+                                                .Dispose()
                                             End With
                                         Else
                                             Return True

@@ -135,7 +135,7 @@ Partial Public Class frmDeathRecord
     End Sub
 
     Private Sub cmbCityLive_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCityLive.SelectedIndexChanged
-        Dim strCommand As String = "SELECT District FROM tblAreaDistrict WHERE City = ? ORDER BY City"
+        Dim strCommand As String = "SELECT District FROM tblAreaDistrict WHERE City = ? ORDER BY District"
         Dim cmdCommand As New OleDb.OleDbCommand(strCommand, cnConnection)
         Dim drReader As OleDb.OleDbDataReader
 
@@ -224,6 +224,7 @@ Partial Public Class frmDeathRecord
 
         cmbTownLive.Items.Clear()
         cmbRuralAreaLive.Items.Clear()
+        cmbVillageLive.Items.Clear()
         cnConnection.Open()
         drReader = cmdCommand.ExecuteReader
 
@@ -248,7 +249,7 @@ Partial Public Class frmDeathRecord
     End Sub
 
     Private Sub subLoadVillageName()
-        Dim strCommand As String = "SELECT Village FROM tblAreaVillage WHERE RuralArea = ? ORDER BY RuralArea"
+        Dim strCommand As String = "SELECT Village FROM tblAreaVillage WHERE RuralArea = ? ORDER BY Village"
         Dim cmdCommand As New OleDb.OleDbCommand(strCommand, cnConnection)
         Dim drReader As OleDb.OleDbDataReader
 

@@ -29,7 +29,8 @@ Partial Public Class frmDeathRecord
                 nudRegisterDateUpDown.Tag = udfDateEng(txtRegisterDate.Text)
                 nudRegisterDateUpDown.Tag = txtRegisterDate.Tag
                 ' The new date becomes the base and the offset is reset. ValueChanged fires only
-                ' if the offset was not already 0.
+                ' if the offset was not already 0, so otherwise its work is done here.
+                If nudRegisterDateUpDown.Value = 0 Then nudDateUpDown_ValueChanged(sender, e)
                 nudRegisterDateUpDown.Value = 0
             Else
                 ' An invalid registration date silently reverts to the last valid one in the Tag.
@@ -123,6 +124,8 @@ Partial Public Class frmDeathRecord
                 txtToDate.Text = udfDateFarsi(udfDateEng(txtToDate.Text))
                 nudToDateUpDown.Tag = udfDateEng(txtToDate.Text)
                 txtToDate.Tag = nudToDateUpDown.Tag
+                ' ValueChanged flags a future date; it fires only if the offset was not already 0.
+                If nudToDateUpDown.Value = 0 Then nudToDateUpDown_ValueChanged(sender, e)
                 nudToDateUpDown.Value = 0
             Else
                 MsgBox(".تاريخ وارد شده اشتباه است")

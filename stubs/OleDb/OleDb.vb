@@ -47,11 +47,33 @@ Namespace Global.System.Data.OleDb
             cnSqlite.Open()
         End Sub
 
+        ''' <summary>
+        ''' The statements run until Commit form one whole: closing the connection before it rolls
+        ''' them back, as OLE DB does.
+        ''' </summary>
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(cnSqlite.BeginTransaction())
+        End Function
+
         Public Sub Close()
             If IsOpen Then
                 cnSqlite.Close()
                 cnSqlite = Nothing
             End If
+        End Sub
+
+    End Class
+
+    Public Class OleDbTransaction
+
+        Private trnSqlite As SqliteTransaction
+
+        Friend Sub New(ByVal transaction As SqliteTransaction)
+            trnSqlite = transaction
+        End Sub
+
+        Public Sub Commit()
+            trnSqlite.Commit()
         End Sub
 
     End Class
@@ -81,6 +103,11 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
             strCommandText = commandText
             cnConnection = connection
+        End Sub
+
+        ''' <summary>SQLite runs every statement of the connection in its open transaction.</summary>
+        Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection, ByVal transaction As OleDbTransaction)
+            Me.New(commandText, connection)
         End Sub
 
         Public ReadOnly Property Parameters() As OleDbParameterCollection

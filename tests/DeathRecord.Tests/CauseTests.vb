@@ -92,33 +92,44 @@ Public Class CauseTests
         End Using
     End Sub
 
-    ''' <summary>Opens "شرايط انتخاب كد" from the main menu and edits cause 201's conditions.</summary>
-    Private Shared Sub EditCondition(ByVal dlg As Dialogs, ByVal edit As Action(Of frmDeathCondition))
+    ''' <summary>
+    ''' Opens "شرايط انتخاب كد" from the main menu and edits cause 201's conditions; returns whether
+    ''' the cause list still offers a cause to select once the editor is closed.
+    ''' </summary>
+    Private Shared Function EditCondition(ByVal dlg As Dialogs, ByVal edit As Action(Of frmDeathCondition)) As Boolean
+        Dim selectable As Boolean
         Using main As frmMain = MainFormTests.StartMain(dlg)
             dlg.Use(Of frmDeathCause)(Sub(f)
                                           Ui.SelectCause(f, 2, 201)
                                           f.btnEditCondition.PerformClick()
+                                          selectable = f.btnSelect.Enabled
                                           f.btnCancel.PerformClick()
                                       End Sub).Use(edit)
             main.mnuDeathCondition.PerformClick()
         End Using
+        Return selectable
+    End Function
+
+    ''' <summary>Adds a row to the condition grid, its ages in years.</summary>
+    Private Shared Sub AddRow(ByVal f As frmDeathCondition, ByVal gender As String, ByVal minAge As String, ByVal maxAge As String, ByVal likelihood As String)
+        Dim row As Integer = f.grdComboItem.Rows.Add()
+        f.grdComboItem.Item(1, row).Value = gender
+        f.grdComboItem.Item(2, row).Value = minAge
+        f.grdComboItem.Item(3, row).Value = "سال"
+        f.grdComboItem.Item(4, row).Value = maxAge
+        f.grdComboItem.Item(5, row).Value = "سال"
+        f.grdComboItem.Item(6, row).Value = likelihood
     End Sub
 
     <Fact>
     Public Sub ConditionsAreSavedAndShownAsSaved()
         Using dlg As New Dialogs
-            EditCondition(dlg, Sub(f)
-                                   f.txtItem.Text = "انفاركتوس حاد قلبي"
-                                   f.txtICD_Code.Text = "I21.9"
-                                   f.grdComboItem.Rows.Add()
-                                   f.grdComboItem.Item(1, 0).Value = "زن"
-                                   f.grdComboItem.Item(2, 0).Value = "9"
-                                   f.grdComboItem.Item(3, 0).Value = "سال"
-                                   f.grdComboItem.Item(4, 0).Value = "10"
-                                   f.grdComboItem.Item(5, 0).Value = "سال"
-                                   f.grdComboItem.Item(6, 0).Value = "غير ممكن"
-                                   f.btnSave.PerformClick()
-                               End Sub)
+            Assert.False(EditCondition(dlg, Sub(f)
+                                                f.txtItem.Text = "انفاركتوس حاد قلبي"
+                                                f.txtICD_Code.Text = "I21.9"
+                                                AddRow(f, "زن", "9", "10", "غير ممكن")
+                                                f.btnSave.PerformClick()
+                                            End Sub))
             Assert.Equal({"انفاركتوس حاد قلبي", "I21.9"}, db.Rows("SELECT ItemCaption, ICD_Code FROM tblDeathGroup WHERE ItemCode = 201").Single.Values.ToArray)
             Dim rule As Dictionary(Of String, Object) = db.Rows("SELECT * FROM tblDeathCondition WHERE DeathCode = 201").Single
             Assert.Equal({2L, 9.0, "Y", 10.0, "Y", 0L}, {rule("GenderId"), rule("MinAge"), rule("MinUnit"), rule("MaxAge"), rule("MaxUnit"), rule("PerhapsType")})
@@ -135,23 +146,43 @@ Public Class CauseTests
     End Sub
 
     <Fact>
-    Public Sub AgeRangeIsComparedAsNumbers()
+    Public Sub EveryConditionRowIsCheckedBeforeSaving()
         Using dlg As New Dialogs
             EditCondition(dlg, Sub(f)
-                                   f.grdComboItem.Rows.Add()
-                                   f.grdComboItem.Item(1, 0).Value = "مرد"
-                                   f.grdComboItem.Item(2, 0).Value = "10"
-                                   f.grdComboItem.Item(3, 0).Value = "سال"
-                                   f.grdComboItem.Item(4, 0).Value = "9"
-                                   f.grdComboItem.Item(5, 0).Value = "سال"
-                                   f.grdComboItem.Item(6, 0).Value = "غير محتمل"
+                                   ' Ages compared as numbers.
+                                   AddRow(f, "مرد", "10", "9", "غير محتمل")
+                                   dlg.Reply("OK")
+                                   f.btnSave.PerformClick()
+                                   ' A second row without its gender.
+                                   f.grdComboItem.Item(4, 0).Value = "20"
+                                   AddRow(f, Nothing, "1", "2", "غير ممكن")
                                    dlg.Reply("OK")
                                    f.btnSave.PerformClick()
                                    f.btnCancel.PerformClick()
                                End Sub)
-            Assert.Equal("سن هاي وارد شده با يكديگر تناسب ندارند", dlg.Messages.Last)
+            Assert.Equal({"سن هاي وارد شده با يكديگر تناسب ندارند", "جنس انتخاب نشده است"}, dlg.Messages.Skip(dlg.Messages.Count - 2).ToArray)
         End Using
         Assert.Equal(0L, db.Scalar("SELECT Count(*) FROM tblDeathCondition WHERE DeathCode = 201"))
+    End Sub
+
+    <Fact>
+    Public Sub RefusedSaveKeepsTheOldConditions()
+        Using dlg As New Dialogs
+            EditCondition(dlg, Sub(f)
+                                   AddRow(f, "زن", "9", "10", "غير ممكن")
+                                   f.btnSave.PerformClick()
+                               End Sub)
+            ' The database refuses new rows, as a full disk would.
+            db.Execute("CREATE TRIGGER refuse BEFORE INSERT ON tblDeathCondition BEGIN SELECT RAISE(ABORT, 'refused'); END")
+            EditCondition(dlg, Sub(f)
+                                   AddRow(f, "مرد", "50", "60", "غير محتمل")
+                                   dlg.Reply("OK")
+                                   f.btnSave.PerformClick()
+                                   f.btnCancel.PerformClick()
+                               End Sub)
+            Assert.Equal("ذخيره اطلاعات با مشكل مواجه شد", dlg.Messages.Last)
+        End Using
+        Assert.Equal(2L, db.Rows("SELECT GenderId FROM tblDeathCondition WHERE DeathCode = 201").Single()("GenderId"))
     End Sub
 
 End Class

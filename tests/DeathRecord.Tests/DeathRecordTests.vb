@@ -165,6 +165,39 @@ Public Class DeathRecordTests
     End Sub
 
     <Fact>
+    Public Sub FailedSaveOfAnEditKeepsTheStoredRecord()
+        Dim code As String = db.AddDeath()
+        ' The database refuses new rows, as a full disk would.
+        db.Execute("CREATE TRIGGER refuse BEFORE INSERT ON tblDeath BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            PickFromHistory(frm, dlg, code)
+            frm.btnSave.PerformClick()
+            frm.txtFirstName.Text = "محمد"
+            dlg.Reply("Yes")
+            Assert.Equal("دخيره اطلاعات با مشكل مواجه شد", Save(frm, dlg))
+        End Using
+        Assert.Equal("علي", db.Scalar("SELECT FirstName FROM tblDeath WHERE DeathCode = ?", code))
+    End Sub
+
+    <Fact>
+    Public Sub TypedDatesAreKeptAndFlagged()
+        Using dlg As New Dialogs, frm As frmDeathRecord = Open()
+            ' The last day of a leap year, a day before the new year.
+            frm.txtToDate.Text = "1399/12/30"
+            LeaveField(frm.txtToDate)
+            Assert.Equal("1399/12/30", frm.txtToDate.Text)
+            ' Registered before the death.
+            frm.txtRegisterDate.Text = "1399/12/01"
+            LeaveField(frm.txtRegisterDate)
+            Assert.Equal(Color.HotPink, frm.txtRegisterDate.BackColor)
+            ' Died after today.
+            frm.txtToDate.Text = Calender.udfDateFarsi(Today.AddDays(3))
+            LeaveField(frm.txtToDate)
+            Assert.Equal(Color.HotPink, frm.txtToDate.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DeleteMarksTheRecordDeleted()
         Dim code As String = db.AddDeath()
         Using dlg As New Dialogs, frm As frmDeathRecord = Open()
