@@ -143,35 +143,35 @@ Module Calender
 
     Public Function udfCheckDate() As Boolean
 
-        Dim strCryptic As String
+        Dim strMessage As String
         Dim tmpToday As Date = DateAdd(DateInterval.Year, 1000, Today)
 
         ' DateAdd counts years in the current culture's calendar while Year is Gregorian, so a gap
         ' under 1000 means another calendar is active; the user is shown how to switch and False
         ' is returned.
         If Val(Today.Year) + 1000 > Val(tmpToday.Year) Then
-            strCryptic = ""
-            strCryptic += "لطفا تاريخ رايانه خود را به ميلادي تغيير دهيد"
-            strCryptic += vbCr
-            strCryptic += vbCr
-            strCryptic += "براي انجام اين تغيير مسير زير را دنبال نماييد"
-            strCryptic += vbCr
-            strCryptic += vbCr
-            strCryptic += "Control Panel"
-            strCryptic += vbCr
-            strCryptic += "Regional and Language Options"
-            strCryptic += vbCr
-            strCryptic += "Curent Format => Persian"
-            strCryptic += vbCr
-            strCryptic += "Customize This Format"
-            strCryptic += vbCr
-            strCryptic += "Date"
-            strCryptic += vbCr
-            strCryptic += "Calenar Type => Georgian (يا ميلادي)"
-            strCryptic += vbCr
-            strCryptic += vbCr
-            strCryptic += "سپس بار ديگر نسبت به اجراي برنامه اقدام نماييد"
-            MsgBox(strCryptic)
+            strMessage = ""
+            strMessage += "لطفا تاريخ رايانه خود را به ميلادي تغيير دهيد"
+            strMessage += vbCr
+            strMessage += vbCr
+            strMessage += "براي انجام اين تغيير مسير زير را دنبال نماييد"
+            strMessage += vbCr
+            strMessage += vbCr
+            strMessage += "Control Panel"
+            strMessage += vbCr
+            strMessage += "Regional and Language Options"
+            strMessage += vbCr
+            strMessage += "Curent Format => Persian"
+            strMessage += vbCr
+            strMessage += "Customize This Format"
+            strMessage += vbCr
+            strMessage += "Date"
+            strMessage += vbCr
+            strMessage += "Calenar Type => Georgian (يا ميلادي)"
+            strMessage += vbCr
+            strMessage += vbCr
+            strMessage += "سپس بار ديگر نسبت به اجراي برنامه اقدام نماييد"
+            MsgBox(strMessage)
         Else
             udfCheckDate = True
         End If

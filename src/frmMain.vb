@@ -138,7 +138,7 @@ Public Class frmMain
         ' The selected university and district reach frmManageData through the Tag properties of
         ' two of its controls.
         frmTmp.lblYear.Tag = cmbUniversity.SelectedItem
-        frmTmp.Lable2.Tag = cmbHealthNetwork.SelectedItem
+        frmTmp.lblDataTypeCaption.Tag = cmbHealthNetwork.SelectedItem
         frmTmp.ShowDialog()
     End Sub
 
@@ -565,10 +565,10 @@ Public Class frmMain
         If InputBox("لطفا كد ورود به اين بخش را وارد نماييد") <> "123123" Then
             MsgBox("كد وارد شده صحيح نمي باشد")
         ElseIf cmbUniversity.SelectedItem = "_ستاد وزارت بهداشت" AndAlso intmduUserType = MangementLevel.Super Then
-            Dim fmrTmp As New frmPassword
-            fmrTmp.lblUniversityName.Text = CStr(cmbUniversity.SelectedItem)
-            fmrTmp.Activate()
-            fmrTmp.ShowDialog()
+            Dim frmTmp As New frmPassword
+            frmTmp.lblUniversityName.Text = CStr(cmbUniversity.SelectedItem)
+            frmTmp.Activate()
+            frmTmp.ShowDialog()
         Else
             MsgBox("ورود به اين بخش فقط براي كاربران سطح ستاد وزارت بهداشت مجاز مي باشد")
         End If
@@ -578,10 +578,10 @@ Public Class frmMain
         ' A university has to be chosen before its password can be asked for.
         If cmbUniversity.SelectedIndex > 0 Then
             If udfPassHealthNetworkList() = True Then
-                Dim fmrTmp As New frmPassword
-                fmrTmp.lblUniversityName.Text = CStr(cmbUniversity.SelectedItem)
-                fmrTmp.Activate()
-                fmrTmp.ShowDialog()
+                Dim frmTmp As New frmPassword
+                frmTmp.lblUniversityName.Text = CStr(cmbUniversity.SelectedItem)
+                frmTmp.Activate()
+                frmTmp.ShowDialog()
             Else
                 Exit Sub
             End If
@@ -682,11 +682,11 @@ Public Class frmMain
         ' A district has to be chosen before its password can be asked for.
         If cmbHealthNetwork.SelectedIndex > 0 Then
             If udfPassHospital() = True Then
-                Dim fmrTmp As New frmPassword
-                fmrTmp.lblUniversityName.Text = CStr(cmbHealthNetwork.SelectedItem)
-                fmrTmp.lblUniversityName.Tag = "tblHospital"
-                fmrTmp.Activate()
-                fmrTmp.ShowDialog()
+                Dim frmTmp As New frmPassword
+                frmTmp.lblUniversityName.Text = CStr(cmbHealthNetwork.SelectedItem)
+                frmTmp.lblUniversityName.Tag = "tblHospital"
+                frmTmp.Activate()
+                frmTmp.ShowDialog()
             Else
                 Exit Sub
             End If

@@ -22,7 +22,7 @@ Partial Class frmManageData
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmManageData))
         Me.btnDataTransfer = New System.Windows.Forms.Button
         Me.lblYear = New System.Windows.Forms.Label
-        Me.Lable2 = New System.Windows.Forms.Label
+        Me.lblDataTypeCaption = New System.Windows.Forms.Label
         Me.nudYear = New System.Windows.Forms.NumericUpDown
         Me.lblCityName = New System.Windows.Forms.Label
         Me.lblPath = New System.Windows.Forms.Label
@@ -51,15 +51,15 @@ Partial Class frmManageData
         Me.lblYear.TabIndex = 234
         Me.lblYear.Text = "سال اطلاعات :"
         '
-        'Lable2
+        'lblDataTypeCaption
         '
-        Me.Lable2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Lable2.AutoSize = True
-        Me.Lable2.Location = New System.Drawing.Point(151, 92)
-        Me.Lable2.Name = "Lable2"
-        Me.Lable2.Size = New System.Drawing.Size(56, 13)
-        Me.Lable2.TabIndex = 235
-        Me.Lable2.Text = "نوع داده :"
+        Me.lblDataTypeCaption.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblDataTypeCaption.AutoSize = True
+        Me.lblDataTypeCaption.Location = New System.Drawing.Point(151, 92)
+        Me.lblDataTypeCaption.Name = "lblDataTypeCaption"
+        Me.lblDataTypeCaption.Size = New System.Drawing.Size(56, 13)
+        Me.lblDataTypeCaption.TabIndex = 235
+        Me.lblDataTypeCaption.Text = "نوع داده :"
         '
         'nudYear
         '
@@ -136,7 +136,7 @@ Partial Class frmManageData
         Me.Controls.Add(Me.lblCityName)
         Me.Controls.Add(Me.nudYear)
         Me.Controls.Add(Me.lblYear)
-        Me.Controls.Add(Me.Lable2)
+        Me.Controls.Add(Me.lblDataTypeCaption)
         Me.Controls.Add(Me.btnDataTransfer)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -154,7 +154,7 @@ Partial Class frmManageData
     End Sub
     Friend WithEvents btnDataTransfer As System.Windows.Forms.Button
     Friend WithEvents lblYear As System.Windows.Forms.Label
-    Friend WithEvents Lable2 As System.Windows.Forms.Label
+    Friend WithEvents lblDataTypeCaption As System.Windows.Forms.Label
     Friend WithEvents nudYear As System.Windows.Forms.NumericUpDown
     Friend WithEvents lblCityName As System.Windows.Forms.Label
     Friend WithEvents lblPath As System.Windows.Forms.Label

@@ -27,14 +27,14 @@ Public Class frmManageData
 
     Private Sub subPathFile()
 
-        Dim frsO As New OpenFileDialog
-        frsO.Filter = "Data files Access or InfoPath|*.xml;*.mdb"
-        frsO.FilterIndex = 2
-        frsO.RestoreDirectory = True
+        Dim FileDialogTMP As New OpenFileDialog
+        FileDialogTMP.Filter = "Data files Access or InfoPath|*.xml;*.mdb"
+        FileDialogTMP.FilterIndex = 2
+        FileDialogTMP.RestoreDirectory = True
 
         Try
-            frsO.ShowDialog()
-            lblPath.Text = frsO.FileName
+            FileDialogTMP.ShowDialog()
+            lblPath.Text = FileDialogTMP.FileName
         Catch ex As Exception
             MessageBox.Show("باز كردن فايل با مشكل مواجه شد." & Chr(13) & "Original error: " & ex.Message)
             Exit Sub
@@ -149,7 +149,7 @@ Public Class frmManageData
     Private Sub subDataAccess()
 
         Dim intCount As Integer
-        Dim stScript As String
+        Dim stColumns As String
         '-----------------------------------------------------------------------------------------
         ' Append Records 
         ' Select Count Record 
@@ -194,7 +194,7 @@ Public Class frmManageData
         ' APPEND Query 
         ' ----------------------------------------------------------
         ' The columns the record form writes (frmDeathRecord.3.vb)
-        stScript = "DeathCode, SerialCode, University, UniversityCode, HealthNetwork, HealthNetworkCode, RecordDate, " & _
+        stColumns = "DeathCode, SerialCode, University, UniversityCode, HealthNetwork, HealthNetworkCode, RecordDate, " & _
                     "HaveIdentity, HaveIdentityCode, DeathType, DeathTypeCode, FirstName, LastName, " & _
                     "FatherName, FatherFamily, MotherName, MotherFamily, Gender, GenderCode, " & _
                     "Nationality, NationalityCode, IdentityCode, NationalCode, ProvinceIdentity, ProvinceIdentityCode, " & _
@@ -207,9 +207,9 @@ Public Class frmManageData
                     "RegistererType, RegistererTypeCode, RegistererCode, RegisterDate, BurialAttesterName, BurialAttesterFamily, BurialAttesterCode, ChangeFlag, Control, CompositionUID"
 
         If mduDataBase.udfSQLCommand("INSERT INTO tblDeath (" & _
-                                    stScript & " ) " & _
+                                    stColumns & " ) " & _
                         "SELECT " & _
-                        stScript & " " & _
+                        stColumns & " " & _
                         "FROM tblDeath IN dbDeathRecord_Temp.mdb " & _
                         "WHERE Control = 0 AND " & _
                         "HealthNetwork = '" & udfSQLText(lsbCity.SelectedItem) & "' AND " & _

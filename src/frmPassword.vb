@@ -13,54 +13,54 @@ Public Class frmPassword
     Private Sub subLoadPassProvince()
         Dim strSQL As String
         Dim cmmCommand As OleDbCommand
-        Dim redReader As OleDbDataReader
+        Dim rdReader As OleDbDataReader
         Dim intRowNumber As Integer
         strSQL = "SELECT DISTINCT UniversityCode, University FROM tblHealthNetwork ORDER BY University"
         cmmCommand = New OleDbCommand(strSQL, cnConnection)
         intRowNumber = 0
         cnConnection.Open()
-        redReader = cmmCommand.ExecuteReader
-        While redReader.Read
+        rdReader = cmmCommand.ExecuteReader
+        While rdReader.Read
             grdPassList.Rows.Add()
-            grdPassList.Item(0, intRowNumber).Value = redReader("University")
-            grdPassList.Item(1, intRowNumber).Value = udfSetPass(redReader("UniversityCode"), redReader("University"))
+            grdPassList.Item(0, intRowNumber).Value = rdReader("University")
+            grdPassList.Item(1, intRowNumber).Value = udfSetPass(rdReader("UniversityCode"), rdReader("University"))
             intRowNumber = intRowNumber + 1
         End While
-        redReader.Close()
+        rdReader.Close()
         cnConnection.Close()
     End Sub
     Private Sub subLoadPassCity()
         Dim strSQL As String
         Dim cmmCommand As OleDbCommand
-        Dim redReader As OleDbDataReader
+        Dim rdReader As OleDbDataReader
         Dim intRowNumber As Integer
         strSQL = "SELECT * FROM tblAreaCity WHERE Province = ? ORDER BY City"
         cmmCommand = New OleDbCommand(strSQL, cnConnection)
         cmmCommand.Parameters.AddWithValue("@Province", lblUniversityName.Text)
         intRowNumber = 0
         cnConnection.Open()
-        redReader = cmmCommand.ExecuteReader
-        While redReader.Read
+        rdReader = cmmCommand.ExecuteReader
+        While rdReader.Read
             grdPassList.Rows.Add()
-            grdPassList.Item(0, intRowNumber).Value = redReader("City")
-            grdPassList.Item(1, intRowNumber).Value = (((intmduPasswordScore + redReader("Code") + 1) * 110) - intmduPasswordScore) - Len(grdPassList.Item(0, intRowNumber).Value)
-            grdPassList.Item(1, intRowNumber).Value = udfSetPass(redReader("Code"), redReader("City"))
+            grdPassList.Item(0, intRowNumber).Value = rdReader("City")
+            grdPassList.Item(1, intRowNumber).Value = (((intmduPasswordScore + rdReader("Code") + 1) * 110) - intmduPasswordScore) - Len(grdPassList.Item(0, intRowNumber).Value)
+            grdPassList.Item(1, intRowNumber).Value = udfSetPass(rdReader("Code"), rdReader("City"))
             intRowNumber = intRowNumber + 1
         End While
-        redReader.Close()
+        rdReader.Close()
         cnConnection.Close()
     End Sub
     ' The hospitals of the district named in lblUniversityName.
     Private Sub subLoadPassHospital()
         Dim cmmCommand As New OleDbCommand("SELECT Hospital, HospitalCode FROM tblHospital WHERE HealthNetwork = ? ORDER BY Hospital", cnConnection)
-        Dim redReader As OleDbDataReader
+        Dim rdReader As OleDbDataReader
         cmmCommand.Parameters.AddWithValue("@HealthNetwork", lblUniversityName.Text)
         cnConnection.Open()
-        redReader = cmmCommand.ExecuteReader
-        While redReader.Read
-            grdPassList.Rows.Add(redReader("Hospital"), udfSetPass(redReader("HospitalCode"), redReader("Hospital")))
+        rdReader = cmmCommand.ExecuteReader
+        While rdReader.Read
+            grdPassList.Rows.Add(rdReader("Hospital"), udfSetPass(rdReader("HospitalCode"), rdReader("Hospital")))
         End While
-        redReader.Close()
+        rdReader.Close()
         cnConnection.Close()
     End Sub
 End Class

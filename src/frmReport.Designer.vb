@@ -32,7 +32,7 @@ Partial Class frmReport
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
         Me.lblHospitalName = New System.Windows.Forms.Label
-        Me.lblRecordCaunt = New System.Windows.Forms.Label
+        Me.lblRecordCount = New System.Windows.Forms.Label
         Me.lblRecordSent = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '
@@ -154,16 +154,16 @@ Partial Class frmReport
         Me.lblHospitalName.Size = New System.Drawing.Size(135, 23)
         Me.lblHospitalName.TabIndex = 244
         '
-        'lblRecordCaunt
+        'lblRecordCount
         '
-        Me.lblRecordCaunt.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.lblRecordCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblRecordCaunt.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblRecordCaunt.ForeColor = System.Drawing.Color.Red
-        Me.lblRecordCaunt.Location = New System.Drawing.Point(34, 129)
-        Me.lblRecordCaunt.Name = "lblRecordCaunt"
-        Me.lblRecordCaunt.Size = New System.Drawing.Size(331, 23)
-        Me.lblRecordCaunt.TabIndex = 246
+        Me.lblRecordCount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblRecordCount.ForeColor = System.Drawing.Color.Red
+        Me.lblRecordCount.Location = New System.Drawing.Point(34, 129)
+        Me.lblRecordCount.Name = "lblRecordCount"
+        Me.lblRecordCount.Size = New System.Drawing.Size(331, 23)
+        Me.lblRecordCount.TabIndex = 246
         '
         'lblRecordSent
         '
@@ -183,7 +183,7 @@ Partial Class frmReport
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(469, 244)
         Me.Controls.Add(Me.lblRecordSent)
-        Me.Controls.Add(Me.lblRecordCaunt)
+        Me.Controls.Add(Me.lblRecordCount)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.lblHospitalName)
         Me.Controls.Add(Me.Label3)
@@ -222,7 +222,7 @@ Partial Class frmReport
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblHospitalName As System.Windows.Forms.Label
-    Friend WithEvents lblRecordCaunt As System.Windows.Forms.Label
+    Friend WithEvents lblRecordCount As System.Windows.Forms.Label
     Friend WithEvents lblRecordSent As System.Windows.Forms.Label
 
 End Class

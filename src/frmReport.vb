@@ -10,7 +10,7 @@ Public Class frmReport
     ''' </summary>
     Dim dsDeathRecord As New DataSet
 
-    Private Sub frmInsuranceReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         subLoadRegion()
         ' Index 0 is the first report type, so udfCheckItem passes on a fresh form.
         cmbReportType.SelectedIndex = 0
@@ -25,8 +25,8 @@ Public Class frmReport
     ''' it must be closed on entry.
     ''' </summary>
     Private Sub subLoadRegion()
-        Dim strSQLReagion As String = "SELECT * FROM tblRegion"
-        Dim cmdSQLRegion As New System.Data.OleDb.OleDbCommand(strSQLReagion, mduDataBase.cnConnection)
+        Dim strSQLRegion As String = "SELECT * FROM tblRegion"
+        Dim cmdSQLRegion As New System.Data.OleDb.OleDbCommand(strSQLRegion, mduDataBase.cnConnection)
         mduDataBase.cnConnection.Open()
         Dim rdrRegion As System.Data.OleDb.OleDbDataReader = cmdSQLRegion.ExecuteReader()
         Do While rdrRegion.Read
@@ -297,7 +297,7 @@ Public Class frmReport
             Exit Sub
         End If
 
-        lblRecordCaunt.Text = dsDeathRecord.Tables(0).Rows.Count & " ركورد جديد يافت شد"
+        lblRecordCount.Text = dsDeathRecord.Tables(0).Rows.Count & " ركورد جديد يافت شد"
         ' Tag holds the running count of sent records. It starts at 0 for each run and is
         ' increased with += below.
         lblRecordSent.Tag = 0
@@ -313,8 +313,8 @@ Public Class frmReport
             ' 6, which is never filled. The same array is sent for every record.
             Dim causes(6) As EHR_DC.CauseVO
 
-            For intIdeu As Integer = 0 To dsDeathRecord.Tables("tblDeath").Rows.Count - 1
-                If dsDeathRecord.Tables(0).Rows(intIdeu).Item("ChangeFlag") = "0" Then
+            For intRow As Integer = 0 To dsDeathRecord.Tables("tblDeath").Rows.Count - 1
+                If dsDeathRecord.Tables(0).Rows(intRow).Item("ChangeFlag") = "0" Then
 
                     ' The nested objects are built new for every record so that fields this row
                     ' leaves unset do not keep the previous row's values. deathCertificateVo
@@ -339,72 +339,72 @@ Public Class frmReport
                         deathCertificateVo.msgid.healthCareFacility = _Identifier("MOHME_IT", "MOHME_IT", "ehr1.behdasht.gov.ir::YOUR-SYSTEM-ID", "healthcare_Org_ID")
 
                         ' The IDs from an earlier send go out only when DeathCode contains
-                        ' intmduDomainName. Otherwise msgid has no CompositionUID or PatienUID.
-                        If InStr(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathCode"), intmduDomainName) <> 0 Then
-                            deathCertificateVo.msgid.CompositionUID = dsDeathRecord.Tables(0).Rows(intIdeu).Item("CompositionUID")
-                            deathCertificateVo.msgid.PatienUID = dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathCode")
+                        ' strmduDomainName. Otherwise msgid has no CompositionUID or PatienUID.
+                        If InStr(dsDeathRecord.Tables(0).Rows(intRow).Item("DeathCode"), strmduDomainName) <> 0 Then
+                            deathCertificateVo.msgid.CompositionUID = dsDeathRecord.Tables(0).Rows(intRow).Item("CompositionUID")
+                            deathCertificateVo.msgid.PatienUID = dsDeathRecord.Tables(0).Rows(intRow).Item("DeathCode")
                         End If
 
-                        deathCertificateVo.DeathRegistration.CertificateSerialNumber = dsDeathRecord.Tables(0).Rows(intIdeu).Item("SerialCode")
-                        deathCertificateVo.DeathRegistration.RegistrationArea.Province = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("University"), _
-                                                                                 dsDeathRecord.Tables(0).Rows(intIdeu).Item("UniversityCode"), "Death_Local")
-                        deathCertificateVo.DeathRegistration.RegistrationArea.City = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("HealthNetwork"), _
-                                                                                 dsDeathRecord.Tables(0).Rows(intIdeu).Item("HealthNetworkCode"), "Death_Local")
-                        deathCertificateVo.DeathRegistration.RegistrationArea.District = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("Hospital"), _
-                                                                                 dsDeathRecord.Tables(0).Rows(intIdeu).Item("HospitalCode"), "Death_Local")
-                        deathCertificateVo.person.firstName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("FirstName")
-                        deathCertificateVo.person.lastName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("LastName")
-                        deathCertificateVo.person.Mother_FirstName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("MotherName")
-                        deathCertificateVo.person.Mother_LastName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("MotherFamily")
-                        deathCertificateVo.person.Father_FirstName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("FatherName")
-                        deathCertificateVo.person.Father_LastName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("FatherFamily")
-                        deathCertificateVo.person.gender = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("Gender"), _
-                                                                        dsDeathRecord.Tables(0).Rows(intIdeu).Item("GenderCode"), "ISO 22220")
-                        deathCertificateVo.person.nationality = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("Nationality"), _
-                                                                        dsDeathRecord.Tables(0).Rows(intIdeu).Item("NationalityCode"), "ISO 22220")
-                        deathCertificateVo.person.IDCardNumber = dsDeathRecord.Tables(0).Rows(intIdeu).Item("IdentityCode")
-                        deathCertificateVo.person.nationalCode = dsDeathRecord.Tables(0).Rows(intIdeu).Item("NationalCode")
-                        deathCertificateVo.person.IDIssueArea.Province = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceIdentity"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceIdentityCode"), "Death_Local")
-                        deathCertificateVo.person.IDIssueArea.City = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityIdentity"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityIdentityCode"), "Death_Local")
-                        deathCertificateVo.person.birthDate.ISOString = udfChangeDateToEng(Calender.udfDateEng(dsDeathRecord.Tables(0).Rows(intIdeu).Item("BirthDate")))
-                        deathCertificateVo.DeathRegistration.BasicDeathDetails.DeathDate.ISOString = udfChangeDateToEng(Calender.udfDateEng(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathDate")))
+                        deathCertificateVo.DeathRegistration.CertificateSerialNumber = dsDeathRecord.Tables(0).Rows(intRow).Item("SerialCode")
+                        deathCertificateVo.DeathRegistration.RegistrationArea.Province = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("University"), _
+                                                                                 dsDeathRecord.Tables(0).Rows(intRow).Item("UniversityCode"), "Death_Local")
+                        deathCertificateVo.DeathRegistration.RegistrationArea.City = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("HealthNetwork"), _
+                                                                                 dsDeathRecord.Tables(0).Rows(intRow).Item("HealthNetworkCode"), "Death_Local")
+                        deathCertificateVo.DeathRegistration.RegistrationArea.District = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("Hospital"), _
+                                                                                 dsDeathRecord.Tables(0).Rows(intRow).Item("HospitalCode"), "Death_Local")
+                        deathCertificateVo.person.firstName = dsDeathRecord.Tables(0).Rows(intRow).Item("FirstName")
+                        deathCertificateVo.person.lastName = dsDeathRecord.Tables(0).Rows(intRow).Item("LastName")
+                        deathCertificateVo.person.Mother_FirstName = dsDeathRecord.Tables(0).Rows(intRow).Item("MotherName")
+                        deathCertificateVo.person.Mother_LastName = dsDeathRecord.Tables(0).Rows(intRow).Item("MotherFamily")
+                        deathCertificateVo.person.Father_FirstName = dsDeathRecord.Tables(0).Rows(intRow).Item("FatherName")
+                        deathCertificateVo.person.Father_LastName = dsDeathRecord.Tables(0).Rows(intRow).Item("FatherFamily")
+                        deathCertificateVo.person.gender = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("Gender"), _
+                                                                        dsDeathRecord.Tables(0).Rows(intRow).Item("GenderCode"), "ISO 22220")
+                        deathCertificateVo.person.nationality = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("Nationality"), _
+                                                                        dsDeathRecord.Tables(0).Rows(intRow).Item("NationalityCode"), "ISO 22220")
+                        deathCertificateVo.person.IDCardNumber = dsDeathRecord.Tables(0).Rows(intRow).Item("IdentityCode")
+                        deathCertificateVo.person.nationalCode = dsDeathRecord.Tables(0).Rows(intRow).Item("NationalCode")
+                        deathCertificateVo.person.IDIssueArea.Province = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("ProvinceIdentity"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("ProvinceIdentityCode"), "Death_Local")
+                        deathCertificateVo.person.IDIssueArea.City = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("CityIdentity"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("CityIdentityCode"), "Death_Local")
+                        deathCertificateVo.person.birthDate.ISOString = udfChangeDateToEng(Calender.udfDateEng(dsDeathRecord.Tables(0).Rows(intRow).Item("BirthDate")))
+                        deathCertificateVo.DeathRegistration.BasicDeathDetails.DeathDate.ISOString = udfChangeDateToEng(Calender.udfDateEng(dsDeathRecord.Tables(0).Rows(intRow).Item("DeathDate")))
 
                         ' Only "1" marks the birth date as estimated. Any other value, including
                         ' an empty string, is sent as accurate.
-                        If dsDeathRecord.Tables(0).Rows(intIdeu).Item("BirthDateAcuracy") = "1" Then
-                            deathCertificateVo.person.birthdateAccuracy = _CS("Estimated", "EEE", "ISO_13606")
+                        If dsDeathRecord.Tables(0).Rows(intRow).Item("BirthDateAcuracy") = "1" Then
+                            deathCertificateVo.person.birthdateAccuracy = _CodedText("Estimated", "EEE", "ISO_13606")
                         Else
-                            deathCertificateVo.person.birthdateAccuracy = _CS("Accurate", "AAA", "ISO_13606")
+                            deathCertificateVo.person.birthdateAccuracy = _CodedText("Accurate", "AAA", "ISO_13606")
                         End If
 
-                        deathCertificateVo.person.livingPlaceArea.Province = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceLive"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceLiveCode"), "Death_Local")
-                        deathCertificateVo.person.livingPlaceArea.City = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityLive"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityLiveCode"), "Death_Local")
+                        deathCertificateVo.person.livingPlaceArea.Province = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("ProvinceLive"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("ProvinceLiveCode"), "Death_Local")
+                        deathCertificateVo.person.livingPlaceArea.City = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("CityLive"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("CityLiveCode"), "Death_Local")
 
-                        deathCertificateVo.person.livingPlaceArea.District = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DistrictLive"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("DistrictLiveCode"), "Death_Local")
-                        deathCertificateVo.person.livingPlaceArea.Town = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("TownLive"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("TownLiveCode"), "Death_Local")
-                        deathCertificateVo.person.livingPlaceArea.RuralArea = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("RuralAreaLive"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("RuralAreaLiveCode"), "Death_Local")
-                        deathCertificateVo.person.livingPlaceArea.Village = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("VillageLive"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("VillageLiveCode"), "Death_Local")
+                        deathCertificateVo.person.livingPlaceArea.District = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("DistrictLive"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("DistrictLiveCode"), "Death_Local")
+                        deathCertificateVo.person.livingPlaceArea.Town = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("TownLive"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("TownLiveCode"), "Death_Local")
+                        deathCertificateVo.person.livingPlaceArea.RuralArea = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("RuralAreaLive"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("RuralAreaLiveCode"), "Death_Local")
+                        deathCertificateVo.person.livingPlaceArea.Village = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("VillageLive"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("VillageLiveCode"), "Death_Local")
 
-                        deathCertificateVo.person.livingPlaceArea.RuralArea = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("LivingType"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("LivingTypeCode"), "Death_Local")
-                        deathCertificateVo.person.postalCode = dsDeathRecord.Tables(0).Rows(intIdeu).Item("PostalCode")
-                        Me.Tag = dsDeathRecord.Tables(0).Rows(intIdeu).Item("HomeTel")
+                        deathCertificateVo.person.livingPlaceArea.RuralArea = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("LivingType"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("LivingTypeCode"), "Death_Local")
+                        deathCertificateVo.person.postalCode = dsDeathRecord.Tables(0).Rows(intRow).Item("PostalCode")
+                        Me.Tag = dsDeathRecord.Tables(0).Rows(intRow).Item("HomeTel")
 
-                        deathCertificateVo.DeathRegistration.DeathArea.Province = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceDeath"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("ProvinceDeathCode"), "Death_Local")
-                        deathCertificateVo.DeathRegistration.DeathArea.City = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityDeath"), _
-                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("CityDeathCode"), "Death_Local")
+                        deathCertificateVo.DeathRegistration.DeathArea.Province = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("ProvinceDeath"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("ProvinceDeathCode"), "Death_Local")
+                        deathCertificateVo.DeathRegistration.DeathArea.City = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("CityDeath"), _
+                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("CityDeathCode"), "Death_Local")
 
-                        deathCertificateVo.DeathRegistration.BasicDeathDetails.DeathLocation = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathPlaceType"), _
-                                                                             dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathPlaceTypeCode"), "Death_Local")
+                        deathCertificateVo.DeathRegistration.BasicDeathDetails.DeathLocation = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("DeathPlaceType"), _
+                                                                             dsDeathRecord.Tables(0).Rows(intRow).Item("DeathPlaceTypeCode"), "Death_Local")
 
                         ' Slot 0 is reset for each record so a stillbirth or pregnancy entry does
                         ' not carry over from the previous row. Slots 1 to 5 are overwritten every
@@ -412,58 +412,58 @@ Public Class frmReport
                         causes(0) = Nothing
                         ' Only death type codes 2 and 3 add a type cause; any other code leaves
                         ' slot 0 empty.
-                        If dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathTypeCode") = 2 Then
+                        If dsDeathRecord.Tables(0).Rows(intRow).Item("DeathTypeCode") = 2 Then
                             causes(0) = New EHR_DC.CauseVO
-                            causes(0).Cause = _CS("Still Born", "901", "Death_Local")
-                            causes(0).Status = _CS("DeathCause_DeathType", "DeathType", "Death_Local")
-                        ElseIf dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathTypeCode") = 3 Then
+                            causes(0).Cause = _CodedText("Still Born", "901", "Death_Local")
+                            causes(0).Status = _CodedText("DeathCause_DeathType", "DeathType", "Death_Local")
+                        ElseIf dsDeathRecord.Tables(0).Rows(intRow).Item("DeathTypeCode") = 3 Then
                             causes(0) = New EHR_DC.CauseVO
-                            causes(0).Cause = _CS("Pregnancy-related Condition, unspecified", "O26.9", "Death_Local")
-                            causes(0).Status = _CS("DeathCause_Preg", "DeathType", "Death_Local")
+                            causes(0).Cause = _CodedText("Pregnancy-related Condition, unspecified", "O26.9", "Death_Local")
+                            causes(0).Status = _CodedText("DeathCause_Preg", "DeathType", "Death_Local")
                         End If
 
                         causes(1) = New EHR_DC.CauseVO
-                        causes(1).Cause = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_1.DieReasonEngDesc"), _
-                                                                                dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_1.ICD_Code"), "Death_Local")
-                        causes(1).Status = _CS("DeathCause_1", "1", "Death_Local")
+                        causes(1).Cause = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_1.DieReasonEngDesc"), _
+                                                                                dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_1.ICD_Code"), "Death_Local")
+                        causes(1).Status = _CodedText("DeathCause_1", "1", "Death_Local")
 
                         causes(2) = New EHR_DC.CauseVO
-                        causes(2).Cause = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_2.DieReasonEngDesc"), _
-                                                                                dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_2.ICD_Code"), "Death_Local")
-                        causes(2).Status = _CS("DeathCause_2", "2", "Death_Local")
+                        causes(2).Cause = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_2.DieReasonEngDesc"), _
+                                                                                dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_2.ICD_Code"), "Death_Local")
+                        causes(2).Status = _CodedText("DeathCause_2", "2", "Death_Local")
 
                         causes(3) = New EHR_DC.CauseVO
-                        causes(3).Cause = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_3.DieReasonEngDesc"), _
-                                                                                dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_3.ICD_Code"), "Death_Local")
-                        causes(3).Status = _CS("DeathCause_3", "3", "Death_Local")
+                        causes(3).Cause = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_3.DieReasonEngDesc"), _
+                                                                                dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_3.ICD_Code"), "Death_Local")
+                        causes(3).Status = _CodedText("DeathCause_3", "3", "Death_Local")
 
                         causes(4) = New EHR_DC.CauseVO
-                        causes(4).Cause = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_M1.DieReasonEngDesc"), _
-                                                                                dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_M1.ICD_Code"), "Death_Local")
-                        causes(4).Status = _CS("DeathCause_M1", "M1", "Death_Local")
+                        causes(4).Cause = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_M1.DieReasonEngDesc"), _
+                                                                                dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_M1.ICD_Code"), "Death_Local")
+                        causes(4).Status = _CodedText("DeathCause_M1", "M1", "Death_Local")
 
                         causes(5) = New EHR_DC.CauseVO
-                        causes(5).Cause = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_M2.DieReasonEngDesc"), _
-                                                                                dsDeathRecord.Tables(0).Rows(intIdeu).Item("tblDeathGroup_M2.ICD_Code"), "Death_Local")
-                        causes(5).Status = _CS("DeathCause_M2", "M2", "Death_Local")
+                        causes(5).Cause = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_M2.DieReasonEngDesc"), _
+                                                                                dsDeathRecord.Tables(0).Rows(intRow).Item("tblDeathGroup_M2.ICD_Code"), "Death_Local")
+                        causes(5).Status = _CodedText("DeathCause_M2", "M2", "Death_Local")
 
                         deathCertificateVo.DeathRegistration.BasicDeathDetails.Cause = causes
 
-                        deathCertificateVo.DeathRegistration.Comment = dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathCauseDesc")
+                        deathCertificateVo.DeathRegistration.Comment = dsDeathRecord.Tables(0).Rows(intRow).Item("DeathCauseDesc")
 
                         ' Each case compares the stored type name as exact text. A type not listed
                         ' leaves OrganizationRegistrer.ID unset, and the non-council types send
                         ' the fixed id "000000".
-                        Select Case dsDeathRecord.Tables(0).Rows(intIdeu).Item("RegistererType")
+                        Select Case dsDeathRecord.Tables(0).Rows(intRow).Item("RegistererType")
                             Case "پزشك"
                                 deathCertificateVo.DeathRegistration.OrganizationRegistrer.ID = _Identifier("med_council", "med_council", _
-                                                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("RegistererCode"), "med_id")
+                                                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("RegistererCode"), "med_id")
                             Case "پزشك متخصص"
                                 deathCertificateVo.DeathRegistration.OrganizationRegistrer.ID = _Identifier("med_council", "med_council", _
-                                                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("RegistererCode"), "med_id")
+                                                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("RegistererCode"), "med_id")
                             Case "ماما"
                                 deathCertificateVo.DeathRegistration.OrganizationRegistrer.ID = _Identifier("midwife_council", "midwife_council", _
-                                                                                                            dsDeathRecord.Tables(0).Rows(intIdeu).Item("RegistererCode"), "midwife_id")
+                                                                                                            dsDeathRecord.Tables(0).Rows(intRow).Item("RegistererCode"), "midwife_id")
                             Case "رابط بهداشت"
                                 deathCertificateVo.DeathRegistration.OrganizationRegistrer.ID = _Identifier("", "Volenteer", _
                                                                                                             "000000", "null")
@@ -478,16 +478,16 @@ Public Class frmReport
                                                                                                             "000000", "null")
                         End Select
 
-                        deathCertificateVo.DeathRegistration.SourceOfNotification = _CS(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DiagnoseSource"), _
-                                                                                 dsDeathRecord.Tables(0).Rows(intIdeu).Item("DiagnoseSourceCode"), "Death_Local")
+                        deathCertificateVo.DeathRegistration.SourceOfNotification = _CodedText(dsDeathRecord.Tables(0).Rows(intRow).Item("DiagnoseSource"), _
+                                                                                 dsDeathRecord.Tables(0).Rows(intRow).Item("DiagnoseSourceCode"), "Death_Local")
 
-                        deathCertificateVo.DeathRegistration.CertificateIssueDate.ISOString = udfChangeDateToEng(Calender.udfDateEng(dsDeathRecord.Tables(0).Rows(intIdeu).Item("RegisterDate")))
-                        deathCertificateVo.DeathRegistration.OrganizationRegistrer.Name = dsDeathRecord.Tables(0).Rows(intIdeu).Item("InstituteName")
+                        deathCertificateVo.DeathRegistration.CertificateIssueDate.ISOString = udfChangeDateToEng(Calender.udfDateEng(dsDeathRecord.Tables(0).Rows(intRow).Item("RegisterDate")))
+                        deathCertificateVo.DeathRegistration.OrganizationRegistrer.Name = dsDeathRecord.Tables(0).Rows(intRow).Item("InstituteName")
                         deathCertificateVo.DeathRegistration.BurialAttesterDetails = New EHR_DC.healthcareProviderVO
-                        deathCertificateVo.DeathRegistration.BurialAttesterDetails.firstName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("BurialAttesterName")
-                        deathCertificateVo.DeathRegistration.BurialAttesterDetails.lastName = dsDeathRecord.Tables(0).Rows(intIdeu).Item("BurialAttesterFamily")
+                        deathCertificateVo.DeathRegistration.BurialAttesterDetails.firstName = dsDeathRecord.Tables(0).Rows(intRow).Item("BurialAttesterName")
+                        deathCertificateVo.DeathRegistration.BurialAttesterDetails.lastName = dsDeathRecord.Tables(0).Rows(intRow).Item("BurialAttesterFamily")
                         deathCertificateVo.DeathRegistration.BurialAttesterDetails.identifier = _Identifier("med_council", "med_council", _
-                                                                                                    dsDeathRecord.Tables(0).Rows(intIdeu).Item("BurialAttesterCode"), "med_id")
+                                                                                                    dsDeathRecord.Tables(0).Rows(intRow).Item("BurialAttesterCode"), "med_id")
 
                     Catch ex As Exception
                         Debug.Print(ex.Message)
@@ -503,12 +503,12 @@ Public Class frmReport
                     If resultPacket.ErrorMessage = "" Then
                         'Update SQL Data
                         strSQLReport = "UPDATE tblDeath SET ChangeFlag = '1', " & _
-                                        "DeathCode = '" & Replace(Replace(resultPacket.patientUID, intmduDomainName, ""), "'", "''") & "', " & _
-                                        "CompositionUID = '" & Replace(Replace(resultPacket.CompositionUID, intmduDomainName, ""), "'", "''") & "' " & _
-                                        "WHERE DeathCode = '" & Replace(dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathCode").ToString(), "'", "''") & "'"
+                                        "DeathCode = '" & Replace(Replace(resultPacket.patientUID, strmduDomainName, ""), "'", "''") & "', " & _
+                                        "CompositionUID = '" & Replace(Replace(resultPacket.CompositionUID, strmduDomainName, ""), "'", "''") & "' " & _
+                                        "WHERE DeathCode = '" & Replace(dsDeathRecord.Tables(0).Rows(intRow).Item("DeathCode").ToString(), "'", "''") & "'"
 
                         ' The row is found by the DeathCode read before the send. Both returned
-                        ' IDs are stored with intmduDomainName removed and quotes doubled. The
+                        ' IDs are stored with strmduDomainName removed and quotes doubled. The
                         ' sent counter grows only when this local update succeeds.
                         If udfSQLCommand(strSQLReport, mduDataBase.cnConnection) Then
                             lblRecordSent.Tag += 1
@@ -517,10 +517,10 @@ Public Class frmReport
                             MsgBox("به روز رساني اطلاعات با مشكل مواجه شده است")
                         End If
                     Else
-                        dsDeathRecord.Tables(0).Rows(intIdeu).Item("ChangeFlag") = "1"
+                        dsDeathRecord.Tables(0).Rows(intRow).Item("ChangeFlag") = "1"
                         intResult = 3
 
-                        strError += vbCr & "Err: " & dsDeathRecord.Tables(0).Rows(intIdeu).Item("DeathCode") & vbCr & _
+                        strError += vbCr & "Err: " & dsDeathRecord.Tables(0).Rows(intRow).Item("DeathCode") & vbCr & _
                         "ErrMsg: " & resultPacket.ErrorMessage & vbCr
 
                     End If
@@ -545,7 +545,7 @@ Public Class frmReport
         Exit Sub
     End Sub
 
-    Private Function _CS(ByVal value As String, ByVal code As String, ByVal terminologyId As String) As EHR_DC.DO_CODED_TEXT
+    Private Function _CodedText(ByVal value As String, ByVal code As String, ByVal terminologyId As String) As EHR_DC.DO_CODED_TEXT
 
         ' Only an empty code yields Nothing, which leaves the field out of the packet. A DBNull
         ' column fails the String conversion at the call site and is caught by the per-record
@@ -573,22 +573,22 @@ Public Class frmReport
     ''' field padded to two digits. For example, "12/5/2013" gives "20131205" and "1/05/2013" gives
     ''' "20130105".
     ''' </summary>
-    Private Function udfChangeDateToEng(ByVal strDateFarsi As String) As String
+    Private Function udfChangeDateToEng(ByVal strDate As String) As String
         Dim strDateEng As String
 
-        If IsNumeric(Mid(strDateFarsi, 1, 2)) Then
-            strDateEng = Mid(strDateFarsi, 1, 2)
-            If IsNumeric(Mid(strDateFarsi, 4, 2)) Then
-                strDateEng = Mid(strDateFarsi, 7, 4) & strDateEng & Mid(strDateFarsi, 4, 2)
+        If IsNumeric(Mid(strDate, 1, 2)) Then
+            strDateEng = Mid(strDate, 1, 2)
+            If IsNumeric(Mid(strDate, 4, 2)) Then
+                strDateEng = Mid(strDate, 7, 4) & strDateEng & Mid(strDate, 4, 2)
             Else
-                strDateEng = Mid(strDateFarsi, 6, 4) & strDateEng & "0" & Mid(strDateFarsi, 4, 1)
+                strDateEng = Mid(strDate, 6, 4) & strDateEng & "0" & Mid(strDate, 4, 1)
             End If
         Else
-            strDateEng = "0" & Mid(strDateFarsi, 1, 1)
-            If IsNumeric(Mid(strDateFarsi, 3, 2)) Then
-                strDateEng = Mid(strDateFarsi, 6, 4) & strDateEng & Mid(strDateFarsi, 3, 2)
+            strDateEng = "0" & Mid(strDate, 1, 1)
+            If IsNumeric(Mid(strDate, 3, 2)) Then
+                strDateEng = Mid(strDate, 6, 4) & strDateEng & Mid(strDate, 3, 2)
             Else
-                strDateEng = Mid(strDateFarsi, 5, 4) & strDateEng & "0" & Mid(strDateFarsi, 3, 1)
+                strDateEng = Mid(strDate, 5, 4) & strDateEng & "0" & Mid(strDate, 3, 1)
             End If
         End If
 

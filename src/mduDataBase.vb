@@ -8,7 +8,7 @@ Module mduDataBase
     Public intmduUserType As Integer = 1
     Public intmduPasswordScore As Integer = 14
 
-    Public intmduDomainName As String = "ehr1.behdasht.gov.ir::"
+    Public strmduDomainName As String = "ehr1.behdasht.gov.ir::"
     Public cnConnection As New OleDb.OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; Data Source = dbDeathRecord.mdb")
 
     ''' <summary>
