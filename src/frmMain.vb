@@ -298,7 +298,7 @@ Public Class frmMain
                 ' Hospital is written as an empty string so that subLoadRegion later derives the
                 ' district level from this row.
                 Dim strInsert As String = "INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES (?, ?, '')"
-                Dim Insert As New OleDbCommand
+                Dim Insert As OleDbCommand
                 cnConnection.Open()
                 Insert = New OleDbCommand(strInsert, cnConnection)
                 Insert.Parameters.AddWithValue("@University", Convert.ToString(cmbUniversity.SelectedItem))
@@ -364,7 +364,7 @@ Public Class frmMain
 
         If MsgBox("شما در حال ثبت نام استان، شهرستان و بيمارستان هستيد" & Chr(13) & "در صورت ثبت امكان تغيير نام ، شهرستان و بيمارستان وجود نخواهد داشت" & Chr(13) & "آيا مطمئن هستيد؟", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim strInsert As String = "INSERT INTO tblRegion (University, HealthNetwork, Hospital) VALUES (?, ?, ?)"
-            Dim Insert As New OleDbCommand
+            Dim Insert As OleDbCommand
             cnConnection.Open()
             Insert = New OleDbCommand(strInsert, cnConnection)
             Insert.Parameters.AddWithValue("@University", Convert.ToString(cmbUniversity.SelectedItem))

@@ -123,12 +123,11 @@ Public Class frmManageData
         ' ------------------------------
         ' Create an ADO.NET Connection and Command
         ' ------------------------------
-        cnConnection = New OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; Data Source = dbDeathRecord.mdb")
+        cnConnection = New OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; Data Source = " & lblPath.Text)
         cmCommand = New OleDbCommand(stSQL, cnConnection)
         '----------------------
         ' Open the connection
         '----------------------
-        cnConnection.ConnectionString = "Provider = Microsoft.Jet.OLEDB.4.0; Data Source = " & lblPath.Text
         cnConnection.Open()
 
         drReader = cmCommand.ExecuteReader()
@@ -241,7 +240,6 @@ Public Class frmManageData
         '-----------------------------------------------------------------------------------------
         Dim dsTemp As New DataSet
         Dim drTemp As DataRow
-        Dim stCityName As String
         Try
             subReadXml(dsTemp)
         Catch ex As Exception
@@ -249,11 +247,9 @@ Public Class frmManageData
             Exit Sub
         End Try
 
-        stCityName = ""
         For Each drTemp In dsTemp.Tables("tblDeath").Rows
             If drTemp.Item("Control") = 0 AndAlso Not lsbCity.Items.Contains(drTemp.Item("HealthNetwork")) Then
                 lsbCity.Items.Add(drTemp.Item("HealthNetwork"))
-                stCityName = drTemp.Item("HealthNetwork")
             End If
         Next drTemp
 

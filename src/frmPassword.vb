@@ -4,7 +4,7 @@ Public Class frmPassword
     Private Sub frmPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If lblUniversityName.Tag = "tblHospital" Then
             Call subLoadPassHospital()
-        ElseIf lblUniversityName.Text = "_ستاد وزارت بهداشت" And intmduUserType = 1 Then
+        ElseIf lblUniversityName.Text = "_ستاد وزارت بهداشت" And intmduUserType = MangementLevel.Super Then
             Call subLoadPassProvince()
         ElseIf lblUniversityName.Text <> "" Then
             Call subLoadPassCity()
@@ -43,7 +43,6 @@ Public Class frmPassword
         While rdReader.Read
             grdPassList.Rows.Add()
             grdPassList.Item(0, intRowNumber).Value = rdReader("City")
-            grdPassList.Item(1, intRowNumber).Value = (((intmduPasswordScore + rdReader("Code") + 1) * 110) - intmduPasswordScore) - Len(grdPassList.Item(0, intRowNumber).Value)
             grdPassList.Item(1, intRowNumber).Value = udfSetPass(rdReader("Code"), rdReader("City"))
             intRowNumber = intRowNumber + 1
         End While

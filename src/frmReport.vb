@@ -308,7 +308,7 @@ Public Class frmReport
         Try
             Dim deathCertificateVo As New EHR_DC.DeathCertificateVO
             Dim serviceEHRProvider As New EHR_DC.MainService
-            Dim resultPacket As New EHR_DC.ResultVO
+            Dim resultPacket As EHR_DC.ResultVO
             ' There are seven slots: 0 for the death-type cause, 1 to 5 for the cause codes, and
             ' 6, which is never filled. The same array is sent for every record.
             Dim causes(6) As EHR_DC.CauseVO
@@ -542,7 +542,6 @@ Public Class frmReport
         ElseIf intResult = 2 Then
             MsgBox(".ارسال گزارش با مشكل مواجه شد")
         End If
-        Exit Sub
     End Sub
 
     Private Function _CodedText(ByVal value As String, ByVal code As String, ByVal terminologyId As String) As EHR_DC.DO_CODED_TEXT

@@ -5,7 +5,7 @@ Module mduDataBase
         Super = 1
     End Enum
 
-    Public intmduUserType As Integer = 1
+    Public intmduUserType As Integer = MangementLevel.Super
     Public intmduPasswordScore As Integer = 14
 
     Public strmduDomainName As String = "ehr1.behdasht.gov.ir::"
