@@ -63,7 +63,7 @@ Partial Class frmMain
         Me.mnuFilesName = New System.Windows.Forms.ToolStripMenuItem()
         Me.tlbBook = New System.Windows.Forms.ToolStripMenuItem()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.btnControlww = New System.Windows.Forms.Button()
+        Me.btnControl = New System.Windows.Forms.Button()
         Me.btnCheck = New System.Windows.Forms.Button()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Panel1.SuspendLayout()
@@ -442,15 +442,15 @@ Partial Class frmMain
         Me.Label2.Text = "مركز مديريت شبكه"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'btnControlww
+        'btnControl
         '
-        Me.btnControlww.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.btnControlww.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.btnControlww.Location = New System.Drawing.Point(7, 116)
-        Me.btnControlww.Name = "btnControlww"
-        Me.btnControlww.Size = New System.Drawing.Size(184, 32)
-        Me.btnControlww.TabIndex = 229
-        Me.btnControlww.Text = "جك ليست"
+        Me.btnControl.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnControl.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.btnControl.Location = New System.Drawing.Point(7, 116)
+        Me.btnControl.Name = "btnControl"
+        Me.btnControl.Size = New System.Drawing.Size(184, 32)
+        Me.btnControl.TabIndex = 229
+        Me.btnControl.Text = "جك ليست"
         '
         'btnCheck
         '
@@ -520,7 +520,7 @@ Partial Class frmMain
     Friend WithEvents mnuMenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents btnDeathRecord As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents btnControlww As System.Windows.Forms.Button
+    Friend WithEvents btnControl As System.Windows.Forms.Button
     Friend WithEvents btnCheck As System.Windows.Forms.Button
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuFilesName As System.Windows.Forms.ToolStripMenuItem
