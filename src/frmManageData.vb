@@ -192,7 +192,7 @@ Public Class frmManageData
         ' ----------------------------------------------------------
         ' APPEND Query 
         ' ----------------------------------------------------------
-        ' The columns the record form writes (frmDeathRecord.3.vb)
+        ' The columns the record form writes (frmDeathRecord.Save.vb)
         stColumns = "DeathCode, SerialCode, University, UniversityCode, HealthNetwork, HealthNetworkCode, RecordDate, " & _
                     "HaveIdentity, HaveIdentityCode, DeathType, DeathTypeCode, FirstName, LastName, " & _
                     "FatherName, FatherFamily, MotherName, MotherFamily, Gender, GenderCode, " & _

@@ -1,4 +1,0 @@
-Partial Class frmDeathRecord
-    Inherits System.Windows.Forms.Form
-
-End Class
