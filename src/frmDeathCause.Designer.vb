@@ -39,7 +39,7 @@ Partial Class frmDeathCause
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.btnSearch = New System.Windows.Forms.Button
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
-        Me.lblUniversity = New System.Windows.Forms.Label
+        Me.lblRootGroup = New System.Windows.Forms.Label
         Me.tlbGroups = New System.Windows.Forms.ToolBar
         Me.tlbNewGroup = New System.Windows.Forms.ToolBarButton
         Me.tlbEditGroup = New System.Windows.Forms.ToolBarButton
@@ -210,7 +210,7 @@ Partial Class frmDeathCause
         'SplitContainer1.Panel1
         '
         Me.SplitContainer1.Panel1.Controls.Add(Me.trvGroups)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.lblUniversity)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.lblRootGroup)
         Me.SplitContainer1.Panel1.Controls.Add(Me.tlbGroups)
         Me.SplitContainer1.Panel1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.SplitContainer1.Panel1MinSize = 125
@@ -228,19 +228,19 @@ Partial Class frmDeathCause
         Me.SplitContainer1.SplitterWidth = 5
         Me.SplitContainer1.TabIndex = 392
         '
-        'lblUniversity
+        'lblRootGroup
         '
-        Me.lblUniversity.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.lblRootGroup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblUniversity.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblUniversity.ForeColor = System.Drawing.Color.MediumBlue
-        Me.lblUniversity.Location = New System.Drawing.Point(125, 4)
-        Me.lblUniversity.Name = "lblUniversity"
-        Me.lblUniversity.Size = New System.Drawing.Size(211, 22)
-        Me.lblUniversity.TabIndex = 389
-        Me.lblUniversity.Tag = "0"
-        Me.lblUniversity.Text = "علل مرگ"
-        Me.lblUniversity.Visible = False
+        Me.lblRootGroup.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblRootGroup.ForeColor = System.Drawing.Color.MediumBlue
+        Me.lblRootGroup.Location = New System.Drawing.Point(125, 4)
+        Me.lblRootGroup.Name = "lblRootGroup"
+        Me.lblRootGroup.Size = New System.Drawing.Size(211, 22)
+        Me.lblRootGroup.TabIndex = 389
+        Me.lblRootGroup.Tag = "0"
+        Me.lblRootGroup.Text = "علل مرگ"
+        Me.lblRootGroup.Visible = False
         '
         'tlbGroups
         '
@@ -432,7 +432,7 @@ Partial Class frmDeathCause
     Friend WithEvents lsvcControlSpecial As System.Windows.Forms.ColumnHeader
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
-    Friend WithEvents lblUniversity As System.Windows.Forms.Label
+    Friend WithEvents lblRootGroup As System.Windows.Forms.Label
     Friend WithEvents lblUnitLevel As System.Windows.Forms.Label
     Friend WithEvents btnEditCondition As System.Windows.Forms.Button
     Friend WithEvents lblGender As System.Windows.Forms.Label

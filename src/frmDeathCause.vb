@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Public Class frmDeathCause
-    Private Sub frmTreeViewList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDeathCause_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call subGroupLoad()
 
@@ -11,15 +11,15 @@ Public Class frmDeathCause
         trvGroups.Nodes.Clear()
         lsvItems.Items.Clear()
         ' The caller sets Me.Tag to "P" to start from the fixed root with code 8. Otherwise the
-        ' root takes its caption and code from lblUniversity.
+        ' root takes its caption and code from lblRootGroup.
         If Me.Tag = "P" Then
             trvGroups.Nodes.Add("علل مادري مرگ كودك")
             trvGroups.Nodes(0).Tag = 8
             trvGroups.Nodes(0).ImageIndex = 1
             trvGroups.Nodes(0).SelectedImageIndex = 1
         Else
-            trvGroups.Nodes.Add(lblUniversity.Text)
-            trvGroups.Nodes(0).Tag = lblUniversity.Tag
+            trvGroups.Nodes.Add(lblRootGroup.Text)
+            trvGroups.Nodes(0).Tag = lblRootGroup.Tag
             trvGroups.Nodes(0).ImageIndex = 1
             trvGroups.Nodes(0).SelectedImageIndex = 1
         End If
@@ -226,7 +226,7 @@ Public Class frmDeathCause
         btnSelect.Enabled = False
     End Sub
 
-    Private Sub txtSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchItem.KeyPress
+    Private Sub txtSearchItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchItem.KeyPress
 
         If e.KeyChar = ChrW(Keys.Return) Then
             subSearchItem()
@@ -325,8 +325,8 @@ Public Class frmDeathCause
         Dim strSQL As String
         Dim cmdCondition As OleDbCommand
         Dim drState As OleDbDataReader
-        Dim intMinAge As Double
-        Dim intMaxAge As Double
+        Dim dblMinAge As Double
+        Dim dblMaxAge As Double
 
         'بررسي جنس و سن بيماري
         If btnSelect.Tag = 1 AndAlso lsvItems.FocusedItem.SubItems(1).Text Then
@@ -335,8 +335,8 @@ Public Class frmDeathCause
         End If
         strSQL = "SELECT * FROM tblDeathCondition WHERE DeathCode = " & lsvItems.FocusedItem.Tag
         cmdCondition = New OleDbCommand(strSQL, cnConnection)
-        intMinAge = 0
-        intMaxAge = 0
+        dblMinAge = 0
+        dblMaxAge = 0
         cnConnection.Open()
         drState = cmdCondition.ExecuteReader()
         While drState.Read
@@ -349,26 +349,26 @@ Public Class frmDeathCause
                 If drState("MinUnit") = "Y" Then    ' Year
                     ' A year counts as 365.25 days and a month as 30.5 days. For example, 2 years
                     ' gives 730.5 and 6 months gives 183.
-                    intMinAge = drState("MinAge") * 365.25
+                    dblMinAge = drState("MinAge") * 365.25
                 ElseIf drState("MinUnit") = "M" Then    'Month
-                    intMinAge = drState("MinAge") * 30.5
+                    dblMinAge = drState("MinAge") * 30.5
                 Else
-                    intMinAge = drState("MinAge")   'Day
+                    dblMinAge = drState("MinAge")   'Day
                 End If
 
                 If drState("MaxUnit") = "Y" Then    ' Year
-                    intMaxAge = drState("MaxAge") * 365.25
+                    dblMaxAge = drState("MaxAge") * 365.25
                 ElseIf drState("MaxUnit") = "M" Then    'Month
-                    intMaxAge = drState("MaxAge") * 30.5
+                    dblMaxAge = drState("MaxAge") * 30.5
                 Else
-                    intMaxAge = drState("MaxAge")   'Day
+                    dblMaxAge = drState("MaxAge")   'Day
                 End If
 
                 ' The bounds are strict, so an age exactly equal to MinAge or MaxAge never
                 ' matches.
-                If intMaxAge > intMinAge Then
+                If dblMaxAge > dblMinAge Then
 
-                    If (intMinAge < lblAge.Tag AndAlso intMaxAge > lblAge.Tag) Then
+                    If (dblMinAge < lblAge.Tag AndAlso dblMaxAge > lblAge.Tag) Then
 
                         ' PerhapsType 0 blocks the pick and 1 asks for confirmation. Any other
                         ' value lets the row pass. The reader and shared connection are closed
@@ -393,7 +393,7 @@ Public Class frmDeathCause
 
                     ' When max is not above min, a row matches if the age is above the minimum or
                     ' below the maximum. With both zero, any age above 0 matches.
-                    If (intMinAge < lblAge.Tag OrElse intMaxAge > lblAge.Tag) Then
+                    If (dblMinAge < lblAge.Tag OrElse dblMaxAge > lblAge.Tag) Then
 
                         If drState("PerhapsType") = 0 Then      ' impossible
                             drState.Close()

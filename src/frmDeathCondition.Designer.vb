@@ -33,7 +33,7 @@ Partial Class frmDeathCondition
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.btnSave = New System.Windows.Forms.Button()
         Me.chbGarbageCode = New System.Windows.Forms.CheckBox()
-        Me.grdComboItem = New System.Windows.Forms.DataGridView()
+        Me.grdCondition = New System.Windows.Forms.DataGridView()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -41,7 +41,7 @@ Partial Class frmDeathCondition
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column6 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.Column7 = New System.Windows.Forms.DataGridViewComboBoxColumn()
-        CType(Me.grdComboItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grdCondition, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'txtICD_Code
@@ -160,16 +160,16 @@ Partial Class frmDeathCondition
         Me.chbGarbageCode.Text = "كد پوچ"
         Me.chbGarbageCode.UseVisualStyleBackColor = True
         '
-        'grdComboItem
+        'grdCondition
         '
-        Me.grdComboItem.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.grdCondition.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grdComboItem.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grdComboItem.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7})
-        Me.grdComboItem.Location = New System.Drawing.Point(14, 136)
-        Me.grdComboItem.Name = "grdComboItem"
-        Me.grdComboItem.Size = New System.Drawing.Size(483, 153)
-        Me.grdComboItem.TabIndex = 406
+        Me.grdCondition.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.grdCondition.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7})
+        Me.grdCondition.Location = New System.Drawing.Point(14, 136)
+        Me.grdCondition.Name = "grdCondition"
+        Me.grdCondition.Size = New System.Drawing.Size(483, 153)
+        Me.grdCondition.TabIndex = 406
         '
         'Column1
         '
@@ -230,7 +230,7 @@ Partial Class frmDeathCondition
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(607, 357)
-        Me.Controls.Add(Me.grdComboItem)
+        Me.Controls.Add(Me.grdCondition)
         Me.Controls.Add(Me.chbGarbageCode)
         Me.Controls.Add(Me.txtICD_Code)
         Me.Controls.Add(Me.Label1)
@@ -251,7 +251,7 @@ Partial Class frmDeathCondition
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "فرم تعريف شرايط "
-        CType(Me.grdComboItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grdCondition, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -268,7 +268,7 @@ Partial Class frmDeathCondition
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnSave As System.Windows.Forms.Button
     Friend WithEvents chbGarbageCode As System.Windows.Forms.CheckBox
-    Friend WithEvents grdComboItem As System.Windows.Forms.DataGridView
+    Friend WithEvents grdCondition As System.Windows.Forms.DataGridView
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn

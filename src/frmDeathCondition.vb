@@ -1,7 +1,7 @@
 Public Class frmDeathCondition
 
 #Region " Hanling Form Evetns "
-    Private Sub frmEditItem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmDeathCondition_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         subLoadPerhapsList()
         txtItem.Select()
     End Sub
@@ -18,47 +18,47 @@ Public Class frmDeathCondition
         cnConnection.Open()
         dbReader = dbcmdCommand.ExecuteReader()
         While dbReader.Read()
-            grdComboItem.Rows.Add()
-            grdComboItem.Item(0, i).Value = dbReader("DeathCode")
+            grdCondition.Rows.Add()
+            grdCondition.Item(0, i).Value = dbReader("DeathCode")
             Select Case dbReader("GenderId")
                 Case 0
-                    grdComboItem.Item(1, i).Value = "<نامشخص>"
+                    grdCondition.Item(1, i).Value = "<نامشخص>"
                 Case 1
-                    grdComboItem.Item(1, i).Value = "مرد"
+                    grdCondition.Item(1, i).Value = "مرد"
                 Case 2
-                    grdComboItem.Item(1, i).Value = "زن"
+                    grdCondition.Item(1, i).Value = "زن"
                 Case 3
-                    grdComboItem.Item(1, i).Value = "زن - مرد"
+                    grdCondition.Item(1, i).Value = "زن - مرد"
             End Select
-            grdComboItem.Item(2, i).Value = dbReader("MinAge")
-            grdComboItem.Item(3, i).Tag = dbReader("MinUnit")
+            grdCondition.Item(2, i).Value = dbReader("MinAge")
+            grdCondition.Item(3, i).Tag = dbReader("MinUnit")
             If Not IsDBNull(dbReader("MinUnit")) Then
                 Select Case dbReader("MinUnit")
                     Case "D"
-                        grdComboItem.Item(3, i).Value = "روز"
+                        grdCondition.Item(3, i).Value = "روز"
                     Case "M"
-                        grdComboItem.Item(3, i).Value = "ماه"
+                        grdCondition.Item(3, i).Value = "ماه"
                     Case "Y"
-                        grdComboItem.Item(3, i).Value = "سال"
+                        grdCondition.Item(3, i).Value = "سال"
                 End Select
             End If
-            grdComboItem.Item(4, i).Value = dbReader("MaxAge")
-            grdComboItem.Item(5, i).Tag = dbReader("MaxUnit")
+            grdCondition.Item(4, i).Value = dbReader("MaxAge")
+            grdCondition.Item(5, i).Tag = dbReader("MaxUnit")
             If Not IsDBNull(dbReader("MaxUnit")) Then
                 Select Case dbReader("MaxUnit")
                     Case "D"
-                        grdComboItem.Item(5, i).Value = "روز"
+                        grdCondition.Item(5, i).Value = "روز"
                     Case "M"
-                        grdComboItem.Item(5, i).Value = "ماه"
+                        grdCondition.Item(5, i).Value = "ماه"
                     Case "Y"
-                        grdComboItem.Item(5, i).Value = "سال"
+                        grdCondition.Item(5, i).Value = "سال"
                 End Select
             End If
             Select Case dbReader("PerhapsType")
                 Case 0
-                    grdComboItem.Item(6, i).Value = "غير ممكن"
+                    grdCondition.Item(6, i).Value = "غير ممكن"
                 Case 1
-                    grdComboItem.Item(6, i).Value = "غير محتمل"
+                    grdCondition.Item(6, i).Value = "غير محتمل"
             End Select
             i += 1
         End While
@@ -66,7 +66,7 @@ Public Class frmDeathCondition
         cnConnection.Close()
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        If Not udfChackItem() Then Exit Sub
+        If Not udfCheckItem() Then Exit Sub
         Dim strSQL As String = "UPDATE tblDeathGroup SET " & _
                                 "IsGarbage = '" & chbGarbageCode.CheckState & "', " & _
                                 "ItemCaption = '" & txtItem.Text.Replace("'", "''") & "', " & _
@@ -85,86 +85,86 @@ Public Class frmDeathCondition
         End If
     End Sub
 
-    Private Function udfChackItem() As Boolean
+    Private Function udfCheckItem() As Boolean
         Dim i As Integer = 0
-        Me.Tag = grdComboItem.Item(6, i).Value
-        If grdComboItem.Item(1, i).Value = "" Then
+        Me.Tag = grdCondition.Item(6, i).Value
+        If grdCondition.Item(1, i).Value = "" Then
 
             MsgBox("جنس انتخاب نشده است")
             Exit Function
-        ElseIf grdComboItem.Item(6, i).Value = "" Then
+        ElseIf grdCondition.Item(6, i).Value = "" Then
             MsgBox("احتمال بروز انتخاب نشده است")
             Exit Function
         Else
-            For i = 0 To grdComboItem.Rows.Count - 2
+            For i = 0 To grdCondition.Rows.Count - 2
                 ' Every row needs its gender and likelihood, not only the first.
-                If grdComboItem.Item(1, i).Value = "" Then
+                If grdCondition.Item(1, i).Value = "" Then
                     MsgBox("جنس انتخاب نشده است")
                     Exit Function
-                ElseIf grdComboItem.Item(6, i).Value = "" Then
+                ElseIf grdCondition.Item(6, i).Value = "" Then
                     MsgBox("احتمال بروز انتخاب نشده است")
                     Exit Function
                 End If
                 ' set minimum unit
-                Select Case grdComboItem.Item(3, i).Value
+                Select Case grdCondition.Item(3, i).Value
                     Case "روز"
-                        grdComboItem.Item(3, i).Tag = "D"
+                        grdCondition.Item(3, i).Tag = "D"
                     Case "ماه"
-                        grdComboItem.Item(3, i).Tag = "M"
+                        grdCondition.Item(3, i).Tag = "M"
                     Case "سال"
-                        grdComboItem.Item(3, i).Tag = "Y"
+                        grdCondition.Item(3, i).Tag = "Y"
                     Case Else
-                        If IsNumeric(grdComboItem.Item(2, i).Value) Then
+                        If IsNumeric(grdCondition.Item(2, i).Value) Then
                             MsgBox("واحد زمان انتخاب نشده است")
                             Exit Function
                         End If
                 End Select
                 ' set maximom unit
-                Select Case grdComboItem.Item(5, i).Value
+                Select Case grdCondition.Item(5, i).Value
                     Case "روز"
-                        grdComboItem.Item(5, i).Tag = "D"
+                        grdCondition.Item(5, i).Tag = "D"
                     Case "ماه"
-                        grdComboItem.Item(5, i).Tag = "M"
+                        grdCondition.Item(5, i).Tag = "M"
                     Case "سال"
-                        grdComboItem.Item(5, i).Tag = "Y"
+                        grdCondition.Item(5, i).Tag = "Y"
                     Case Else
-                        If IsNumeric(grdComboItem.Item(4, i).Value) Then
+                        If IsNumeric(grdCondition.Item(4, i).Value) Then
                             MsgBox("واحد زمان انتخاب نشده است")
                             Exit Function
                         End If
                 End Select
-                If (Not IsNumeric((grdComboItem.Item(2, i).Value))) Then
+                If (Not IsNumeric((grdCondition.Item(2, i).Value))) Then
                     MsgBox("مقدار وارد شده بايد عدد باشد", MsgBoxStyle.OkOnly)
                     Exit Function
                 Else
-                    Select Case grdComboItem.Item(3, i).Tag
+                    Select Case grdCondition.Item(3, i).Tag
                         Case "D"
-                            grdComboItem.Item(2, i).Tag = grdComboItem.Item(2, i).Value
+                            grdCondition.Item(2, i).Tag = grdCondition.Item(2, i).Value
                         Case "M"
-                            grdComboItem.Item(2, i).Tag = grdComboItem.Item(2, i).Value * 30.5
+                            grdCondition.Item(2, i).Tag = grdCondition.Item(2, i).Value * 30.5
                         Case "Y"
-                            grdComboItem.Item(2, i).Tag = grdComboItem.Item(2, i).Value * 365.25
+                            grdCondition.Item(2, i).Tag = grdCondition.Item(2, i).Value * 365.25
                     End Select
                 End If
-                If (Not IsNumeric((grdComboItem.Item(4, i).Value))) Then
+                If (Not IsNumeric((grdCondition.Item(4, i).Value))) Then
                     MsgBox("مقدار وارد شده بايد عدد باشد", MsgBoxStyle.OkOnly)
                     Exit Function
                 Else
-                    Select Case grdComboItem.Item(5, i).Tag
+                    Select Case grdCondition.Item(5, i).Tag
                         Case "D"
-                            grdComboItem.Item(4, i).Tag = grdComboItem.Item(4, i).Value
+                            grdCondition.Item(4, i).Tag = grdCondition.Item(4, i).Value
                         Case "M"
-                            grdComboItem.Item(4, i).Tag = grdComboItem.Item(4, i).Value * 30.5
+                            grdCondition.Item(4, i).Tag = grdCondition.Item(4, i).Value * 30.5
                         Case "Y"
-                            grdComboItem.Item(4, i).Tag = grdComboItem.Item(4, i).Value * 365.25
+                            grdCondition.Item(4, i).Tag = grdCondition.Item(4, i).Value * 365.25
                     End Select
                 End If
-                If Not (grdComboItem.Item(3, i).Value = Nothing) AndAlso Not (grdComboItem.Item(5, i).Value = Nothing) Then
-                    If grdComboItem.Item(3, i).Tag > grdComboItem.Item(5, i).Tag Then
+                If Not (grdCondition.Item(3, i).Value = Nothing) AndAlso Not (grdCondition.Item(5, i).Value = Nothing) Then
+                    If grdCondition.Item(3, i).Tag > grdCondition.Item(5, i).Tag Then
                         MsgBox("واحد هاي زمان وارد شده با يكديگر تناسب ندارند")
                         Exit Function
-                    ElseIf grdComboItem.Item(3, i).Tag = grdComboItem.Item(5, i).Tag Then
-                        If Val(grdComboItem.Item(2, i).Value) >= Val(grdComboItem.Item(4, i).Value) Then
+                    ElseIf grdCondition.Item(3, i).Tag = grdCondition.Item(5, i).Tag Then
+                        If Val(grdCondition.Item(2, i).Value) >= Val(grdCondition.Item(4, i).Value) Then
                             MsgBox("سن هاي وارد شده با يكديگر تناسب ندارند")
                             Exit Function
                         End If
@@ -194,11 +194,11 @@ Public Class frmDeathCondition
 
             ' set Gender Id
             Dim intGenderId As Integer = 0
-            Dim stMinUnit As String = ""
+            Dim strMinUnit As String = ""
             Dim strMaxUnit As String = ""
-            Dim shrPerhapsType As Integer = 0
-            For i As Integer = 0 To grdComboItem.Rows.Count - 2
-                Select Case grdComboItem.Item(1, i).Value
+            Dim intPerhapsType As Integer = 0
+            For i As Integer = 0 To grdCondition.Rows.Count - 2
+                Select Case grdCondition.Item(1, i).Value
                     Case "<نامشخص>"
                         intGenderId = 0
                     Case "مرد"
@@ -208,15 +208,15 @@ Public Class frmDeathCondition
                     Case "زن - مرد"
                         intGenderId = 3
                 End Select
-                Select Case grdComboItem.Item(3, i).Value
+                Select Case grdCondition.Item(3, i).Value
                     Case "روز"
-                        stMinUnit = "D"
+                        strMinUnit = "D"
                     Case "ماه"
-                        stMinUnit = "M"
+                        strMinUnit = "M"
                     Case "سال"
-                        stMinUnit = "Y"
+                        strMinUnit = "Y"
                 End Select
-                Select Case grdComboItem.Item(5, i).Value
+                Select Case grdCondition.Item(5, i).Value
                     Case "روز"
                         strMaxUnit = "D"
                     Case "ماه"
@@ -224,15 +224,15 @@ Public Class frmDeathCondition
                     Case "سال"
                         strMaxUnit = "Y"
                 End Select
-                Select Case grdComboItem.Item(6, i).Value
+                Select Case grdCondition.Item(6, i).Value
                     Case "غير ممكن"
-                        shrPerhapsType = 0
+                        intPerhapsType = 0
                     Case "غير محتمل"
-                        shrPerhapsType = 1
+                        intPerhapsType = 1
                 End Select
                 Dim intInsert As Integer
 
-                If (Not IsDBNull(grdComboItem.Item(2, i).Value)) AndAlso (Not IsDBNull(grdComboItem.Item(4, i).Value)) Then
+                If (Not IsDBNull(grdCondition.Item(2, i).Value)) AndAlso (Not IsDBNull(grdCondition.Item(4, i).Value)) Then
                     intInsert = 1
                 Else
                     intInsert = 0
@@ -242,20 +242,20 @@ Public Class frmDeathCondition
                     SQL = "INSERT INTO tblDeathCondition " & _
                         "(DieReasonSpecialId, DeathCode, GenderId, MinAge, MinUnit, MaxAge, MaxUnit, PerhapsType) VALUES ('" & _
                         lblItem.Text & "', '" & lblItem.Text & "', '" & intGenderId & "', '" & _
-                        grdComboItem.Item(2, i).Value & "', '" & stMinUnit & "', '" & _
-                        grdComboItem.Item(4, i).Value & "', '" & strMaxUnit & "', '" & _
-                        shrPerhapsType & "')"
-                ElseIf (Not IsDBNull(grdComboItem.Item(2, i).Value)) Then
+                        grdCondition.Item(2, i).Value & "', '" & strMinUnit & "', '" & _
+                        grdCondition.Item(4, i).Value & "', '" & strMaxUnit & "', '" & _
+                        intPerhapsType & "')"
+                ElseIf (Not IsDBNull(grdCondition.Item(2, i).Value)) Then
                     SQL = "INSERT INTO tblDeathCondition " & _
                         "(DieReasonSpecialId, DeathCode, GenderId, MinAge, MinUnit, MaxAge, MaxUnit, PerhapsType) VALUES ('" & _
                         lblItem.Text & "', '" & lblItem.Text & "', '" & intGenderId & "', '" & _
-                        grdComboItem.Item(2, i).Value & "', '" & stMinUnit & "', '" & _
-                        0 & "', '" & "" & "', '" & shrPerhapsType & "')"
-                ElseIf (Not IsDBNull(grdComboItem.Item(4, i).Value)) Then
+                        grdCondition.Item(2, i).Value & "', '" & strMinUnit & "', '" & _
+                        0 & "', '" & "" & "', '" & intPerhapsType & "')"
+                ElseIf (Not IsDBNull(grdCondition.Item(4, i).Value)) Then
                     SQL = "INSERT INTO tblDeathCondition " & _
                         "(DieReasonSpecialId, DeathCode, GenderId, MinAge, MinUnit, MaxAge, MaxUnit, PerhapsType) VALUES ('" & _
                         lblItem.Text & "', '" & lblItem.Text & "', '" & intGenderId & "', '" & 0 & "', '" & "" & _
-                        "', '" & grdComboItem.Item(4, i).Value & "', '" & strMaxUnit & "', '" & shrPerhapsType & "')"
+                        "', '" & grdCondition.Item(4, i).Value & "', '" & strMaxUnit & "', '" & intPerhapsType & "')"
                 Else
                     cnConnection.Close()
                     MsgBox("ذخيره اطلاعات با مشكل مواجه شد")

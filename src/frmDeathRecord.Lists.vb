@@ -360,13 +360,13 @@ Partial Public Class frmDeathRecord
 
         Select Case cmbCityList.Tag
             Case "Identity"
-                cmbCityIdentity.Tag = udfDeathCodeScalar("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
+                cmbCityIdentity.Tag = udfScalarByText("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
                 cmbProvinceIdentity.SelectedIndex = -1
                 cmbProvinceIdentity.SelectedItem = cmbProvinceIdentity.Tag
                 cmbCityIdentity.DroppedDown = False
                 txtFromDate.Select()
             Case "Live"
-                cmbCityLive.Tag = udfDeathCodeScalar("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
+                cmbCityLive.Tag = udfScalarByText("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
                 cmbProvinceLive.SelectedIndex = -1
                 cmbProvinceLive.SelectedItem = cmbProvinceLive.Tag
                 cmbCityLive.DroppedDown = False
@@ -375,7 +375,7 @@ Partial Public Class frmDeathRecord
                 ' The city Tag must be set before the province is selected, because selecting the
                 ' province runs its SelectedIndexChanged handler, which reads this Tag to pick the
                 ' city in the reloaded list.
-                cmbCityDeath.Tag = udfDeathCodeScalar("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
+                cmbCityDeath.Tag = udfScalarByText("SELECT Code FROM tblAreaCity WHERE City = ?", cmbCityList.SelectedItem)
                 cmbProvinceDeath.SelectedIndex = -1
                 cmbProvinceDeath.SelectedItem = cmbProvinceDeath.Tag
                 cmbCityDeath.DroppedDown = False
@@ -470,8 +470,8 @@ Partial Public Class frmDeathRecord
         End If
 
 
-        Dim fndDeathCause As frmDeathCause = New frmDeathCause
-        With fndDeathCause
+        Dim frmTmp As frmDeathCause = New frmDeathCause
+        With frmTmp
             .Activate()
             ' Hiding the edit toolbar and the condition button turns the cause tree into a
             ' pick-only list.
@@ -529,8 +529,8 @@ Partial Public Class frmDeathRecord
         End If
 
 
-        Dim fndDeathCause As frmDeathCause = New frmDeathCause
-        With fndDeathCause
+        Dim frmTmp As frmDeathCause = New frmDeathCause
+        With frmTmp
             .Activate()
             .tlbCutGroup.Visible = False
             .tlbCutItem.Visible = False

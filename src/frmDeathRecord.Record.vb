@@ -10,7 +10,7 @@ Partial Public Class frmDeathRecord
             Case (txtDeathSerialCode.Text = "   -") OrElse (btnSave.Tag = "EDIT")
             ' The dash is stripped before lookup, so "123-456789" is searched as "123456789". Any
             ' non-empty DeathCode for that serial counts as a duplicate.
-            Case udfDeathCodeScalar("SELECT DeathCode FROM tblDeath WHERE SerialCode = ?", Replace(txtDeathSerialCode.Text, "-", "")) <> ""
+            Case udfScalarByText("SELECT DeathCode FROM tblDeath WHERE SerialCode = ?", Replace(txtDeathSerialCode.Text, "-", "")) <> ""
                 MsgBox("شماره سريال گواهي فوت وارد شده تكراري است.")
                 txtDeathSerialCode.Select()
                 Exit Function
@@ -57,7 +57,7 @@ Partial Public Class frmDeathRecord
                     ' The duplicate national code check runs only for new records, never in EDIT
                     ' mode.
                     Case btnSave.Tag = "SAVE"
-                        If udfDeathCodeScalar("SELECT DeathCode FROM tblDeath WHERE NationalCode = ?", Replace(txtNationalCode.Text, "-", "")) <> "" Then
+                        If udfScalarByText("SELECT DeathCode FROM tblDeath WHERE NationalCode = ?", Replace(txtNationalCode.Text, "-", "")) <> "" Then
                             MsgBox("شماره ملي متوفي وارد شده تكراري است.")
                             ' Marking the field HotPink makes later calls stop at the colour check
                             ' above until something else recolours the field.
@@ -199,11 +199,11 @@ Partial Public Class frmDeathRecord
     End Function
 
     ''' <summary>
-    ''' Returns the first DeathCode matching the single parameter, or "" when there is no row or the
-    ''' value is DBNull. The shared connection must be closed on entry, since opening an already
-    ''' open OleDbConnection throws. Finally closes it even when the query fails.
+    ''' Returns the first value the query finds for the single parameter, or "" when there is no
+    ''' row or the value is DBNull. The shared connection must be closed on entry, since opening an
+    ''' already open OleDbConnection throws. Finally closes it even when the query fails.
     ''' </summary>
-    Private Function udfDeathCodeScalar(ByVal sqlText As String, ByVal value As String) As String
+    Private Function udfScalarByText(ByVal sqlText As String, ByVal value As String) As String
         Dim cmd As New OleDbCommand(sqlText, cnConnection)
         cmd.Parameters.AddWithValue("?", value)
         cnConnection.Open()
@@ -345,7 +345,7 @@ Partial Public Class frmDeathRecord
         txtRegisterDate.Text = ""
 
         subEnableItems()
-        subSelectDefualtProvince()
+        subSelectDefaultProvince()
 
         ' The new record key is made last, after every field is reset.
         lblGUIDCode.Text = Guid.NewGuid.ToString
@@ -356,7 +356,7 @@ Partial Public Class frmDeathRecord
     ''' SelectedItem is matched against the list by value. If the default province is not in a list,
     ''' that combo keeps the -1 set by subNewDeath.
     ''' </summary>
-    Private Sub subSelectDefualtProvince()
+    Private Sub subSelectDefaultProvince()
         cmbProvinceIdentity.SelectedItem = lblDefaultProvince.Tag
         cmbProvinceLive.SelectedItem = lblDefaultProvince.Tag
         cmbProvinceDeath.SelectedItem = lblDefaultProvince.Tag

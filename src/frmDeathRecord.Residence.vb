@@ -51,7 +51,7 @@ Partial Public Class frmDeathRecord
     ''' 1, and its last digit is 1, so it passes. Every early exit returns False.
     ''' </summary>
     Private Function udfNationalCodeValidity(ByVal strNationalCode As String) As Boolean
-        Dim DouMultiply As Integer = 0
+        Dim intSum As Integer = 0
         Dim IntCounter As Integer = 0
 
         strNationalCode = udfMaskString(strNationalCode)
@@ -71,15 +71,15 @@ Partial Public Class frmDeathRecord
         End If
 
         For IntCounter = 1 To 9
-            DouMultiply = DouMultiply + (Val(Mid(strNationalCode, IntCounter, 1)) * (11 - IntCounter))
+            intSum = intSum + (Val(Mid(strNationalCode, IntCounter, 1)) * (11 - IntCounter))
         Next
 
-        DouMultiply = DouMultiply Mod 11
+        intSum = intSum Mod 11
 
-        If DouMultiply = 0 OrElse DouMultiply = 1 Then
-            If DouMultiply = CDbl(Mid(strNationalCode, 10, 1)) Then udfNationalCodeValidity = True
+        If intSum = 0 OrElse intSum = 1 Then
+            If intSum = CDbl(Mid(strNationalCode, 10, 1)) Then udfNationalCodeValidity = True
         Else
-            If 11 - DouMultiply = CDbl(Mid(strNationalCode, 10, 1)) Then udfNationalCodeValidity = True
+            If 11 - intSum = CDbl(Mid(strNationalCode, 10, 1)) Then udfNationalCodeValidity = True
         End If
     End Function
 

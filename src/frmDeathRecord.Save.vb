@@ -23,8 +23,8 @@ Partial Public Class frmDeathRecord
                 Exit Sub
             End If
         End If
-        Dim fra As New frmDeathCause
-        With fra
+        Dim frmTmp As New frmDeathCause
+        With frmTmp
             .Activate()
             .tlbCutGroup.Visible = False
             .tlbCutItem.Visible = False
@@ -53,8 +53,8 @@ Partial Public Class frmDeathRecord
         End With
     End Sub
     Private Sub btnDeathCause_M1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeathCause_M1.Click
-        Dim fra As New frmDeathCause
-        With fra
+        Dim frmTmp As New frmDeathCause
+        With frmTmp
             .Activate()
             .tlbCutGroup.Visible = False
             .tlbCutItem.Visible = False
@@ -85,8 +85,8 @@ Partial Public Class frmDeathRecord
         End With
     End Sub
     Private Sub btnDeathCause_M2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeathCause_M2.Click
-        Dim fra As New frmDeathCause
-        With fra
+        Dim frmTmp As New frmDeathCause
+        With frmTmp
             .Activate()
             .tlbCutGroup.Visible = False
             .tlbCutItem.Visible = False

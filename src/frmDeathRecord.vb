@@ -3,7 +3,7 @@ Partial Public Class frmDeathRecord
 
 #Region "Date Section"
 
-    Private Sub nudDateUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudRegisterDateUpDown.ValueChanged
+    Private Sub nudRegisterDateUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudRegisterDateUpDown.ValueChanged
         ' The spinner value is a day offset from the base date kept in its Tag, so stepping it
         ' moves the date without retyping.
         txtRegisterDate.Tag = DateAdd(DateInterval.Day, nudRegisterDateUpDown.Value, nudRegisterDateUpDown.Tag)
@@ -30,7 +30,7 @@ Partial Public Class frmDeathRecord
                 nudRegisterDateUpDown.Tag = txtRegisterDate.Tag
                 ' The new date becomes the base and the offset is reset. ValueChanged fires only
                 ' if the offset was not already 0, so otherwise its work is done here.
-                If nudRegisterDateUpDown.Value = 0 Then nudDateUpDown_ValueChanged(sender, e)
+                If nudRegisterDateUpDown.Value = 0 Then nudRegisterDateUpDown_ValueChanged(sender, e)
                 nudRegisterDateUpDown.Value = 0
             Else
                 ' An invalid registration date silently reverts to the last valid one in the Tag.
@@ -343,7 +343,7 @@ Partial Public Class frmDeathRecord
         Call subLoadProvinceName()
         ' Single quotes are doubled so the university name stays inside the SQL string literal.
         lblDefaultProvince.Tag = mduDataBase.udfSQLScalar("SELECT Province FROM tblHealthNetwork WHERE University = '" & Replace(lblUniversity.Text, "'", "''") & "'", mduDataBase.cnConnection)
-        Call subSelectDefualtProvince()
+        Call subSelectDefaultProvince()
         Call subLoadCityName()
         ' Each form load gets a new GUID.
         lblGUIDCode.Text = Guid.NewGuid().ToString

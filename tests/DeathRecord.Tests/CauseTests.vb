@@ -112,13 +112,13 @@ Public Class CauseTests
 
     ''' <summary>Adds a row to the condition grid, its ages in years.</summary>
     Private Shared Sub AddRow(ByVal f As frmDeathCondition, ByVal gender As String, ByVal minAge As String, ByVal maxAge As String, ByVal likelihood As String)
-        Dim row As Integer = f.grdComboItem.Rows.Add()
-        f.grdComboItem.Item(1, row).Value = gender
-        f.grdComboItem.Item(2, row).Value = minAge
-        f.grdComboItem.Item(3, row).Value = "سال"
-        f.grdComboItem.Item(4, row).Value = maxAge
-        f.grdComboItem.Item(5, row).Value = "سال"
-        f.grdComboItem.Item(6, row).Value = likelihood
+        Dim row As Integer = f.grdCondition.Rows.Add()
+        f.grdCondition.Item(1, row).Value = gender
+        f.grdCondition.Item(2, row).Value = minAge
+        f.grdCondition.Item(3, row).Value = "سال"
+        f.grdCondition.Item(4, row).Value = maxAge
+        f.grdCondition.Item(5, row).Value = "سال"
+        f.grdCondition.Item(6, row).Value = likelihood
     End Sub
 
     <Fact>
@@ -136,8 +136,8 @@ Public Class CauseTests
 
             Dim shown As Object() = Nothing
             EditCondition(dlg, Sub(f)
-                                   shown = Enumerable.Range(1, 6).Select(Function(c) f.grdComboItem.Item(c, 0).Value).ToArray
-                                   shown = shown.Concat({f.txtItem.Text, f.txtICD_Code.Text, f.grdComboItem.Rows.Count}).ToArray
+                                   shown = Enumerable.Range(1, 6).Select(Function(c) f.grdCondition.Item(c, 0).Value).ToArray
+                                   shown = shown.Concat({f.txtItem.Text, f.txtICD_Code.Text, f.grdCondition.Rows.Count}).ToArray
                                    f.btnSave.PerformClick()
                                End Sub)
             Assert.Equal(New Object() {"زن", 9.0, "سال", 10.0, "سال", "غير ممكن", "انفاركتوس حاد قلبي", "I21.9", 2}, shown)
@@ -154,7 +154,7 @@ Public Class CauseTests
                                    dlg.Reply("OK")
                                    f.btnSave.PerformClick()
                                    ' A second row without its gender.
-                                   f.grdComboItem.Item(4, 0).Value = "20"
+                                   f.grdCondition.Item(4, 0).Value = "20"
                                    AddRow(f, Nothing, "1", "2", "غير ممكن")
                                    dlg.Reply("OK")
                                    f.btnSave.PerformClick()
