@@ -1,5 +1,3 @@
-Imports System.Data.Odbc
-Imports System.Data
 Imports System.Data.OleDb
 
 

@@ -300,7 +300,7 @@ Partial Public Class frmDeathRecord
         With cmbCityList
             ' cmbCityList sits on the form while the target combo's Location is relative to its
             ' group box. Adding the group's offset places the list over the target.
-            .Location = New Point(Val(grpIdentity.Location.X) + Val(cmbCityIdentity.Location.X), Val(grpIdentity.Location.Y) + Val(cmbCityIdentity.Location.Y))
+            .Location = New Point(grpIdentity.Location.X + cmbCityIdentity.Location.X, grpIdentity.Location.Y + cmbCityIdentity.Location.Y)
             ' The Tag tells subCitySelect which province/city pair receives the choice. It must be
             ' one of "Identity", "Live" or "Death", or the selection is ignored.
             .Tag = "Identity"
@@ -312,7 +312,7 @@ Partial Public Class frmDeathRecord
 
     Private Sub btnCityLive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCityLive.Click
         With cmbCityList
-            .Location = New Point(Val(grpLive.Location.X) + Val(cmbCityLive.Location.X), Val(grpLive.Location.Y) + Val(cmbCityLive.Location.Y))
+            .Location = New Point(grpLive.Location.X + cmbCityLive.Location.X, grpLive.Location.Y + cmbCityLive.Location.Y)
             .Tag = "Live"
             .Visible = True
             .DroppedDown = True
@@ -322,7 +322,7 @@ Partial Public Class frmDeathRecord
 
     Private Sub btnCityDeath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCityDeath.Click
         With cmbCityList
-            .Location = New Point(Val(grpDeath.Location.X) + Val(cmbCityDeath.Location.X), Val(grpDeath.Location.Y) + Val(cmbCityDeath.Location.Y))
+            .Location = New Point(grpDeath.Location.X + cmbCityDeath.Location.X, grpDeath.Location.Y + cmbCityDeath.Location.Y)
             .Tag = "Death"
             .Visible = True
             .DroppedDown = True

@@ -38,8 +38,6 @@ Partial Public Class frmDeathRecord
                 End If
             End If
             lblGUIDCode.Tag = udfSQLScalar("SELECT DeathCode FROM tblDeath WHERE SerialCode = '" & Replace(Replace(txtDeathSerialCode.Text, "-", ""), "'", "''") & "'", cnConnection)
-            If Not lblGUIDCode.Tag = "" Then
-            End If
         End If
     End Sub
 
@@ -176,7 +174,6 @@ Partial Public Class frmDeathRecord
         Else
             subLoadRuralAreaName()
         End If
-        Exit Sub
     End Sub
 
     Private Sub subLoadTownName()

@@ -130,7 +130,7 @@ Partial Public Class frmDeathRecord
         If udfCheckItem() = False Then Exit Sub
         'Get Geo Name
         Call subFillGeoName()
-        Dim cmd As New OleDb.OleDbCommand
+        Dim cmd As OleDb.OleDbCommand
         Dim strSQLVar As String
         cnConnection.Open()
         ' Saving replaces the record: any row with this DeathCode is removed first, so saving the

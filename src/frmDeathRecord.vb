@@ -26,7 +26,6 @@ Partial Public Class frmDeathRecord
             txtRegisterDate.Text = Replace(txtRegisterDate.Text, "'", " ")
             If udfValidDateFarsi(txtRegisterDate.Text) Then 'valid
                 txtRegisterDate.Tag = udfDateEng(txtRegisterDate.Text)
-                nudRegisterDateUpDown.Tag = udfDateEng(txtRegisterDate.Text)
                 nudRegisterDateUpDown.Tag = txtRegisterDate.Tag
                 ' The new date becomes the base and the offset is reset. ValueChanged fires only
                 ' if the offset was not already 0, so otherwise its work is done here.

@@ -97,9 +97,6 @@ Namespace Global.System.Data.OleDb
         Private cnConnection As OleDbConnection
         Private prmParameters As New OleDbParameterCollection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
             strCommandText = commandText
             cnConnection = connection
