@@ -87,7 +87,6 @@ Public Class frmDeathCondition
 
     Private Function udfCheckItem() As Boolean
         Dim i As Integer = 0
-        Me.Tag = grdCondition.Item(6, i).Value
         If grdCondition.Item(1, i).Value = "" Then
 
             MsgBox("جنس انتخاب نشده است")
