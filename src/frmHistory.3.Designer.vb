@@ -1,4 +1,0 @@
-Partial Class frmHistory
-    Inherits System.Windows.Forms.Form
-
-End Class
