@@ -14,11 +14,9 @@ Partial Public Class frmHistory
         txtDate.Select()
     End Sub
 
-    Private Sub lblCertifyTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRegisterTo.Click
+    Private Sub lblRegisterTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRegisterTo.Click
         pnlDate.Location = New Point(pnlSelectDate.Location.X + lblRegisterTo.Location.X, pnlSelectDate.Location.Y + lblRegisterTo.Location.Y)
-        ' The Tag is "lblCertifyTo", not the label's name, and pnlDate_Leave_Move maps it back to
-        ' lblRegisterTo. Both places must be changed together.
-        pnlDate.Tag = "lblCertifyTo"
+        pnlDate.Tag = "lblRegisterTo"
         subNewDate()
         pnlDate.Visible = True
         txtDate.Select()
@@ -39,7 +37,7 @@ Partial Public Class frmHistory
                 lblBirthFrom.Text = txtDate.Text
             Case "lblDeathFrom"
                 lblDeathFrom.Text = txtDate.Text
-            Case "lblCertifyFrom"
+            Case "lblRegisterFrom"
                 lblRegisterFrom.Text = txtDate.Text
             Case "lblRecordTo"
                 lblRecordTo.Text = txtDate.Text
@@ -47,38 +45,38 @@ Partial Public Class frmHistory
                 lblBirthTo.Text = txtDate.Text
             Case "lblDeathTo"
                 lblDeathTo.Text = txtDate.Text
-            Case "lblCertifyTo"
+            Case "lblRegisterTo"
                 lblRegisterTo.Text = txtDate.Text
         End Select
     End Sub
 
-    Private Sub lblDeathCause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDeathCause1.Click
-        Dim frmDeathCause As New frmDeathCause
-        frmDeathCause.Activate()
+    Private Sub lblDeathCause1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDeathCause1.Click
+        Dim frmTmp As New frmDeathCause
+        frmTmp.Activate()
         ' With the group and item editing tools and btnEditCondition hidden, the catalogue is used
         ' only for picking a cause here.
-        frmDeathCause.tlbCutGroup.Visible = False
-        frmDeathCause.tlbCutItem.Visible = False
-        frmDeathCause.tlbDeleteGroup.Visible = False
-        frmDeathCause.tlbDeleteItem.Visible = False
-        frmDeathCause.tlbEditGroup.Visible = False
-        frmDeathCause.tlbEditItem.Visible = False
-        frmDeathCause.tlbNewGroup.Visible = False
-        frmDeathCause.tlbNewItem.Visible = False
-        frmDeathCause.tlbPasteGroup.Visible = False
-        frmDeathCause.tlbPasteItem.Visible = False
-        frmDeathCause.btnEditCondition.Visible = False
-        frmDeathCause.ShowDialog()
+        frmTmp.tlbCutGroup.Visible = False
+        frmTmp.tlbCutItem.Visible = False
+        frmTmp.tlbDeleteGroup.Visible = False
+        frmTmp.tlbDeleteItem.Visible = False
+        frmTmp.tlbEditGroup.Visible = False
+        frmTmp.tlbEditItem.Visible = False
+        frmTmp.tlbNewGroup.Visible = False
+        frmTmp.tlbNewItem.Visible = False
+        frmTmp.tlbPasteGroup.Visible = False
+        frmTmp.tlbPasteItem.Visible = False
+        frmTmp.btnEditCondition.Visible = False
+        frmTmp.ShowDialog()
         ' Only OK copies the choice back. Any other result keeps the previous cause, code and ICD
         ' labels.
-        If frmDeathCause.DialogResult = Windows.Forms.DialogResult.OK Then
+        If frmTmp.DialogResult = Windows.Forms.DialogResult.OK Then
             ' The cause code is read from lblItem.Tag and the ICD code from lsvcICD_Code.Tag, so
             ' those Tags must be filled by the time the dialog returns OK.
-            lblDeathCauseCode1.Text = frmDeathCause.lblItem.Tag
-            lblDeathCause1.Text = frmDeathCause.lblItem.Text
-            lblDeathCauseICD1.Text = frmDeathCause.lsvcICD_Code.Tag
+            lblDeathCauseCode1.Text = frmTmp.lblItem.Tag
+            lblDeathCause1.Text = frmTmp.lblItem.Text
+            lblDeathCauseICD1.Text = frmTmp.lsvcICD_Code.Tag
         End If
-        frmDeathCause.Dispose()
+        frmTmp.Dispose()
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click

@@ -42,11 +42,9 @@ Partial Public Class frmHistory
         txtInputText.Select()
     End Sub
 
-    Private Sub lblDeathCauseICD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDeathCauseICD1.Click
+    Private Sub lblDeathCauseICD1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDeathCauseICD1.Click
         txtInputText.Location = New System.Drawing.Point(pnlCouse.Location.X + lblDeathCauseICD1.Location.X, pnlCouse.Location.Y + lblDeathCauseICD1.Location.Y)
-        ' The Tag lblDeathCauseICD, not lblDeathCauseICD1, is accepted by the write-back's
-        ' two-value case.
-        txtInputText.Tag = "lblDeathCauseICD"
+        txtInputText.Tag = "lblDeathCauseICD1"
         txtInputText.Text = lblDeathCauseICD1.Text
         txtInputText.Visible = True
         txtInputText.Select()
@@ -86,9 +84,7 @@ Partial Public Class frmHistory
 
     Private Sub lblBurialAttesterCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBurialAttesterCode.Click
         txtInputText.Location = New System.Drawing.Point(pnlCertificate.Location.X + lblBurialAttesterCode.Location.X, pnlCertificate.Location.Y + lblBurialAttesterCode.Location.Y)
-        ' The Tag lblBurialAttesterName is accepted by the write-back's two-value case for
-        ' lblBurialAttesterCode.
-        txtInputText.Tag = "lblBurialAttesterName"
+        txtInputText.Tag = "lblBurialAttesterCode"
         txtInputText.Text = lblBurialAttesterCode.Text
         txtInputText.Visible = True
         txtInputText.Select()
@@ -107,15 +103,15 @@ Partial Public Class frmHistory
         Select Case txtInputText.Tag
             Case "lblDeathCode"
                 lblDeathCode.Text = txtInputText.Text
-            Case "lblDeathSerial"
+            Case "lblSerialCode"
                 lblSerialCode.Text = txtInputText.Text
             Case "lblIdentityCode"
                 lblIdentityCode.Text = txtInputText.Text
             Case "lblNationalCode"
                 lblNationalCode.Text = txtInputText.Text
-            Case "lblName"
+            Case "lblFirstName"
                 lblFirstName.Text = txtInputText.Text
-            Case "lblFamily"
+            Case "lblLastName"
                 lblLastName.Text = txtInputText.Text
             Case "lblFatherFamily"
                 lblFatherFamily.Text = txtInputText.Text
@@ -132,8 +128,7 @@ Partial Public Class frmHistory
                     lblDeathCause1.Text = ""
                 End If
                 lblDeathCauseCode1.Text = txtInputText.Text
-            ' Both Tag spellings write to the same label.
-            Case "lblDeathCauseICD1", "lblDeathCauseICD"
+            Case "lblDeathCauseICD1"
                 lblDeathCauseICD1.Text = txtInputText.Text
             Case "lblRegistererFamily"
                 lblRegistererFamily.Text = txtInputText.Text
@@ -143,8 +138,7 @@ Partial Public Class frmHistory
                 lblInstituteName.Text = txtInputText.Text
             Case "lblBurialAttesterFamily"
                 lblBurialAttesterFamily.Text = txtInputText.Text
-            ' Both Tag spellings write to the same label.
-            Case "lblBurialAttesterCode", "lblBurialAttesterName"
+            Case "lblBurialAttesterCode"
                 lblBurialAttesterCode.Text = txtInputText.Text
         End Select
     End Sub
@@ -193,7 +187,7 @@ Partial Public Class frmHistory
     ''' focus loss. An empty Text writes nothing, so a province can only be replaced, never cleared,
     ''' here.
     ''' </summary>
-    Private Sub cmbInputProvince_Leave_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProvince.Move, cmbProvince.Leave
+    Private Sub cmbProvince_Leave_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProvince.Move, cmbProvince.Leave
         cmbProvince.Visible = False
         If cmbProvince.Text <> "" Then
             Select Case cmbProvince.Tag
@@ -248,7 +242,7 @@ Partial Public Class frmHistory
     ''' <summary>
     ''' Same rules as the province list. An empty Text leaves the label unchanged.
     ''' </summary>
-    Private Sub cmbInputCity_Leave_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCity.Move, cmbCity.Leave
+    Private Sub cmbCity_Leave_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCity.Move, cmbCity.Leave
         cmbCity.Visible = False
         If cmbCity.Text <> "" Then
             Select Case cmbCity.Tag
@@ -264,7 +258,7 @@ Partial Public Class frmHistory
         End If
     End Sub
 
-    Private Sub lblIdentity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblHaveIdentity.Click
+    Private Sub lblHaveIdentity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblHaveIdentity.Click
         cmbComboItem.Location = New System.Drawing.Point(pnlCode.Location.X + lblHaveIdentity.Location.X, pnlCode.Location.Y + lblHaveIdentity.Location.Y)
         ' This Tag is both the ComboNameCode for the query and the key the leave handler uses to
         ' find the target label. It must be an integer string and be set before subLoadComboItem
@@ -451,13 +445,9 @@ Partial Public Class frmHistory
         txtDate.Select()
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to lblRegisterFrom, but it tags the panel lblCertifyFrom. Any code
-    ''' that reads pnlDate.Tag has to match that string.
-    ''' </summary>
-    Private Sub lblCertifyFrom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRegisterFrom.Click
+    Private Sub lblRegisterFrom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRegisterFrom.Click
         pnlDate.Location = New System.Drawing.Point(pnlSelectDate.Location.X + lblRegisterFrom.Location.X, pnlSelectDate.Location.Y + lblRegisterFrom.Location.Y)
-        pnlDate.Tag = "lblCertifyFrom"
+        pnlDate.Tag = "lblRegisterFrom"
         subNewDate()
         pnlDate.Visible = True
         txtDate.Select()

@@ -430,10 +430,9 @@ Partial Public Class frmHistory
         txtInputText.Visible = True
         txtInputText.Select()
     End Sub
-    Private Sub lblDeathSerial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSerialCode.Click
+    Private Sub lblSerialCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSerialCode.Click
         txtInputText.Location = New Point(pnlCode.Location.X + lblSerialCode.Location.X, pnlCode.Location.Y + lblSerialCode.Location.Y)
-        ' This tag does not follow the control name; it is "lblDeathSerial" for lblSerialCode.
-        txtInputText.Tag = "lblDeathSerial"
+        txtInputText.Tag = "lblSerialCode"
         txtInputText.Text = lblSerialCode.Text
         txtInputText.Visible = True
         txtInputText.Select()
@@ -452,18 +451,16 @@ Partial Public Class frmHistory
         txtInputText.Visible = True
         txtInputText.Select()
     End Sub
-    Private Sub lblName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblFirstName.Click
+    Private Sub lblFirstName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblFirstName.Click
         txtInputText.Location = New Point(pnlName.Location.X + lblFirstName.Location.X, pnlName.Location.Y + lblFirstName.Location.Y)
-        ' The tags here are "lblName" for lblFirstName and "lblFamily" for lblLastName, not the
-        ' control names.
-        txtInputText.Tag = "lblName"
+        txtInputText.Tag = "lblFirstName"
         txtInputText.Text = lblFirstName.Text
         txtInputText.Visible = True
         txtInputText.Select()
     End Sub
-    Private Sub lblFamily_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblLastName.Click
+    Private Sub lblLastName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblLastName.Click
         txtInputText.Location = New Point(pnlName.Location.X + lblLastName.Location.X, pnlName.Location.Y + lblLastName.Location.Y)
-        txtInputText.Tag = "lblFamily"
+        txtInputText.Tag = "lblLastName"
         txtInputText.Text = lblLastName.Text
         txtInputText.Visible = True
         txtInputText.Select()

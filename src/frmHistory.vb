@@ -139,76 +139,76 @@ Partial Public Class frmHistory
         ' The records are read into memory first, which leaves the shared connection closed even
         ' when a field below can't be shown.
         daDeath.Fill(dsDeath, "tblDeath")
-        For Each rdrReader As DataRow In dsDeath.Tables("tblDeath").Rows
+        For Each drDeath As DataRow In dsDeath.Tables("tblDeath").Rows
             With grdDeath
                 .Rows.Add()
-                .Item("University", Count).Value = rdrReader!University
-                .Item("HealthNetwork", Count).Value = rdrReader!HealthNetwork
-                .Item("DeathCode", Count).Value = rdrReader!DeathCode
-                .Item("SerialCode", Count).Value = rdrReader!SerialCode
-                .Item("RecordDate", Count).Value = rdrReader!RecordDate
-                .Item("HaveIdentity", Count).Value = rdrReader!HaveIdentity
-                .Item("DeathType", Count).Value = rdrReader!DeathType
-                .Item("FirstName", Count).Value = rdrReader!FirstName
-                .Item("LastName", Count).Value = rdrReader!LastName
+                .Item("University", Count).Value = drDeath!University
+                .Item("HealthNetwork", Count).Value = drDeath!HealthNetwork
+                .Item("DeathCode", Count).Value = drDeath!DeathCode
+                .Item("SerialCode", Count).Value = drDeath!SerialCode
+                .Item("RecordDate", Count).Value = drDeath!RecordDate
+                .Item("HaveIdentity", Count).Value = drDeath!HaveIdentity
+                .Item("DeathType", Count).Value = drDeath!DeathType
+                .Item("FirstName", Count).Value = drDeath!FirstName
+                .Item("LastName", Count).Value = drDeath!LastName
                 ' Family and given name are joined with " _ ", e.g. family "A" and name "B"
                 ' display as "A _ B". The same form is used for the mother, registerer and burial
                 ' attester.
-                .Item("FatherFamily", Count).Value = rdrReader!FatherFamily & " _ " & rdrReader!FatherName
-                .Item("MotherFamily", Count).Value = rdrReader!MotherFamily & " _ " & rdrReader!MotherName
-                .Item("Gender", Count).Value = rdrReader!Gender
-                .Item("Nationality", Count).Value = rdrReader!Nationality
-                .Item("IdentityCode", Count).Value = rdrReader!IdentityCode
-                .Item("NationalCode", Count).Value = rdrReader!NationalCode
-                .Item("ProvinceIdentity", Count).Value = rdrReader!ProvinceIdentity
-                .Item("CityIdentity", Count).Value = rdrReader!CityIdentity
-                .Item("BirthDate", Count).Value = rdrReader!BirthDate
-                .Item("DeathDate", Count).Value = rdrReader!DeathDate
-                .Item("AgeInDate", Count).Value = rdrReader!AgeInDate
-                .Item("AgeInDay", Count).Value = rdrReader!AgeInDay
-                .Item("ProvinceLive", Count).Value = rdrReader!ProvinceLive
-                .Item("CityLive", Count).Value = rdrReader!CityLive
-                .Item("LivingType", Count).Value = rdrReader!LivingType
-                .Item("PostalCode", Count).Value = rdrReader!PostalCode
-                .Item("HomeTel", Count).Value = rdrReader!HomeTel
-                .Item("ProvinceDeath", Count).Value = rdrReader!ProvinceDeath
-                .Item("CityDeath", Count).Value = rdrReader!CityDeath
-                .Item("DeathPlaceType", Count).Value = rdrReader!DeathPlaceType
-                .Item("DeathCauseCode_1", Count).Value = rdrReader!DeathCauseCode1
-                .Item("DeathCauseCode_2", Count).Value = rdrReader!DeathCauseCode2
-                .Item("DeathCauseCode_3", Count).Value = rdrReader!DeathCauseCode3
-                .Item("DeathCauseCode_M1", Count).Value = rdrReader!DeathCauseCodeM1
-                .Item("DeathCauseCode_M2", Count).Value = rdrReader!DeathCauseCodeM2
-                .Item("DeathCauseICD_1", Count).Value = rdrReader!DeathCauseICD_1
-                .Item("DeathCauseICD_2", Count).Value = rdrReader!DeathCauseICD_2
-                .Item("DeathCauseICD_3", Count).Value = rdrReader!DeathCauseICD_3
-                .Item("DeathCauseICD_M1", Count).Value = rdrReader!DeathCauseICD_M1
-                .Item("DeathCauseICD_M2", Count).Value = rdrReader!DeathCauseICD_M2
-                .Item("DeathCause_1", Count).Value = rdrReader!DeathCause_1
-                .Item("DeathCause_2", Count).Value = rdrReader!DeathCause_2
-                .Item("DeathCause_3", Count).Value = rdrReader!DeathCause_3
-                .Item("DeathCause_M1", Count).Value = rdrReader!DeathCause_M1
-                .Item("DeathCause_M2", Count).Value = rdrReader!DeathCause_M2
+                .Item("FatherFamily", Count).Value = drDeath!FatherFamily & " _ " & drDeath!FatherName
+                .Item("MotherFamily", Count).Value = drDeath!MotherFamily & " _ " & drDeath!MotherName
+                .Item("Gender", Count).Value = drDeath!Gender
+                .Item("Nationality", Count).Value = drDeath!Nationality
+                .Item("IdentityCode", Count).Value = drDeath!IdentityCode
+                .Item("NationalCode", Count).Value = drDeath!NationalCode
+                .Item("ProvinceIdentity", Count).Value = drDeath!ProvinceIdentity
+                .Item("CityIdentity", Count).Value = drDeath!CityIdentity
+                .Item("BirthDate", Count).Value = drDeath!BirthDate
+                .Item("DeathDate", Count).Value = drDeath!DeathDate
+                .Item("AgeInDate", Count).Value = drDeath!AgeInDate
+                .Item("AgeInDay", Count).Value = drDeath!AgeInDay
+                .Item("ProvinceLive", Count).Value = drDeath!ProvinceLive
+                .Item("CityLive", Count).Value = drDeath!CityLive
+                .Item("LivingType", Count).Value = drDeath!LivingType
+                .Item("PostalCode", Count).Value = drDeath!PostalCode
+                .Item("HomeTel", Count).Value = drDeath!HomeTel
+                .Item("ProvinceDeath", Count).Value = drDeath!ProvinceDeath
+                .Item("CityDeath", Count).Value = drDeath!CityDeath
+                .Item("DeathPlaceType", Count).Value = drDeath!DeathPlaceType
+                .Item("DeathCauseCode_1", Count).Value = drDeath!DeathCauseCode1
+                .Item("DeathCauseCode_2", Count).Value = drDeath!DeathCauseCode2
+                .Item("DeathCauseCode_3", Count).Value = drDeath!DeathCauseCode3
+                .Item("DeathCauseCode_M1", Count).Value = drDeath!DeathCauseCodeM1
+                .Item("DeathCauseCode_M2", Count).Value = drDeath!DeathCauseCodeM2
+                .Item("DeathCauseICD_1", Count).Value = drDeath!DeathCauseICD_1
+                .Item("DeathCauseICD_2", Count).Value = drDeath!DeathCauseICD_2
+                .Item("DeathCauseICD_3", Count).Value = drDeath!DeathCauseICD_3
+                .Item("DeathCauseICD_M1", Count).Value = drDeath!DeathCauseICD_M1
+                .Item("DeathCauseICD_M2", Count).Value = drDeath!DeathCauseICD_M2
+                .Item("DeathCause_1", Count).Value = drDeath!DeathCause_1
+                .Item("DeathCause_2", Count).Value = drDeath!DeathCause_2
+                .Item("DeathCause_3", Count).Value = drDeath!DeathCause_3
+                .Item("DeathCause_M1", Count).Value = drDeath!DeathCause_M1
+                .Item("DeathCause_M2", Count).Value = drDeath!DeathCause_M2
                 ' Only the first cause's group is checked for the unclear-code flag. The other
                 ' four causes never colour the row.
-                If rdrReader!IsGarbage_1 = 1 Then
+                If drDeath!IsGarbage_1 = 1 Then
                     .Item("IsGarbage", Count).Value = "كد پوچ"
                     grdDeath.Rows.Item(Count).DefaultCellStyle.BackColor = Color.YellowGreen
                 End If
-                .Item("DeathCauseDesc", Count).Value = rdrReader!DeathCauseDesc
-                .Item("RegistererName", Count).Value = rdrReader!RegistererFamily & " _ " & rdrReader!RegistererName
-                .Item("InstituteName", Count).Value = rdrReader!InstituteName
-                .Item("DiagnoseSource", Count).Value = rdrReader!DiagnoseSource
-                .Item("RegistererType", Count).Value = rdrReader!RegistererType
-                .Item("RegistererCode", Count).Value = rdrReader!RegistererCode
-                .Item("RegisterDate", Count).Value = rdrReader!RegisterDate
-                .Item("BurialAttesterCode", Count).Value = rdrReader!BurialAttesterCode
-                .Item("BurialAttesterName", Count).Value = rdrReader!BurialAttesterFamily & " _ " & rdrReader!BurialAttesterName
-                .Item("ChangeFlag", Count).Value = rdrReader!ChangeFlag
+                .Item("DeathCauseDesc", Count).Value = drDeath!DeathCauseDesc
+                .Item("RegistererName", Count).Value = drDeath!RegistererFamily & " _ " & drDeath!RegistererName
+                .Item("InstituteName", Count).Value = drDeath!InstituteName
+                .Item("DiagnoseSource", Count).Value = drDeath!DiagnoseSource
+                .Item("RegistererType", Count).Value = drDeath!RegistererType
+                .Item("RegistererCode", Count).Value = drDeath!RegistererCode
+                .Item("RegisterDate", Count).Value = drDeath!RegisterDate
+                .Item("BurialAttesterCode", Count).Value = drDeath!BurialAttesterCode
+                .Item("BurialAttesterName", Count).Value = drDeath!BurialAttesterFamily & " _ " & drDeath!BurialAttesterName
+                .Item("ChangeFlag", Count).Value = drDeath!ChangeFlag
 
                 ' This runs after the unclear-code check, so a reviewed record turns Yellow even
                 ' if it was first coloured YellowGreen. The reviewed colour wins.
-                If rdrReader!Control = 1 Then
+                If drDeath!Control = 1 Then
                     grdDeath.Rows.Item(Count).DefaultCellStyle.BackColor = Color.Yellow
                 End If
                 Count = Count + 1
