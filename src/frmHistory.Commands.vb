@@ -1,4 +1,3 @@
-Imports System.Globalization.CultureInfo
 Partial Public Class frmHistory
     Inherits System.Windows.Forms.Form
 

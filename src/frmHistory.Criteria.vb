@@ -363,7 +363,7 @@ Partial Public Class frmHistory
         drComboItem = cmdComboItem.ExecuteReader
         Do While drComboItem.Read
             ' Each item pairs ComboItemCode with ComboItem text.
-            arComboItem.Add(New mduDataBase.clsMemberArray(CStr(drComboItem("ComboItemCode")), CStr(drComboItem("ComboItem"))))
+            arComboItem.Add(New mduDataBase.clsMemberArray(drComboItem("ComboItemCode"), drComboItem("ComboItem")))
         Loop
         drComboItem.Close()
         mduDataBase.cnConnection.Close()

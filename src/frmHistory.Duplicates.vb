@@ -189,7 +189,7 @@ Partial Public Class frmHistory
 	End Sub
 	
     Private Sub nudDateUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudDateUpDown.ValueChanged
-		txtDate.Tag = DateAdd(DateInterval.Day, CDbl(nudDateUpDown.Value), nudDateUpDown.Tag)
+		txtDate.Tag = DateAdd(DateInterval.Day, nudDateUpDown.Value, nudDateUpDown.Tag)
 		txtDate.Text = udfDateFarsi(txtDate.Tag)
 		
 	End Sub

@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Windows.Forms
 
 Partial Public Class frmHistory
     Inherits System.Windows.Forms.Form
