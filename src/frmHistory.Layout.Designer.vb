@@ -154,7 +154,7 @@ Partial Class frmHistory
         Me.grdDeath = New System.Windows.Forms.DataGridView
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.lblFindingCount = New System.Windows.Forms.Label
-        Me.Lable88 = New System.Windows.Forms.Label
+        Me.lblFindingCountCaption = New System.Windows.Forms.Label
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnRepare = New System.Windows.Forms.Button
         Me.DeathCode = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -1865,15 +1865,15 @@ Partial Class frmHistory
         Me.lblFindingCount.Size = New System.Drawing.Size(74, 22)
         Me.lblFindingCount.TabIndex = 489
         '
-        'Lable88
+        'lblFindingCountCaption
         '
-        Me.Lable88.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.Lable88.Location = New System.Drawing.Point(121, 650)
-        Me.Lable88.Name = "Lable88"
-        Me.Lable88.Size = New System.Drawing.Size(76, 30)
-        Me.Lable88.TabIndex = 488
-        Me.Lable88.Tag = "0"
-        Me.Lable88.Text = "تعداد موارد يافت شده :"
+        Me.lblFindingCountCaption.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.lblFindingCountCaption.Location = New System.Drawing.Point(121, 650)
+        Me.lblFindingCountCaption.Name = "lblFindingCountCaption"
+        Me.lblFindingCountCaption.Size = New System.Drawing.Size(76, 30)
+        Me.lblFindingCountCaption.TabIndex = 488
+        Me.lblFindingCountCaption.Tag = "0"
+        Me.lblFindingCountCaption.Text = "تعداد موارد يافت شده :"
         '
         'btnDelete
         '
@@ -2255,7 +2255,7 @@ Partial Class frmHistory
         Me.Controls.Add(Me.btnRepare)
         Me.Controls.Add(Me.btnDelete)
         Me.Controls.Add(Me.lblFindingCount)
-        Me.Controls.Add(Me.Lable88)
+        Me.Controls.Add(Me.lblFindingCountCaption)
         Me.Controls.Add(Me.btnSearch)
         Me.Controls.Add(Me.Panel14)
         Me.Controls.Add(Me.btnSize)

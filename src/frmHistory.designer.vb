@@ -154,7 +154,7 @@ Partial Class frmHistory
     Friend WithEvents chbRegistererType As System.Windows.Forms.CheckBox
     Friend WithEvents btnRepeat As System.Windows.Forms.Button
     Friend WithEvents lblFindingCount As System.Windows.Forms.Label
-    Friend WithEvents Lable88 As System.Windows.Forms.Label
+    Friend WithEvents lblFindingCountCaption As System.Windows.Forms.Label
     Friend WithEvents btnNew As System.Windows.Forms.Button
     Friend WithEvents btnDelete As System.Windows.Forms.Button
     Friend WithEvents chbGarbageCode1 As System.Windows.Forms.CheckBox
